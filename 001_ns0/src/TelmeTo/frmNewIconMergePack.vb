@@ -1,0 +1,92 @@
+Imports DevExpress.XtraEditors
+Imports System.Data.SQLite
+Imports System.Drawing.Imaging
+
+Namespace TelmeTo
+Public Class frmNewIconMergePack
+
+
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        ' Holding Ctrl, Alt and Shift together switches the dialog to SVG files; otherwise only
+        ' PNG files are offered.
+        If (My.Computer.Keyboard.AltKeyDown And My.Computer.Keyboard.CtrlKeyDown And My.Computer.Keyboard.ShiftKeyDown) Then
+            ofdImage.Filter = "SVG Files (*.svg)|*.svg"
+        Else
+            ofdImage.Filter = "PNG Files (*.png)|*.png"
+        End If
+        If ofdImage.ShowDialog = Windows.Forms.DialogResult.OK Then
+            lstFiles.Items.AddRange(ofdImage.FileNames)
+        End If
+    End Sub
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        If (txtPackName.Text.Trim() = "") Then
+            msgPackName.Show()
+        Else
+            ' Apostrophes are doubled so the name stays one string literal inside the filter
+            ' expression.
+            Dim Tbl As DataTable = Data.SelectRows(Data.tblIconMerge, "clmPack Like '" & txtPackName.Text.Trim.Replace("'", "''") & "'")
+            If (Tbl.Rows.Count > 0) Then
+                ' Yes adds these images to the existing pack; No leaves the dialog open with
+                ' nothing written.
+                If (msgDuplicate.Show() = Windows.Forms.DialogResult.No) Then
+                    Exit Sub
+                End If
+            End If
+
+            Dim trans As SQLiteTransaction = sqliteConnection.BeginTransaction()
+            For i As Integer = 0 To lstFiles.Items.Count - 1
+                ' Only a lowercase ".svg" ending takes this branch; every other path is read as
+                ' image bytes.
+                If (lstFiles.Items(i).ToString().EndsWith(".svg")) Then
+                    Try
+                        Dim Image As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48))
+                        ' The SVG text itself is stored, while the hash comes from a 48x48 render.
+                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, ImageConversions.ConvertImageHashcode(ImageConversions.ResizeImage(Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
+                        ' Worked example: the second of four files gives (2 / 4) * 100 = 50.
+                        prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
+                        Application.DoEvents()
+                    Catch
+                    End Try
+                Else
+                    Try
+                        Dim _Image As Image = ImageConversions.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i)))
+                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, ImageConversions.ConvertImageHashcode(ImageConversions.ResizeImage(_Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), CStr(ImageConversions.ConvertByteImage(_Image, ImageFormat.Png)), "", "", True)
+                        prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
+                        Application.DoEvents()
+                    Catch
+                    End Try
+                End If
+            Next
+            trans.Commit()
+            DialogResult = Windows.Forms.DialogResult.OK
+            Close()
+        End If
+    End Sub
+    ''' <summary>
+    ''' Strips the extension, so "C:\x\star.png" gives "star".
+    ''' </summary>
+    Public Function GetName(ByVal _Path As String) As String
+        Dim Temp As String = FileIO.FileSystem.GetName(_Path)
+        Dim Ext As String = FileIO.FileSystem.GetFileInfo(_Path).Extension
+        Return Temp.Replace(Ext, "").Trim()
+    End Function
+
+    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
+        If msgRemove.Show() = Windows.Forms.DialogResult.Yes Then
+            ' Walks backwards because each removal shrinks SelectedItems.
+            For i As Integer = lstFiles.SelectedItems.Count - 1 To 0 Step -1
+                lstFiles.Items.Remove(lstFiles.SelectedItems(i))
+            Next
+        End If
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        DialogResult = Windows.Forms.DialogResult.Cancel
+        Close()
+    End Sub
+
+    Private Sub frmNewIconMergePack_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Icon = My.Resources.Images.Icon
+    End Sub
+End Class
+End Namespace

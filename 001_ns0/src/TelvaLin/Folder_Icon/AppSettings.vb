@@ -1,0 +1,89 @@
+Imports System.IO
+Imports System.Data.SQLite
+Imports System.Text
+
+Namespace TelvaLin.Folder_Icon
+Public Module AppSettings
+    Public MyHardWareID As String = SystemID(True, False, False, True, False, False)
+
+    Public SelectedFolders As New List(Of String)(capacity:=0)
+    Public FontList As New List(Of String)(capacity:=0)
+    ''' <summary>
+    ''' The trailing backslash lets the file names below be appended directly.
+    ''' </summary>
+    Public SettingsPath As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) & "\TelvaLin (Brightleaf Studio)\TelmeTo\"
+    Public SettingsPath_Packs As String = SettingsPath & "Shell.mst"
+    Public SettingsPath_Pack_01 As String = SettingsPath & "Pack_01.lst"
+    Public SettingsPath_Pack_02 As String = SettingsPath & "Pack_02.lst"
+    Public SettingsPath_Pack_03 As String = SettingsPath & "Pack_03.lst"
+    Public SettingsPath_Pack_04 As String = SettingsPath & "Pack_04.lst"
+    Public SettingsPath_Pack_05 As String = SettingsPath & "Pack_05.lst"
+    Public SettingsPath_Skin As String = SettingsPath & "Skin.mst"
+    Public SettingsShellIcon As String = SettingsPath & "Shell.db"
+
+    Public ShellIconPacks() As String
+    Public Pack_01() As String
+    Public Pack_02() As String
+    Public Pack_03() As String
+    Public Pack_04() As String
+    Public Pack_05() As String
+    Public Skin As String
+
+    Public Sub LoadSettings()
+        ' Every file must already exist; a missing one throws, and the later ones stay unloaded.
+        ShellIconPacks = File.ReadAllLines(SettingsPath_Packs)
+        Pack_01 = File.ReadAllLines(SettingsPath_Pack_01)
+        Pack_02 = File.ReadAllLines(SettingsPath_Pack_02)
+        Pack_03 = File.ReadAllLines(SettingsPath_Pack_03)
+        Pack_04 = File.ReadAllLines(SettingsPath_Pack_04)
+        Pack_05 = File.ReadAllLines(SettingsPath_Pack_05)
+        Skin = File.ReadAllText(SettingsPath_Skin)
+    End Sub
+
+    Public Sub SaveMySettings()
+        ' The pack list is written as UTF-16 with a byte order mark while the other files use the
+        ' default UTF-8, so LoadSettings reads each one correctly by detecting the encoding.
+        File.WriteAllLines(SettingsPath_Packs, ShellIconPacks, Encoding.Unicode)
+        File.WriteAllLines(SettingsPath_Pack_01, Pack_01)
+        File.WriteAllLines(SettingsPath_Pack_02, Pack_02)
+        File.WriteAllLines(SettingsPath_Pack_03, Pack_03)
+        File.WriteAllLines(SettingsPath_Pack_04, Pack_04)
+        File.WriteAllLines(SettingsPath_Pack_05, Pack_05)
+
+        File.WriteAllText(SettingsPath_Skin, Skin)
+    End Sub
+
+    Public Sub ClearShellTable()
+        Dim S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3")
+        S_Con.Open()
+        ' Removes every row, not only one section's icons.
+        Dim CMD As New SQLiteCommand("Delete From tblShell", S_Con)
+        CMD.ExecuteNonQuery()
+        CMD.Dispose()
+        S_Con.Close()
+    End Sub
+
+    Public Sub AddIconToShell(ByVal _Sec As Integer, ByVal _img As Image)
+        ResizeImage(_img)
+        Dim S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3")
+        ' This query is only used to get the table's column layout into S_DT; Rows.Add then fills
+        ' the first two columns in order.
+        Dim S_DA As New SQLiteDataAdapter("Select * From tblShell Where ID=-1", S_Con)
+        Dim S_DT As New DataTable
+        S_DA.Fill(S_DT)
+        S_DT.Rows.Add(_Sec, _img)
+        Dim S_CMD As New SQLiteCommandBuilder(S_DA)
+        S_DA.InsertCommand = S_CMD.GetInsertCommand
+        S_DA.DeleteCommand = S_CMD.GetDeleteCommand
+        S_DA.UpdateCommand = S_CMD.GetUpdateCommand
+        S_DA.Update(S_DT)
+        S_DA.Dispose()
+        S_DT.Dispose()
+        S_CMD.Dispose()
+        S_Con.Dispose()
+    End Sub
+
+    Public MainForm As frmMain
+    Public TrayForm As frmNotify
+End Module
+End Namespace

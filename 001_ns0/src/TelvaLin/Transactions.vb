@@ -1,0 +1,1006 @@
+Imports System.Data.SQLite
+Namespace TelvaLin
+''' <summary>
+''' Write helpers for the local tables. Each table is worked through a shared DataTable and adapter
+''' pair: CheckDataTableState prepares the table for the given ID, the row is changed in memory, and
+''' UpdateDataBase writes it to the database. Update and Delete always act on Rows(0), so they
+''' depend on that row being the one for ID. Batch deletes and schema changes run SQL directly on
+''' MainConnection.
+''' </summary>
+Public Module Transactions
+
+    'Backgrounds
+#Region "Backgrounds"
+    Public Function tblBackgrounds_Insert(ID As Integer,
+                                       clmImage() As Byte,
+                                       clmName As String,
+                                       clmSvg As String,
+                                       clmSerial As String) As String
+        CheckDataTableState(Backgrounds, BackgroundsAdapter, ID)
+        ' Rows.Add fills columns by position, so the argument order must stay the same as the
+        ' column order of tblBackgrounds.
+        Backgrounds.Rows.Add(ID, clmImage, clmName, clmSvg, clmSerial)
+        UpdateDataBase(Backgrounds, BackgroundsAdapter)
+    End Function
+    Public Function tblBackgrounds_Update(ID As Integer,
+                                           clmImage() As Byte,
+                                           clmName As String,
+                                           clmSvg As String,
+                                           clmSerial As String) As String
+        CheckDataTableState(Backgrounds, BackgroundsAdapter, ID)
+        ' Every column is rewritten, ID included, on the row left first by CheckDataTableState.
+        Backgrounds.Rows(0)("ID") = ID
+        Backgrounds.Rows(0)("clmImage") = clmImage
+        Backgrounds.Rows(0)("clmName") = clmName
+        Backgrounds.Rows(0)("clmSvg") = clmSvg
+        Backgrounds.Rows(0)("clmSerial") = clmSerial
+        UpdateDataBase(Backgrounds, BackgroundsAdapter)
+    End Function
+    Public Function tblBackgrounds_Delete(ID As Integer) As String
+        CheckDataTableState(Backgrounds, BackgroundsAdapter, ID)
+        ' Delete only marks the row; UpdateDataBase sends the removal to the database.
+        Backgrounds.Rows(0).Delete()
+        UpdateDataBase(Backgrounds, BackgroundsAdapter)
+    End Function
+#End Region
+
+    'History
+#Region "History"
+    Public Function tblHistory_Insert(ID As Integer,
+                                       clmPath As String,
+                                       clmPack As String,
+                                       clmIcon As String,
+                                       clmColor As String,
+                                       clmTime As String) As String
+        CheckDataTableState(History, HistoryAdapter, ID)
+        History.Rows.Add(ID, clmPath, clmPack, clmIcon, clmColor, clmTime)
+        UpdateDataBase(History, HistoryAdapter)
+    End Function
+    Public Function tblHistory_Update(ID As Integer,
+                                       clmPath As String,
+                                       clmPack As String,
+                                       clmIcon As String,
+                                       clmColor As String,
+                                       clmTime As String) As String
+        CheckDataTableState(History, HistoryAdapter, ID)
+        History.Rows(0)("ID") = ID
+        History.Rows(0)("clmPath") = clmPath
+        History.Rows(0)("clmPack") = clmPack
+        History.Rows(0)("clmIcon") = clmIcon
+        History.Rows(0)("clmColor") = clmColor
+        History.Rows(0)("clmTime") = clmTime
+        UpdateDataBase(History, HistoryAdapter)
+    End Function
+    Public Function tblHistory_Delete(ID As Integer) As String
+        CheckDataTableState(History, HistoryAdapter, ID)
+        History.Rows(0).Delete()
+        UpdateDataBase(History, HistoryAdapter)
+    End Function
+#End Region
+
+    'Packs
+#Region "Packs"
+    Public Function tblPacks_Insert(ID As Integer,
+                                       clmPackName As String,
+                                       clmLogo() As Byte,
+                                       clmShell() As Byte,
+                                       clmIsSvg As Boolean,
+                                       clmSerial As String,
+                                       clmTemplate As Boolean,
+                                       clmColor As String) As String
+        CheckDataTableState(Packs, PacksAdapter, ID)
+        Packs.Rows.Add(ID,
+                             clmPackName,
+                             clmLogo,
+                             clmShell,
+                             clmIsSvg,
+                             clmSerial,
+                             clmTemplate,
+                             clmColor)
+        UpdateDataBase(Packs, PacksAdapter)
+    End Function
+    Public Function tblPacks_Update(ID As Integer,
+                                    clmPackName As String,
+                                    clmLogo() As Byte,
+                                    clmShell() As Byte,
+                                    clmIsSvg As Boolean,
+                                    clmSerial As String,
+                                    clmTemplate As Boolean,
+                                    clmColor As String) As String
+        CheckDataTableState(Packs, PacksAdapter, ID)
+        Packs.Rows(0)("ID") = ID
+        Packs.Rows(0)("clmPackName") = clmPackName
+        Packs.Rows(0)("clmLogo") = clmLogo
+        Packs.Rows(0)("clmShell") = clmShell
+        Packs.Rows(0)("clmIsSvg") = clmIsSvg
+        Packs.Rows(0)("clmSerial") = clmSerial
+        Packs.Rows(0)("clmTemplate") = clmTemplate
+        Packs.Rows(0)("clmColor") = clmColor
+        UpdateDataBase(Packs, PacksAdapter)
+    End Function
+    Public Function tblPacks_Delete(ID As Integer) As String
+        CheckDataTableState(Packs, PacksAdapter, ID)
+        Packs.Rows(0).Delete()
+        UpdateDataBase(Packs, PacksAdapter)
+    End Function
+#End Region
+
+    'IconDetails
+#Region "IconDetails"
+    Public Function tblIconDetails_Insert(ID As Integer,
+                                           clmPackID As Integer,
+                                           clmImage() As Byte,
+                                           clmShell() As Byte,
+                                           clmIcon() As Byte,
+                                           clmLayer_0() As Byte,
+                                           clmLayer_1 As String,
+                                           clmLayer_2() As Byte,
+                                           clmLayer_3 As String,
+                                           clmLayer_4() As Byte,
+                                           clmNormal As String,
+                                           clmDouble As String,
+                                           clmTitle As String,
+                                           clmThumb_0 As String,
+                                           clmThumb_1 As String,
+                                           clmThumb_2 As String,
+                                           clmBackMask As String,
+                                           clmFrontMask As String,
+                                           clmColor As String,
+                                           clmColors As String,
+                                           clmNormalVariables As String,
+                                           clmDoubleVariables As String,
+                                           clmDefaultBackColor As String,
+                                           clmCoverTransform As String,
+                                           clmBackTransform As String) As String
+        CheckDataTableState(IconDetails, IconDetailsAdapter, ID)
+        ' These 25 values go in by position; keep this order in step with the tblIconDetails
+        ' columns.
+        IconDetails.Rows.Add(ID,
+                             clmPackID,
+                             clmImage,
+                             clmShell,
+                             clmIcon,
+                             clmLayer_0,
+                             clmLayer_1,
+                             clmLayer_2,
+                             clmLayer_3,
+                             clmLayer_4,
+                             clmNormal,
+                             clmDouble,
+                             clmTitle,
+                             clmThumb_0,
+                             clmThumb_1,
+                             clmThumb_2,
+                             clmBackMask,
+                             clmFrontMask,
+                             clmColor,
+                             clmColors,
+                             clmNormalVariables,
+                             clmDoubleVariables,
+                             clmDefaultBackColor,
+                             clmCoverTransform,
+                             clmBackTransform)
+        UpdateDataBase(IconDetails, IconDetailsAdapter)
+    End Function
+    Public Function tblIconDetails_Update(ID As Integer,
+                                           clmPackID As Integer,
+                                           clmImage() As Byte,
+                                           clmShell() As Byte,
+                                           clmIcon() As Byte,
+                                           clmLayer_0() As Byte,
+                                           clmLayer_1 As String,
+                                           clmLayer_2() As Byte,
+                                           clmLayer_3 As String,
+                                           clmLayer_4() As Byte,
+                                           clmNormal As String,
+                                           clmDouble As String,
+                                           clmTitle As String,
+                                           clmThumb_0 As String,
+                                           clmThumb_1 As String,
+                                           clmThumb_2 As String,
+                                           clmBackMask As String,
+                                           clmFrontMask As String,
+                                           clmColor As String,
+                                           clmColors As String,
+                                           clmNormalVariables As String,
+                                           clmDoubleVariables As String,
+                                           clmDefaultBackColor As String,
+                                           clmCoverTransform As String,
+                                           clmBackTransform As String) As String
+        CheckDataTableState(IconDetails, IconDetailsAdapter, ID)
+        IconDetails.Rows(0)("ID") = ID
+        IconDetails.Rows(0)("clmPackID") = clmPackID
+        IconDetails.Rows(0)("clmImage") = clmImage
+        IconDetails.Rows(0)("clmShell") = clmShell
+        IconDetails.Rows(0)("clmIcon") = clmIcon
+        IconDetails.Rows(0)("clmLayer_0") = clmLayer_0
+        IconDetails.Rows(0)("clmLayer_1") = clmLayer_1
+        IconDetails.Rows(0)("clmLayer_2") = clmLayer_2
+        IconDetails.Rows(0)("clmLayer_3") = clmLayer_3
+        IconDetails.Rows(0)("clmLayer_4") = clmLayer_4
+        IconDetails.Rows(0)("clmNormal") = clmNormal
+        IconDetails.Rows(0)("clmDouble") = clmDouble
+        IconDetails.Rows(0)("clmTitle") = clmTitle
+        IconDetails.Rows(0)("clmThumb_0") = clmThumb_0
+        IconDetails.Rows(0)("clmThumb_1") = clmThumb_1
+        IconDetails.Rows(0)("clmThumb_2") = clmThumb_2
+        IconDetails.Rows(0)("clmBackMask") = clmBackMask
+        IconDetails.Rows(0)("clmFrontMask") = clmFrontMask
+        IconDetails.Rows(0)("clmColor") = clmColor
+        IconDetails.Rows(0)("clmColors") = clmColors
+        IconDetails.Rows(0)("clmNormalVariables") = clmNormalVariables
+        IconDetails.Rows(0)("clmDoubleVariables") = clmDoubleVariables
+        IconDetails.Rows(0)("clmDefaultBackColor") = clmDefaultBackColor
+        IconDetails.Rows(0)("clmCoverTransform") = clmCoverTransform
+        IconDetails.Rows(0)("clmBackTransform") = clmBackTransform
+        UpdateDataBase(IconDetails, IconDetailsAdapter)
+    End Function
+    Public Function tblIconDetails_Delete(ID As Integer) As String
+        CheckDataTableState(IconDetails, IconDetailsAdapter, ID)
+        IconDetails.Rows(0).Delete()
+        UpdateDataBase(IconDetails, IconDetailsAdapter)
+    End Function
+    Public Function tblIconDetails_DeleteBatch(PackID As Integer) As String
+        ' Removes every icon row of the pack in one statement, not row by row through the
+        ' IconDetails table.
+        Dim sqliteCommand As New SQLiteCommand("Delete From tblIconDetails Where clmPackID=" & PackID, MainConnection)
+        OpenConnection()
+        sqliteCommand.ExecuteNonQuery()
+        sqliteCommand.Dispose()
+        OpenConnection()
+    End Function
+#End Region
+
+    'IconMerge
+#Region "IconMerge"
+    Public Function tblIconMerge_Insert(ID As Integer,
+                                       clmPack As String,
+                                       clmImage As Byte(),
+                                       clmTitle As String,
+                                       clmSvg As String,
+                                       clmSerial As String,
+                                       clmData As String,
+                                       clmAllowMerge As Boolean) As String
+        CheckDataTableState(IconMerge, IconMergeAdapter, ID)
+        IconMerge.Rows.Add(ID,
+                             clmPack,
+                             clmImage,
+                             clmTitle,
+                             clmSvg,
+                             clmSerial,
+                             clmData,
+                             clmAllowMerge)
+        UpdateDataBase(IconMerge, IconMergeAdapter)
+    End Function
+    Public Function tblIconMerge_Update(ID As Integer,
+                                       clmPack As String,
+                                       clmImage As Byte(),
+                                       clmTitle As String,
+                                       clmSvg As String,
+                                       clmSerial As String,
+                                       clmData As String) As String
+        ' clmAllowMerge is not written here, so an update keeps the value stored at insert.
+        CheckDataTableState(IconMerge, IconMergeAdapter, ID)
+        IconMerge.Rows(0)("ID") = ID
+        IconMerge.Rows(0)("clmPack") = clmPack
+        IconMerge.Rows(0)("clmImage") = clmImage
+        IconMerge.Rows(0)("clmTitle") = clmTitle
+        IconMerge.Rows(0)("clmSvg") = clmSvg
+        IconMerge.Rows(0)("clmSerial") = clmSerial
+        IconMerge.Rows(0)("clmData") = clmData
+        UpdateDataBase(IconMerge, IconMergeAdapter)
+    End Function
+    Public Function tblIconMerge_Delete(ID As Integer) As String
+        CheckDataTableState(IconMerge, IconMergeAdapter, ID)
+        IconMerge.Rows(0).Delete()
+        UpdateDataBase(IconMerge, IconMergeAdapter)
+    End Function
+    Public Function tblIconMerge_BatchDelete(Pack As String) As String
+        ' Pack is bound as a parameter but matched with LIKE, so % and _ inside it act as
+        ' wildcards. SQLite also compares ASCII letters without case here, so one call can remove
+        ' rows of more than one pack name.
+        Dim sqliteCommand As New SQLiteCommand("Delete from tblIconMerge Where clmPack Like @Pack", MainConnection)
+        sqliteCommand.Parameters.AddWithValue("@Pack", Pack)
+        OpenConnection()
+        sqliteCommand.ExecuteNonQuery()
+        sqliteCommand.Dispose()
+        OpenConnection()
+    End Function
+#End Region
+
+    'Images
+#Region "Images"
+    Public Function tblImages_Insert(ID As Integer,
+                                     clmPackID As Integer,
+                                     clmImage() As Byte,
+                                     clmColor As String) As String
+        CheckDataTableState(Images, ImagesAdapter, ID)
+        Images.Rows.Add(ID, clmPackID, clmImage, clmColor)
+        UpdateDataBase(Images, ImagesAdapter)
+    End Function
+    Public Function tblImages_Update(ID As Integer,
+                                     clmPackID As Integer,
+                                     clmImage() As Byte,
+                                     clmColor As String) As String
+        ' Only the three data columns are written; ID stays as loaded.
+        CheckDataTableState(Images, ImagesAdapter, ID)
+        Images.Rows(0)("clmPackID") = clmPackID
+        Images.Rows(0)("clmImage") = clmImage
+        Images.Rows(0)("clmColor") = clmColor
+        UpdateDataBase(Images, ImagesAdapter)
+    End Function
+    Public Function tblImages_Delete(ID As Integer) As String
+        CheckDataTableState(Images, ImagesAdapter, ID)
+        Images.Rows(0).Delete()
+        UpdateDataBase(Images, ImagesAdapter)
+    End Function
+#End Region
+
+    'Colors
+#Region "Colors"
+    Public Function tblColors_Insert(ID As Integer,
+                                     clmTitle As String,
+                                     clmColors As String,
+                                     clmImage() As Byte) As String
+        CheckDataTableState(Colors, ColorsAdapter, ID)
+        Colors.Rows.Add(ID, clmTitle, clmColors, clmImage)
+        UpdateDataBase(Colors, ColorsAdapter)
+    End Function
+    Public Function tblColors_Update(ID As Integer,
+                                     clmTitle As String,
+                                     clmColors As String,
+                                     clmImage() As Byte) As String
+        CheckDataTableState(Colors, ColorsAdapter, ID)
+        Colors.Rows(0)("ID") = ID
+        Colors.Rows(0)("clmTitle") = clmTitle
+        Colors.Rows(0)("clmColors") = clmColors
+        Colors.Rows(0)("clmImage") = clmImage
+        UpdateDataBase(Colors, ColorsAdapter)
+    End Function
+    Public Function tblColors_Delete(ID As Integer) As String
+        CheckDataTableState(Colors, ColorsAdapter, ID)
+        Colors.Rows(0).Delete()
+        UpdateDataBase(Colors, ColorsAdapter)
+    End Function
+#End Region
+
+#Region "Index Functions"
+    Public Function IsPackExists(_PackName As String) As Boolean
+        Try
+            ' Single quotes are doubled so a name such as Kid's Icons stays one quoted literal
+            ' inside the filter. Any error is read as "not installed".
+            If CheckDataBase(Packs, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows.Count > 0 Then
+                Return True
+            Else
+                Return False
+            End If
+        Catch
+            Return False
+        End Try
+    End Function
+    Public Function GetPackID(_PackName As String) As Integer
+        Try
+            ' -1 means either no pack by that name or a failed lookup. Check for it before using
+            ' the value as a key.
+            If CheckDataBase(Packs, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows.Count > 0 Then
+                Return CheckDataBase(Packs, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows(0)("ID")
+            Else
+                Return -1
+            End If
+        Catch
+            Return -1
+        End Try
+    End Function
+    Public Sub OpenConnection()
+        ' Calling this on an open connection does nothing, so helpers call it before each command.
+        If Not MainConnection.State = ConnectionState.Open Then
+            MainConnection.Open()
+        End If
+    End Sub
+    Public Sub CloseConnection()
+        ' Only an open connection is closed; a closed one is left as is.
+        If MainConnection.State = ConnectionState.Open Then
+            MainConnection.Close()
+        End If
+    End Sub
+#End Region
+
+#Region "Packs"
+    ''' <summary>
+    ''' Installs an icon pack into the local tables in three steps. It writes the pack row if no
+    ''' pack by that name exists, then one IconDetails row per icon, then preview images for SVG
+    ''' packs. HasPass decides whether the protected text columns are re-keyed for this machine; the
+    ''' other steps are the same in both branches.
+    ''' </summary>
+    Public Sub InstallPack(_Pack As IconPack)
+        If _Pack.HasPass = True Then
+            Dim _ID As Integer
+            _ID = -1
+            Dim _SingleItem As New SingleItem_Pack
+            If IsPackExists(_Pack.Pack("clmPackName")) = False Then
+                With _SingleItem
+                    .ID = -1
+                    .clmPackName = _Pack.Pack("clmPackName")
+                    .clmLogo = _Pack.Pack("clmLogo")
+                    ' DBNull blobs become Nothing, here and for each icon blob below.
+                    .clmShell = IIf(IsDBNull(_Pack.Pack("clmShell")), Nothing, _Pack.Pack("clmShell"))
+                    .clmIsSvg = _Pack.Pack("clmIsSvg")
+                    ' Here the serial comes from the pack object; the other branch takes clmSerial
+                    ' from the pack row.
+                    .clmSerial = _Pack.SerialNumber
+                    ' New protected packs always start with this colour string; the other branch
+                    ' leaves clmColor unset.
+                    .clmColor = "246;220;111"
+                    .clmTemplate = _Pack.Pack("clmTemplate")
+                    .Save()
+                End With
+            End If
+            ' Save is given ID -1, so icons are linked to the pack through the ID read back by
+            ' name.
+            _ID = GetPackID(_SingleItem.clmPackName)
+            ' The transaction covers the icon rows and previews. It is committed only after the
+            ' pack object has been disposed.
+            Dim _Transation = MainConnection.BeginTransaction
+            For index As Integer = 0 To _Pack.Icons.Rows.Count - 1
+                Dim _Icon As New SingleItem_IconDetails
+                With _Icon
+                    .ID = -1
+                    .clmColor = _Pack.Icons(index).Item("clmColor").ToString
+                    .clmColors = _Pack.Icons(index).Item("clmColors").ToString
+                    ' Blob columns are copied unchanged; only the protected text columns are
+                    ' re-keyed.
+                    .clmIcon = IIf(IsDBNull(_Pack.Icons(index).Item("clmIcon")), Nothing, _Pack.Icons(index).Item("clmIcon"))
+                    .clmImage = IIf(IsDBNull(_Pack.Icons(index).Item("clmImage")), Nothing, _Pack.Icons(index).Item("clmImage"))
+                    .clmPackID = _ID
+                    .clmShell = IIf(IsDBNull(_Pack.Icons(index).Item("clmShell")), Nothing, _Pack.Icons(index).Item("clmShell"))
+
+                    .clmTitle = _Pack.Icons(index).Item("clmTitle").ToString
+                    .clmBackMask = _Pack.Icons(index).Item("clmBackMask").ToString
+                    .clmBackTransform = _Pack.Icons(index).Item("clmBackTransform").ToString
+                    .clmCoverTransform = _Pack.Icons(index).Item("clmCoverTransform").ToString
+                    .clmDefaultBackColor = _Pack.Icons(index).Item("clmDefaultBackColor").ToString
+                    ' Protected text is decrypted with the pack key and encrypted again with HDID
+                    ' & "-" & SerialNumber, so it only opens with that pair. For example, HDID
+                    ' "A1" and serial "77" give the key "A1-77". A blank column is stored as "".
+                    ' The same rule applies to clmLayer_1, clmLayer_3 and clmNormal below.
+                    .clmDouble = IIf(_Pack.Icons(index).Item("clmDouble").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmDouble"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmDoubleVariables = _Pack.Icons(index).Item("clmDoubleVariables").ToString
+                    .clmFrontMask = _Pack.Icons(index).Item("clmFrontMask").ToString
+                    .clmLayer_0 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_0")), Nothing, _Pack.Icons(index).Item("clmLayer_0"))
+                    .clmLayer_1 = IIf(_Pack.Icons(index).Item("clmLayer_1").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmLayer_1"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmLayer_2 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_2")), Nothing, _Pack.Icons(index).Item("clmLayer_2"))
+                    .clmLayer_3 = IIf(_Pack.Icons(index).Item("clmLayer_3").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmLayer_3"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmLayer_4 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_4")), Nothing, _Pack.Icons(index).Item("clmLayer_4"))
+                    .clmNormal = IIf(_Pack.Icons(index).Item("clmNormal").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmNormal"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmNormalVariables = _Pack.Icons(index).Item("clmNormalVariables")
+                    .clmThumb_0 = _Pack.Icons(index).Item("clmThumb_0")
+                    .clmThumb_1 = _Pack.Icons(index).Item("clmThumb_1")
+                    .clmThumb_2 = _Pack.Icons(index).Item("clmThumb_2")
+
+                    .Save()
+                End With
+            Next
+            If _Pack.Pack("clmIsSvg") Then
+                ' A single-icon SVG pack gets one preview per colour listed in clmColors, stored
+                ' in tblImages.
+                If _Pack.Icons.Rows.Count = 1 Then
+                    ' Entries are trimmed and blanks skipped below, so empty lines or leftover
+                    ' line breaks in clmColors add no image.
+                    Dim _Colors As String() = _Pack.Icons.Rows(0).Item("clmColors").ToString.Split(vbCrLf)
+                    For _indexCollor As Integer = 0 To _Colors.Length - 1
+                        If _Colors(_indexCollor).Trim <> "" Then
+                            If _Pack.SerialNumber.Trim <> "" Then
+                                ' With a serial, the stored markup is still under the pack key, so
+                                ' it is decrypted here and rendered at 256 px. Without a serial it
+                                ' is used as is and rendered at 128 px. Each colour adds one
+                                ' tblImages row that keeps the colour string, so a pack listing
+                                ' three colours gets three preview rows.
+                                Dim _NormalSvg As String = ApplyColor(Security._O_Security.DecryptTextU(_Pack.Icons(0).Item("clmNormal"), "PACK_KEY_PLACEHOLDER"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
+
+                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 256)), _Colors(_indexCollor).Trim)
+                            Else
+                                Dim _NormalSvg As String = ApplyColor(_Pack.Icons(0).Item("clmNormal"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
+                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 128)), _Colors(_indexCollor).Trim)
+                            End If
+                        End If
+                    Next
+                Else
+                    ' A pack with several icons gets one preview per icon instead. Each icon of
+                    ' this pack is read back from the database, rendered at 128 px in its default
+                    ' colour and stored in its own clmImage.
+                    Dim _Icons As DataTable = CheckDataBase(IconDetails, "clmPackID=" & _ID)
+                    For _index As Integer = 0 To _Icons.Rows.Count - 1
+                        Dim _SingleIcon As New SingleItem_IconDetails(_Icons.Rows(_index)("ID"))
+                        Dim _SvgDetails As New GetSvgDetails(_ID, _Icons.Rows(_index)("ID"))
+                        Dim _NormalImage As String = ApplyColor(_SvgDetails.NormalSvg, _SvgDetails.DefaultColor, Strings.Join((_SvgDetails.Variables).ToArray, vbCrLf))
+                        _SingleIcon.clmImage = ImageToBytes(ConvertSvgPng(_NormalImage, 128))
+                        _SingleIcon.Save()
+                    Next
+                End If
+            End If
+            ' _Pack and its icon table are disposed here, so nothing after this point may read
+            ' from them.
+            _Pack.Icons.Dispose()
+            _Pack.Dispose()
+            _Transation.Commit()
+        Else
+            'Not Pass
+            Dim _ID As Integer = -1
+            Dim _SingleItem As New SingleItem_Pack
+            If IsPackExists(_Pack.Pack("clmPackName")) = False Then
+                With _SingleItem
+                    .ID = -1
+                    .clmPackName = _Pack.Pack("clmPackName")
+                    .clmLogo = _Pack.Pack("clmLogo")
+                    .clmShell = IIf(IsDBNull(_Pack.Pack("clmShell")), Nothing, _Pack.Pack("clmShell"))
+                    .clmIsSvg = _Pack.Pack("clmIsSvg")
+                    .clmSerial = _Pack.Pack("clmSerial").ToString
+                    .clmTemplate = _Pack.Pack("clmTemplate")
+                    .Save()
+                End With
+            End If
+            _ID = GetPackID(_SingleItem.clmPackName)
+            Dim _Transation = MainConnection.BeginTransaction
+            For index As Integer = 0 To _Pack.Icons.Rows.Count - 1
+                Dim _Icon As New SingleItem_IconDetails
+                With _Icon
+                    .ID = -1
+                    .clmColor = _Pack.Icons(index).Item("clmColor").ToString
+                    .clmColors = _Pack.Icons(index).Item("clmColors").ToString
+                    .clmIcon = IIf(IsDBNull(_Pack.Icons(index).Item("clmIcon")), Nothing, _Pack.Icons(index).Item("clmIcon"))
+                    .clmImage = IIf(IsDBNull(_Pack.Icons(index).Item("clmImage")), Nothing, _Pack.Icons(index).Item("clmImage"))
+                    .clmPackID = _ID
+                    .clmShell = IIf(IsDBNull(_Pack.Icons(index).Item("clmShell")), Nothing, _Pack.Icons(index).Item("clmShell"))
+                    .clmTitle = _Pack.Icons(index).Item("clmTitle").ToString
+                    .clmBackMask = _Pack.Icons(index).Item("clmBackMask").ToString
+                    .clmBackTransform = _Pack.Icons(index).Item("clmBackTransform").ToString
+                    .clmCoverTransform = _Pack.Icons(index).Item("clmCoverTransform").ToString
+                    .clmDefaultBackColor = _Pack.Icons(index).Item("clmDefaultBackColor").ToString
+                    ' In this branch the protected text columns are copied as stored, only
+                    ' trimmed, and keep the pack key.
+                    .clmDouble = _Pack.Icons(index).Item("clmDouble").ToString.Trim
+                    .clmDoubleVariables = _Pack.Icons(index).Item("clmDoubleVariables").ToString
+                    .clmFrontMask = _Pack.Icons(index).Item("clmFrontMask").ToString
+                    .clmLayer_0 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_0")), Nothing, _Pack.Icons(index).Item("clmLayer_0"))
+                    .clmLayer_1 = _Pack.Icons(index).Item("clmLayer_1").ToString.Trim
+                    .clmLayer_2 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_2")), Nothing, _Pack.Icons(index).Item("clmLayer_2"))
+                    .clmLayer_3 = _Pack.Icons(index).Item("clmLayer_3").ToString.Trim
+                    .clmLayer_4 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_4")), Nothing, _Pack.Icons(index).Item("clmLayer_4"))
+                    .clmNormal = _Pack.Icons(index).Item("clmNormal").ToString.Trim
+                    .clmNormalVariables = _Pack.Icons(index).Item("clmNormalVariables").ToString
+                    .clmThumb_0 = _Pack.Icons(index).Item("clmThumb_0").ToString
+                    .clmThumb_1 = _Pack.Icons(index).Item("clmThumb_1").ToString
+                    .clmThumb_2 = _Pack.Icons(index).Item("clmThumb_2").ToString
+                    .Save()
+                End With
+            Next
+            If _Pack.Pack("clmIsSvg") Then
+                If _Pack.Icons.Rows.Count = 1 Then
+                    ' Same preview rules as the protected branch. With a serial, clmNormal is
+                    ' decrypted with the pack key before rendering.
+                    Dim _Colors As String() = _Pack.Icons.Rows(0).Item("clmColors").ToString.Split(vbCrLf)
+                    For _indexCollor As Integer = 0 To _Colors.Length - 1
+                        If _Colors(_indexCollor).Trim <> "" Then
+                            If _Pack.SerialNumber.Trim <> "" Then
+                                Dim _NormalSvg As String = ApplyColor(Security._O_Security.DecryptTextU(_Pack.Icons(0).Item("clmNormal"), "PACK_KEY_PLACEHOLDER"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
+                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 256)), _Colors(_indexCollor).Trim)
+                            Else
+                                Dim _NormalSvg As String = ApplyColor(_Pack.Icons(0).Item("clmNormal"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
+                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 128)), _Colors(_indexCollor).Trim)
+                            End If
+                        End If
+                    Next
+                Else
+                    Dim _Icons As DataTable = CheckDataBase(IconDetails, "clmPackID=" & _ID)
+                    For _index As Integer = 0 To _Icons.Rows.Count - 1
+                        Dim _SingleIcon As New SingleItem_IconDetails(_Icons.Rows(_index)("ID"))
+                        Dim _SvgDetails As New GetSvgDetails(_ID, _Icons.Rows(_index)("ID"))
+                        Dim _NormalImage As String = ApplyColor(_SvgDetails.NormalSvg, _SvgDetails.DefaultColor, Strings.Join((_SvgDetails.Variables).ToArray, vbCrLf))
+                        _SingleIcon.clmImage = ImageToBytes(ConvertSvgPng(_NormalImage, 128))
+                        _SingleIcon.Save()
+                    Next
+                End If
+            End If
+            _Pack.Icons.Dispose()
+            _Pack.Dispose()
+            _Transation.Commit()
+        End If
+
+    End Sub
+#End Region
+
+#Region "Projects"
+    Public Sub CreateProjectRequirements()
+        ' IF NOT EXISTS lets this run at every start without touching existing data. The column
+        ' order matches the argument order of tblProject_Insert and tblProjectDetails_Insert,
+        ' which add rows by position.
+        Dim sqliteCommand As New SQLiteCommand("CREATE TABLE IF NOT EXISTS tblProject(ID integer NOT NULL PRIMARY KEY AUTOINCREMENT UNIQUE,
+                                                                        clmTitle text,
+                                                                        clmPreview blob,
+                                                                        clmBack blob,
+                                                                        clmTemplate text,
+                                                                        clmColor text,
+                                                                        clmBackColor text,
+                                                                        clmPassword text)", MainConnection)
+        OpenConnection()
+        sqliteCommand.ExecuteNonQuery()
+        Dim sqliteCommand2 As New SQLiteCommand("CREATE TABLE IF NOT EXISTS tblProjectDetails (
+                                                     [ID] Integer PRIMARY KEY AUTOINCREMENT NOT NULL UNIQUE, [ProjectID] Integer,
+                                                     [Preview] Blob, [AnnotaterType] Integer, [BackColor] Text, [BackgroundImage] Blob,
+                                                     [BackgroundImageFlip] Integer, [BackOpacity] Integer, [BorderColor] Text, [BorderLine] Integer,
+                                                     [BorderType] Integer, [BorderWidth] Integer, [ClipByCover] Boolean, [Font] Text, [HorizontalSkew] Integer,
+                                                     [IsCover] Boolean, [IsMerge] Boolean, [KeepRatio] Boolean, [Locked] Boolean, [Mask] Text, [Object_X] Integer,
+                                                     [Object_Y] Integer, [Object_H] Integer, [Object_W] Integer, [Radius] Integer, [RotateAngle] Integer,
+                                                     [SkipBuild] Boolean, [Text] Text, [TextColor] Text, [TextMargin] Text, [TextOpacity] Integer, [TextOutline] Integer,
+                                                     [TextOutlineColor] Text, [TextOutlineLineJoin] Integer, [TextOutlineOpacity] Integer, [TextType] Integer, [Title] Text,
+                                                     [VerticalSkew] Integer, [Svg] text, [SvgColor] text)", MainConnection)
+        OpenConnection()
+        sqliteCommand2.ExecuteNonQuery()
+        sqliteCommand.Dispose()
+        sqliteCommand2.Dispose()
+    End Sub
+    ''' <summary>
+    ''' Adds clmPassword to databases created before the column existed. ALTER TABLE fails when the
+    ''' column is already there, and the empty Catch swallows that, so the backfill below runs only
+    ''' when the column has just been added.
+    ''' </summary>
+    Public Sub CreateProjectRequirementsPass()
+        Try
+            Dim sqliteCommand As New SQLiteCommand("ALTER TABLE tblProject ADD COLUMN clmPassword Text", MainConnection)
+            OpenConnection()
+            sqliteCommand.ExecuteNonQuery()
+            sqliteCommand.Dispose()
+            ' Older projects get '' instead of NULL, so reading the password as text gives an
+            ' empty string.
+            Dim sqliteCommand1000 As New SQLiteCommand("Update tblProject Set clmPassword='' Where clmPassword Is NULL", MainConnection)
+            OpenConnection()
+            sqliteCommand1000.ExecuteNonQuery()
+            sqliteCommand1000.Dispose()
+            OpenConnection()
+        Catch
+
+        End Try
+
+    End Sub
+    Public Function tblProject_Insert(ID As Integer,
+                                      clmTitle As String,
+                                      clmPreview() As Byte,
+                                      clmBack() As Byte,
+                                      clmTemplate As String,
+                                      clmColor As String,
+                                      clmBackColor As String, clmPassword As String) As String
+        CheckDataTableState(Project, ProjectAdapter, ID)
+        ' Values go in by position, matching the tblProject column order.
+        Project.Rows.Add(ID,
+                             clmTitle,
+                             clmPreview,
+                             clmBack,
+                             clmTemplate,
+                             clmColor,
+                             clmBackColor, clmPassword)
+        UpdateDataBase(Project, ProjectAdapter)
+    End Function
+    Public Function tblProject_Update(ID As Integer,
+                                    clmTitle As String,
+                                      clmPreview() As Byte,
+                                      clmBack() As Byte,
+                                      clmTemplate As String,
+                                      clmColor As String,
+                                      clmBackColor As String, clmPassword As String) As String
+        CheckDataTableState(Project, ProjectAdapter, ID)
+        Project.Rows(0)("ID") = ID
+        Project.Rows(0)("clmTitle") = clmTitle
+        Project.Rows(0)("clmPreview") = clmPreview
+        Project.Rows(0)("clmBack") = clmBack
+        Project.Rows(0)("clmTemplate") = clmTemplate
+        Project.Rows(0)("clmColor") = clmColor
+        Project.Rows(0)("clmBackColor") = clmBackColor
+
+        Project.Rows(0)("clmPassword") = clmPassword
+        UpdateDataBase(Project, ProjectAdapter)
+    End Function
+    Public Function tblProject_Delete(ID As Integer) As String
+        CheckDataTableState(Project, ProjectAdapter, ID)
+        Project.Rows(0).Delete()
+        UpdateDataBase(Project, ProjectAdapter)
+    End Function
+
+    Public Function tblProjectDetails_Insert(ID As Integer,
+                                             ProjectID As Integer,
+                                             Preview As Byte(),
+                                             AnnotaterType As Integer,
+                                             BackColor As String,
+                                             BackgroundImage As Byte(),
+                                             BackgroundImageFlip As Integer,
+                                             BackOpacity As Integer,
+                                             BorderColor As String,
+                                             BorderLine As Integer,
+                                             BorderType As Integer,
+                                             BorderWidth As Integer,
+                                             ClipByCover As Boolean,
+                                             Font As String,
+                                             HorizontalSkew As Integer,
+                                             IsCover As Boolean,
+                                             IsMerge As Boolean,
+                                             KeepRatio As Boolean,
+                                             Locked As Boolean,
+                                             Mask As String,
+                                             Object_X As Integer,
+                                             Object_Y As Integer,
+                                             Object_H As Integer,
+                                             Object_W As Integer,
+                                             Radius As Integer,
+                                             RotateAngle As Integer,
+                                             SkipBuild As Boolean,
+                                             Text As String,
+                                             TextColor As String,
+                                             TextMargin As String,
+                                             TextOpacity As Integer,
+                                             TextOutline As Integer,
+                                             TextOutlineColor As String,
+                                             TextOutlineLineJoin As Integer,
+                                             TextOutlineOpacity As Integer,
+                                             TextType As Integer,
+                                             Title As String,
+                                             VerticalSkew As Integer,
+                                             Svg As String,
+                                             SvgColor As String) As String
+        CheckDataTableState(ProjectDetails, ProjectDetailsAdapter, ID)
+        ' Values go in by position, matching the tblProjectDetails column order from
+        ' CreateProjectRequirements.
+        ProjectDetails.Rows.Add(ID,
+                             ProjectID,
+                             Preview,
+                             AnnotaterType,
+                             BackColor,
+                             BackgroundImage,
+                             BackgroundImageFlip,
+                             BackOpacity,
+                             BorderColor,
+                             BorderLine,
+                             BorderType,
+                             BorderWidth,
+                             ClipByCover,
+                             Font,
+                             HorizontalSkew,
+                             IsCover,
+                             IsMerge,
+                             KeepRatio,
+                             Locked,
+                             Mask,
+                             Object_X,
+                             Object_Y,
+                             Object_H,
+                             Object_W,
+                             Radius,
+                             RotateAngle,
+                             SkipBuild,
+                             Text,
+                             TextColor,
+                             TextMargin,
+                             TextOpacity,
+                             TextOutline,
+                             TextOutlineColor,
+                             TextOutlineLineJoin,
+                             TextOutlineOpacity,
+                             TextType,
+                             Title,
+                             VerticalSkew,
+                             Svg,
+                             SvgColor)
+        UpdateDataBase(ProjectDetails, ProjectDetailsAdapter)
+    End Function
+    Public Function tblProjectDetails_Update(ID As Integer,
+                                             ProjectID As Integer,
+                                             Preview As Byte(),
+                                             AnnotaterType As Integer,
+                                             BackColor As String,
+                                             BackgroundImage As Byte(),
+                                             BackgroundImageFlip As Integer,
+                                             BackOpacity As Integer,
+                                             BorderColor As String,
+                                             BorderLine As Integer,
+                                             BorderType As Integer,
+                                             BorderWidth As Integer,
+                                             ClipByCover As Boolean,
+                                             Font As String,
+                                             HorizontalSkew As Integer,
+                                             IsCover As Boolean,
+                                             IsMerge As Boolean,
+                                             KeepRatio As Boolean,
+                                             Locked As Boolean,
+                                             Mask As String,
+                                             Object_X As Integer,
+                                             Object_Y As Integer,
+                                             Object_H As Integer,
+                                             Object_W As Integer,
+                                             Radius As Integer,
+                                             RotateAngle As Integer,
+                                             SkipBuild As Boolean,
+                                             Text As String,
+                                             TextColor As String,
+                                             TextMargin As String,
+                                             TextOpacity As Integer,
+                                             TextOutline As Integer,
+                                             TextOutlineColor As String,
+                                             TextOutlineLineJoin As Integer,
+                                             TextOutlineOpacity As Integer,
+                                             TextType As Integer,
+                                             Title As String,
+                                             VerticalSkew As Integer,
+                                             Svg As String,
+                                             SvgColor As String) As String
+        CheckDataTableState(ProjectDetails, ProjectDetailsAdapter, ID)
+        ProjectDetails.Rows(0)("ID") = ID
+        ProjectDetails.Rows(0)("ProjectID") = ProjectID
+        ProjectDetails.Rows(0)("Preview") = Preview
+        ProjectDetails.Rows(0)("AnnotaterType") = AnnotaterType
+        ProjectDetails.Rows(0)("BackColor") = BackColor
+        ProjectDetails.Rows(0)("BackgroundImage") = BackgroundImage
+        ProjectDetails.Rows(0)("BackgroundImageFlip") = BackgroundImageFlip
+        ProjectDetails.Rows(0)("BackOpacity") = BackOpacity
+        ProjectDetails.Rows(0)("BorderColor") = BorderColor
+        ProjectDetails.Rows(0)("BorderLine") = BorderLine
+        ProjectDetails.Rows(0)("BorderType") = BorderType
+        ProjectDetails.Rows(0)("BorderWidth") = BorderWidth
+        ProjectDetails.Rows(0)("ClipByCover") = ClipByCover
+        ProjectDetails.Rows(0)("Font") = Font
+        ProjectDetails.Rows(0)("HorizontalSkew") = HorizontalSkew
+        ProjectDetails.Rows(0)("IsCover") = IsCover
+        ProjectDetails.Rows(0)("IsMerge") = IsMerge
+        ProjectDetails.Rows(0)("KeepRatio") = KeepRatio
+        ProjectDetails.Rows(0)("Locked") = Locked
+        ProjectDetails.Rows(0)("Mask") = Mask
+        ProjectDetails.Rows(0)("Object_X") = Object_X
+        ProjectDetails.Rows(0)("Object_Y") = Object_Y
+        ProjectDetails.Rows(0)("Object_H") = Object_H
+        ProjectDetails.Rows(0)("Object_W") = Object_W
+        ProjectDetails.Rows(0)("Radius") = Radius
+        ProjectDetails.Rows(0)("RotateAngle") = RotateAngle
+        ProjectDetails.Rows(0)("SkipBuild") = SkipBuild
+        ProjectDetails.Rows(0)("Text") = Text
+        ProjectDetails.Rows(0)("TextColor") = TextColor
+        ProjectDetails.Rows(0)("TextMargin") = TextMargin
+        ProjectDetails.Rows(0)("TextOpacity") = TextOpacity
+        ProjectDetails.Rows(0)("TextOutline") = TextOutline
+        ProjectDetails.Rows(0)("TextOutlineColor") = TextOutlineColor
+        ProjectDetails.Rows(0)("TextOutlineLineJoin") = TextOutlineLineJoin
+        ProjectDetails.Rows(0)("TextOutlineOpacity") = TextOutlineOpacity
+        ProjectDetails.Rows(0)("TextType") = TextType
+        ProjectDetails.Rows(0)("Title") = Title
+        ProjectDetails.Rows(0)("VerticalSkew") = VerticalSkew
+        ProjectDetails.Rows(0)("Svg") = Svg
+        ProjectDetails.Rows(0)("SvgColor") = SvgColor
+        UpdateDataBase(ProjectDetails, ProjectDetailsAdapter)
+    End Function
+    Public Function tblProjectDetails_Delete(ID As Integer) As String
+        CheckDataTableState(ProjectDetails, ProjectDetailsAdapter, ID)
+        ProjectDetails.Rows(0).Delete()
+        UpdateDataBase(ProjectDetails, ProjectDetailsAdapter)
+    End Function
+    Public Function tblProjectDetails_DeleteByPoject(_ProjectID As Integer) As String
+        ' Removes all detail rows of one project in a single statement.
+        Dim sqliteCommand As New SQLiteCommand("Delete From tblProjectDetails Where ProjectID=" & _ProjectID, MainConnection)
+        OpenConnection()
+        sqliteCommand.ExecuteNonQuery()
+        sqliteCommand.Dispose()
+        OpenConnection()
+    End Function
+
+
+    ''' <summary>
+    ''' Shared results written by GetIconMerge and GetSVG. IsMergeSvg tells whether the last item
+    ''' decoded to SVG markup, and MergeSvgS holds that markup. Each call resets them first, so they
+    ''' describe only the most recent call; read them right after it.
+    ''' </summary>
+    Public IsMergeSvg As Boolean
+    Public MergeSvgS As String = ""
+    ''' <summary>
+    ''' Returns the image of one IconMerge row. clmSvg may hold a base64 image, plain markup, or
+    ''' encrypted content. Nothing comes back when any step fails.
+    ''' </summary>
+    Public Function GetIconMerge(_ID As Integer) As Image
+        Dim _SingleItem As New SingleItem_IconMerge(_ID)
+        IsMergeSvg = False
+        MergeSvgS = ""
+        Try
+            Dim _Icon As Image = Nothing
+            ' A base64 image is tried first; only when that gives nothing is clmSvg treated as
+            ' text.
+            _Icon = FromBase64(_SingleItem.clmSvg)
+            If _Icon Is Nothing Then
+                Dim _Key As String = ""
+                Dim _NormalSvg As String = ""
+                If _SingleItem.clmData.ToString <> "" Then
+                    ' clmData holds the key for clmSvg, itself encrypted with MyHardWareID & "-" &
+                    ' clmSerial. Decoding therefore takes two steps: first the key, then the
+                    ' artwork. An empty clmData means clmSvg is stored without encryption.
+                    _Key = Security._O_Security.DecryptTextU(_SingleItem.clmData, MyHardWareID & "-" & _SingleItem.clmSerial)
+                    _NormalSvg = Security._O_Security.DecryptTextU(_SingleItem.clmSvg, _Key)
+                Else
+                    _NormalSvg = _SingleItem.clmSvg
+                End If
+                ' Text starting with "<" is taken as SVG markup and rendered at 512 px. Anything
+                ' else is read as a base64 image once decrypted.
+                If _NormalSvg.StartsWith("<") Then
+                    IsMergeSvg = True
+                    MergeSvgS = _NormalSvg
+                    Return ConvertSvgPng(_NormalSvg, 512)
+                Else
+                    _Icon = FromBase64(_NormalSvg)
+                    Return _Icon
+                End If
+            Else
+                Return _Icon
+            End If
+        Catch
+            ' If rendering throws, IsMergeSvg and MergeSvgS keep the values set just before it,
+            ' even though Nothing is returned.
+            Return Nothing
+        End Try
+    End Function
+    ''' <summary>
+    ''' Same decoding as GetIconMerge, but returns the SVG markup itself. It returns "" when the
+    ''' item is stored as a base64 image, decodes to non-markup text, or fails.
+    ''' </summary>
+    Public Function GetSVG(_ID As Integer) As String
+        Dim _SingleItem As New SingleItem_IconMerge(_ID)
+        IsMergeSvg = False
+        MergeSvgS = ""
+        Try
+            Dim _Icon As Image = Nothing
+            _Icon = FromBase64(_SingleItem.clmSvg)
+            If _Icon Is Nothing Then
+                Dim _Key As String = ""
+                Dim _NormalSvg As String = ""
+                If _SingleItem.clmData.ToString <> "" Then
+                    _Key = Security._O_Security.DecryptTextU(_SingleItem.clmData, MyHardWareID & "-" & _SingleItem.clmSerial)
+                    _NormalSvg = Security._O_Security.DecryptTextU(_SingleItem.clmSvg, _Key)
+                Else
+                    _NormalSvg = _SingleItem.clmSvg
+                End If
+                If _NormalSvg.StartsWith("<") Then
+                    IsMergeSvg = True
+                    MergeSvgS = _NormalSvg
+                    Return _NormalSvg
+                Else
+                    Return ""
+                End If
+            Else
+                Return ""
+            End If
+        Catch
+            Return ""
+        End Try
+    End Function
+    ''' <summary>
+    ''' Returns True when _Image is not a base64 image and decrypts with the pack key to non-blank
+    ''' text, markup or not. Base64 images, blank results and decryption errors give False.
+    ''' </summary>
+    Public Function GetIconMergeOutsideDbPass(_Image As String) As Boolean
+        Try
+            Dim _Icon As Image = Nothing
+            _Icon = FromBase64(_Image)
+            If _Icon Is Nothing Then
+                Dim _NormalSvg As String = Security._O_Security.DecryptTextU(_Image, "PACK_KEY_PLACEHOLDER")
+                If _NormalSvg.StartsWith("<") = True Then
+                    If _NormalSvg.Trim <> "" Then
+                        Return True
+                    End If
+                Else
+                    If _NormalSvg.Trim <> "" Then
+                        Return True
+                    End If
+                    Return False
+                End If
+            Else
+                Return False
+            End If
+        Catch
+            Return False
+        End Try
+
+    End Function
+#End Region
+End Module
+End Namespace

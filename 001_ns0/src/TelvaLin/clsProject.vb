@@ -1,0 +1,478 @@
+Namespace TelvaLin
+''' <summary>
+''' Each property returns the exact column name used in the database, so the string has to match the
+''' schema character for character. The Cnn prefix only numbers the columns in order.
+''' </summary>
+Public Class T_tblBackgrounds
+Public ReadOnly Property C00_ID() As String
+    Get
+        Return "ID"
+    End Get
+End Property
+Public ReadOnly Property C01_clmImage() As String
+    Get
+        Return "clmImage"
+    End Get
+End Property
+Public ReadOnly Property C02_clmName() As String
+    Get
+        Return "clmName"
+    End Get
+End Property
+End Class
+''' <summary>
+''' Same pattern as the other table classes: read-only properties that return literal column names.
+''' </summary>
+Public Class T_tblHistory
+Public ReadOnly Property C00_ID() As String
+    Get
+        Return "ID"
+    End Get
+End Property
+Public ReadOnly Property C01_clmPath() As String
+    Get
+        Return "clmPath"
+    End Get
+End Property
+Public ReadOnly Property C02_clmPack() As String
+    Get
+        Return "clmPack"
+    End Get
+End Property
+Public ReadOnly Property C03_clmIcon() As String
+    Get
+        Return "clmIcon"
+    End Get
+End Property
+Public ReadOnly Property C04_clmColor() As String
+    Get
+        Return "clmColor"
+    End Get
+End Property
+Public ReadOnly Property C05_clmTime() As String
+    Get
+        Return "clmTime"
+    End Get
+End Property
+End Class
+''' <summary>
+''' The Cnn numbering runs C00 to C12, and every string must match a real column in this table.
+''' </summary>
+Public Class T_tblIcons
+Public ReadOnly Property C00_ID() As String
+    Get
+        Return "ID"
+    End Get
+End Property
+Public ReadOnly Property C01_clmPackID() As String
+    Get
+        Return "clmPackID"
+    End Get
+End Property
+Public ReadOnly Property C02_clmImage() As String
+    Get
+        Return "clmImage"
+    End Get
+End Property
+Public ReadOnly Property C03_clmShell() As String
+    Get
+        Return "clmShell"
+    End Get
+End Property
+Public ReadOnly Property C04_clmIcon() As String
+    Get
+        Return "clmIcon"
+    End Get
+End Property
+Public ReadOnly Property C05_clmSVG() As string
+    Get
+        Return "clmSVG"
+    End Get
+End Property
+Public ReadOnly Property C06_clmSvgFrom() As string
+    Get
+        Return "clmSvgFrom"
+    End Get
+End Property
+Public ReadOnly Property C07_clmSvgBack() As string
+    Get
+        Return "clmSvgBack"
+    End Get
+End Property
+Public ReadOnly Property C08_clmSvgDblFldr() As string
+    Get
+        Return "clmSvgDblFldr"
+    End Get
+End Property
+Public ReadOnly Property C09_clmTransform() As string
+    Get
+        Return "clmTransform"
+    End Get
+End Property
+Public ReadOnly Property C10_clmPath() As String
+    Get
+        Return "clmPath"
+    End Get
+End Property
+Public ReadOnly Property C11_clmColors() As String
+    Get
+        Return "clmColors"
+    End Get
+End Property
+Public ReadOnly Property C12_clmColor() As string
+    Get
+        Return "clmColor"
+    End Get
+End Property
+End Class
+''' <summary>
+''' Read-only column-name constants for the packs table.
+''' </summary>
+Public Class T_tblPacks
+Public ReadOnly Property C00_ID() As String
+    Get
+        Return "ID"
+    End Get
+End Property
+Public ReadOnly Property C01_clmPackName() As String
+    Get
+        Return "clmPackName"
+    End Get
+End Property
+Public ReadOnly Property C02_clmLogo() As String
+    Get
+        Return "clmLogo"
+    End Get
+End Property
+Public ReadOnly Property C03_clmShell() As String
+    Get
+        Return "clmShell"
+    End Get
+End Property
+Public ReadOnly Property C04_clmIsSvg() As String
+    Get
+        Return "clmIsSvg"
+    End Get
+End Property
+Public ReadOnly Property C05_clmSerial() As String
+    Get
+        Return "clmSerial"
+    End Get
+End Property
+End Class
+''' <summary>
+''' Read-only column-name constants for the icon-merge table.
+''' </summary>
+Public Class T_tblIconMerge
+Public ReadOnly Property C00_ID() As String
+    Get
+        Return "ID"
+    End Get
+End Property
+Public ReadOnly Property C01_clmPack() As String
+    Get
+        Return "clmPack"
+    End Get
+End Property
+Public ReadOnly Property C02_clmImage() As String
+    Get
+        Return "clmImage"
+    End Get
+End Property
+Public ReadOnly Property C03_clmTitle() As String
+    Get
+        Return "clmTitle"
+    End Get
+End Property
+End Class
+End Namespace
+Namespace TelvaLin
+''' <summary>
+''' One saved project row. An ID of -1 marks a record that has not been saved yet, and Save checks
+''' that value to decide between insert and update.
+''' </summary>
+Public Class SingleItem_Project
+    Public Sub New()
+        Annotates = New List(Of SingleItem_ProjectDetails)
+        Annotates.Capacity = 0
+
+        ' Starting at -1 means a new project is inserted, not updated, on its first Save.
+        ID = -1
+        clmTitle = ""
+        clmPreview = Nothing
+        clmBack = Nothing
+        clmTemplate = ""
+        clmBackColor = ""
+        clmPassword = ""
+    End Sub
+    ''' <summary>
+    ''' Loads the project with the given ID. If no row matches, the object ends up in the same
+    ''' unsaved state as the parameterless constructor, with ID = -1.
+    ''' </summary>
+    Public Sub New(ByVal _mID As Integer)
+        Annotates = New List(Of SingleItem_ProjectDetails)
+        Annotates.Capacity = 0
+
+        Dim dtr As DataRow = DataAccess.SelectRowByID(DataAccess.tblProject.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ID = dtr("ID")
+            clmTitle = dtr("clmTitle")
+            ' Only the two image columns are checked for DBNull. A null there becomes Nothing, so
+            ' the Byte() property is empty instead of throwing.
+            clmPreview = IIf(IsDBNull(dtr("clmPreview")), Nothing, dtr("clmPreview"))
+            clmBack = IIf(IsDBNull(dtr("clmBack")), Nothing, dtr("clmBack"))
+
+            Dim dtPr As DataTable = DataAccess.SelectRows(DataAccess.tblProjectDetails, "ProjectID=" & _mID)
+
+            ' These text columns are assigned straight from the row, so a DBNull in any of them
+            ' fails the implicit conversion to String. The columns must hold a value, even if it
+            ' is an empty string.
+            clmTemplate = dtr("clmTemplate")
+            clmBackColor = dtr("clmBackColor")
+            clmPassword = dtr("clmPassword")
+        Else
+            ID = -1
+            clmTitle = ""
+            clmPreview = Nothing
+            clmBack = Nothing
+            clmTemplate = ""
+            clmBackColor = ""
+            clmPassword = ""
+
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property clmTitle() As String
+    Public Property clmPreview() As Byte()
+    Public Property clmBack() As Byte()
+    Public Property clmTemplate() As String
+    Public Property clmColor() As String
+    Public Property clmBackColor() As String
+    Public Property clmPassword() As String
+
+    ''' <summary>
+    ''' Chooses insert or update only by whether ID is still -1. A record loaded from an ID that did
+    ''' not exist is therefore inserted.
+    ''' </summary>
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblProject_Insert(ID, clmTitle, clmPreview, clmBack, clmTemplate, clmColor, clmBackColor, clmPassword)
+
+        Else
+            Transactions.tblProject_Update(ID, clmTitle, clmPreview, clmBack, clmTemplate, clmColor, clmBackColor, clmPassword)
+
+        End If
+    End Sub
+    ''' <summary>
+    ''' Deletes by the current ID. On an unsaved record, ID is -1.
+    ''' </summary>
+    Public Sub Delete()
+            Transactions.tblProject_Delete(ID)
+    End Sub
+
+    Property Annotates() As List(Of SingleItem_ProjectDetails)
+End Class
+
+''' <summary>
+''' One layer of a project, linked to its parent project through ProjectID. An ID of -1 means the
+''' layer has not been saved.
+''' </summary>
+Public Class SingleItem_ProjectDetails
+    Public Sub New()
+        ID = -1
+        ProjectID = -1
+        Preview = Nothing
+
+        ' Number settings default to -1 and switches default to False, so a new layer starts with
+        ' every setting unset.
+        AnnotaterType = -1
+        BackColor = ""
+        BackgroundImage = Nothing
+        BackgroundImageFlip = -1
+        BackOpacity = -1
+        BorderColor = ""
+        BorderLine = -1
+        BorderType = -1
+        BorderWidth = -1
+        ClipByCover = False
+        Font = ""
+        HorizontalSkew = -1
+        IsCover = False
+        IsMerge = False
+        KeepRatio = False
+        Locked = False
+        Mask = ""
+        Object_X = -1
+        Object_Y = -1
+        Object_H = -1
+        Object_W = -1
+        Radius = -1
+        RotateAngle = -1
+        SkipBuild = False
+        Text = ""
+        TextColor = ""
+        TextMargin = ""
+        TextOpacity = -1
+        TextOutline = -1
+        TextOutlineColor = ""
+        TextOutlineLineJoin = -1
+        TextOutlineOpacity = -1
+        TextType = -1
+        Title = ""
+        VerticalSkew = -1
+        Svg = ""
+        SvgColor = ""
+
+    End Sub
+    Public Sub New(ByVal _mID As Integer)
+        ' Loads one layer row by ID. If no row matches, every field gets the same defaults as the
+        ' parameterless constructor.
+        Dim dtr As DataRow = DataAccess.SelectRowByID(DataAccess.tblProjectDetails.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ' Every column except Preview and BackgroundImage is converted without a DBNull check.
+            ' Those columns must therefore be non-null for the load to succeed.
+            ID = dtr("ID")
+            ProjectID = dtr("ProjectID")
+            Preview = IIf(IsDBNull(dtr("Preview")), Nothing, dtr("Preview"))
+
+            AnnotaterType = dtr("AnnotaterType")
+            BackColor = dtr("BackColor")
+            BackgroundImage = IIf(IsDBNull(dtr("BackgroundImage")), Nothing, dtr("BackgroundImage"))
+            BackgroundImageFlip = dtr("BackgroundImageFlip")
+            BackOpacity = dtr("BackOpacity")
+            BorderColor = dtr("BorderColor")
+            BorderLine = dtr("BorderLine")
+            BorderType = dtr("BorderType")
+            BorderWidth = dtr("BorderWidth")
+            ClipByCover = dtr("ClipByCover")
+            Font = dtr("Font")
+            HorizontalSkew = dtr("HorizontalSkew")
+            IsCover = dtr("IsCover")
+            IsMerge = dtr("IsMerge")
+            KeepRatio = dtr("KeepRatio")
+            Locked = dtr("Locked")
+            Mask = dtr("Mask")
+            Object_X = dtr("Object_X")
+            Object_Y = dtr("Object_Y")
+            Object_H = dtr("Object_H")
+            Object_W = dtr("Object_W")
+            Radius = dtr("Radius")
+            RotateAngle = dtr("RotateAngle")
+            SkipBuild = dtr("SkipBuild")
+            Text = dtr("Text")
+            TextColor = dtr("TextColor")
+            TextMargin = dtr("TextMargin")
+            TextOpacity = dtr("TextOpacity")
+            TextOutline = dtr("TextOutline")
+            TextOutlineColor = dtr("TextOutlineColor")
+            TextOutlineLineJoin = dtr("TextOutlineLineJoin")
+            TextOutlineOpacity = dtr("TextOutlineOpacity")
+            TextType = dtr("TextType")
+            Title = dtr("Title")
+            VerticalSkew = dtr("VerticalSkew")
+            Svg = dtr("Svg")
+            SvgColor = dtr("SvgColor")
+
+        Else
+            ID = -1
+            ProjectID = -1
+            Preview = Nothing
+
+            AnnotaterType = -1
+            BackColor = ""
+            BackgroundImage = Nothing
+            BackgroundImageFlip = -1
+            BackOpacity = -1
+            BorderColor = ""
+            BorderLine = -1
+            BorderType = -1
+            BorderWidth = -1
+            ClipByCover = False
+            Font = ""
+            HorizontalSkew = -1
+            IsCover = False
+            IsMerge = False
+            KeepRatio = False
+            Locked = False
+            Mask = ""
+            Object_X = -1
+            Object_Y = -1
+            Object_H = -1
+            Object_W = -1
+            Radius = -1
+            RotateAngle = -1
+            SkipBuild = False
+            Text = ""
+            TextColor = ""
+            TextMargin = ""
+            TextOpacity = -1
+            TextOutline = -1
+            TextOutlineColor = ""
+            TextOutlineLineJoin = -1
+            TextOutlineOpacity = -1
+            TextType = -1
+            Title = ""
+            VerticalSkew = -1
+            Svg = ""
+            SvgColor = ""
+
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property ProjectID() As Integer
+    Public Property Preview() As Byte()
+
+    Public Property AnnotaterType() As Integer
+    Public Property BackColor() As String
+    Public Property BackgroundImage() As Byte()
+    Public Property BackgroundImageFlip() As Integer
+    Public Property BackOpacity() As Integer
+    Public Property BorderColor() As String
+    Public Property BorderLine() As Integer
+    Public Property BorderType() As Integer
+    Public Property BorderWidth() As Integer
+    Public Property ClipByCover() As Boolean
+    Public Property Font() As String
+    Public Property HorizontalSkew() As Integer
+    Public Property IsCover() As Boolean
+    Public Property IsMerge() As Boolean
+    Public Property KeepRatio() As Boolean
+    Public Property Locked() As Boolean
+    Public Property Mask() As String
+    Public Property Object_X() As Integer
+    Public Property Object_Y() As Integer
+    Public Property Object_H() As Integer
+    Public Property Object_W() As Integer
+    Public Property Radius() As Integer
+    Public Property RotateAngle() As Integer
+    Public Property SkipBuild() As Boolean
+    Public Property Text() As String
+    Public Property TextColor() As String
+    Public Property TextMargin() As String
+    Public Property TextOpacity() As Integer
+    Public Property TextOutline() As Integer
+    Public Property TextOutlineColor() As String
+    Public Property TextOutlineLineJoin() As Integer
+    Public Property TextOutlineOpacity() As Integer
+    Public Property TextType() As Integer
+    Public Property Title() As String
+    Public Property VerticalSkew() As Integer
+    Public Property Svg() As String
+    Public Property SvgColor() As String
+
+    ''' <summary>
+    ''' Inserts when ID is -1 and updates otherwise. The argument order must match the parameter
+    ''' order of both Transactions methods.
+    ''' </summary>
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblProjectDetails_Insert(ID, ProjectID, Preview, AnnotaterType, BackColor, BackgroundImage, BackgroundImageFlip, BackOpacity, BorderColor, BorderLine, BorderType, BorderWidth, ClipByCover, Font, HorizontalSkew, IsCover, IsMerge, KeepRatio, Locked, Mask, Object_X, Object_Y, Object_H, Object_W, Radius, RotateAngle, SkipBuild, Text, TextColor, TextMargin, TextOpacity, TextOutline, TextOutlineColor, TextOutlineLineJoin, TextOutlineOpacity, TextType, Title, VerticalSkew, Svg, SvgColor)
+        Else
+            Transactions.tblProjectDetails_Update(ID, ProjectID, Preview, AnnotaterType, BackColor, BackgroundImage, BackgroundImageFlip, BackOpacity, BorderColor, BorderLine, BorderType, BorderWidth, ClipByCover, Font, HorizontalSkew, IsCover, IsMerge, KeepRatio, Locked, Mask, Object_X, Object_Y, Object_H, Object_W, Radius, RotateAngle, SkipBuild, Text, TextColor, TextMargin, TextOpacity, TextOutline, TextOutlineColor, TextOutlineLineJoin, TextOutlineOpacity, TextType, Title, VerticalSkew, Svg, SvgColor)
+        End If
+    End Sub
+    Public Sub Delete()
+        Transactions.tblProjectDetails_Delete(ID)
+    End Sub
+End Class
+End Namespace
