@@ -335,13 +335,13 @@ Public Module Conversions
             imgIcon = aux
         End If
 
-        Dim png16 As Image = ImageResizer.ResizeImage(imgIcon, New Size(16, 16), True)
-        Dim png24 As Image = ImageResizer.ResizeImage(imgIcon, New Size(24, 24), True)
-        Dim png32 As Image = ImageResizer.ResizeImage(imgIcon, New Size(32, 32), True)
-        Dim png48 As Image = ImageResizer.ResizeImage(imgIcon, New Size(48, 48), True)
-        Dim png64 As Image = ImageResizer.ResizeImage(imgIcon, New Size(64, 64), True)
-        Dim png128 As Image = ImageResizer.ResizeImage(imgIcon, New Size(128, 128), True)
-        Dim png256 As Image = ImageResizer.ResizeImage(imgIcon, New Size(256, 256), True)
+        Dim png16 As Image = Utilities.ResizeImage(imgIcon, New Size(16, 16), True)
+        Dim png24 As Image = Utilities.ResizeImage(imgIcon, New Size(24, 24), True)
+        Dim png32 As Image = Utilities.ResizeImage(imgIcon, New Size(32, 32), True)
+        Dim png48 As Image = Utilities.ResizeImage(imgIcon, New Size(48, 48), True)
+        Dim png64 As Image = Utilities.ResizeImage(imgIcon, New Size(64, 64), True)
+        Dim png128 As Image = Utilities.ResizeImage(imgIcon, New Size(128, 128), True)
+        Dim png256 As Image = Utilities.ResizeImage(imgIcon, New Size(256, 256), True)
 
         'Icon
         Dim MultiFile As New IconLib.MultiIcon
