@@ -1,0 +1,132 @@
+-- db_Icons.db, the program's database beside TelmeTo.exe. The build makes it from this file.
+-- Column order matters: Transactions adds rows by position (Rows.Add), so each table lists its
+-- columns in the order of its tblX_Insert arguments. ID is INTEGER PRIMARY KEY AUTOINCREMENT, so
+-- the ID -1 that new rows carry in memory is left out of the INSERT and the database numbers them.
+-- Boolean columns hold 0 or 1; colours are "R;G;B" text; lists are one entry per line.
+
+-- Icon packs.
+CREATE TABLE tblPacks (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmPackName TEXT,
+    clmLogo BLOB,            -- 128x128 PNG
+    clmShell BLOB,           -- 16x16 PNG
+    clmIsSvg BOOLEAN,        -- SVG (premium) pack
+    clmSerial TEXT,          -- "" for packs without a serial
+    clmTemplate BOOLEAN,
+    clmColor TEXT
+);
+
+-- The icons of the packs (clmPackID = tblPacks.ID).
+CREATE TABLE tblIconDetails (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmPackID INTEGER,
+    clmImage BLOB,           -- preview PNG
+    clmShell BLOB,           -- 16x16 PNG
+    clmIcon BLOB,            -- .ico file bytes
+    clmLayer_0 BLOB,
+    clmLayer_1 TEXT,         -- SVG
+    clmLayer_2 BLOB,
+    clmLayer_3 TEXT,         -- SVG
+    clmLayer_4 BLOB,
+    clmNormal TEXT,          -- SVG (encrypted in packs with a serial)
+    clmDouble TEXT,          -- SVG
+    clmTitle TEXT,
+    clmThumb_0 TEXT,         -- corner points "x,y|x,y|x,y|x,y"
+    clmThumb_1 TEXT,
+    clmThumb_2 TEXT,
+    clmBackMask TEXT,
+    clmFrontMask TEXT,
+    clmColor TEXT,
+    clmColors TEXT,
+    clmNormalVariables TEXT,
+    clmDoubleVariables TEXT,
+    clmDefaultBackColor TEXT,
+    clmCoverTransform TEXT,  -- corner points
+    clmBackTransform TEXT    -- corner points
+);
+
+-- Icon-merge overlays, grouped by clmPack.
+CREATE TABLE tblIconMerge (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmPack TEXT,
+    clmImage BLOB,           -- 48x48 PNG
+    clmTitle TEXT,
+    clmSvg TEXT,             -- base64 image, SVG, or ciphertext
+    clmSerial TEXT,
+    clmData TEXT,            -- encrypted key of clmSvg, "" when clmSvg is not encrypted
+    clmAllowMerge BOOLEAN
+);
+
+-- Coloured previews of single-icon SVG packs, one per colour.
+CREATE TABLE tblImages (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmPackID INTEGER,
+    clmImage BLOB,           -- PNG
+    clmColor TEXT
+);
+
+-- Colour palettes.
+CREATE TABLE tblColors (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmTitle TEXT,
+    clmColors TEXT,          -- one "R;G;B" per line
+    clmImage BLOB            -- 106x16 PNG strip of the first six colours
+);
+
+-- Folder background templates.
+CREATE TABLE tblBackgrounds (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmImage BLOB,
+    clmName TEXT,
+    clmSvg TEXT,
+    clmSerial TEXT
+);
+
+CREATE TABLE tblHistory (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT,
+    clmPath TEXT,
+    clmPack TEXT,
+    clmIcon TEXT,
+    clmColor TEXT,
+    clmTime TEXT
+);
+
+-- Projects and their layers, as Transactions.CreateProjectRequirements creates them.
+CREATE TABLE tblProject (
+    ID integer NOT NULL PRIMARY KEY AUTOINCREMENT UNIQUE,
+    clmTitle text,
+    clmPreview blob,
+    clmBack blob,            -- .prj file bytes
+    clmTemplate text,
+    clmColor text,
+    clmBackColor text,
+    clmPassword text
+);
+
+CREATE TABLE tblProjectDetails (
+    [ID] Integer PRIMARY KEY AUTOINCREMENT NOT NULL UNIQUE, [ProjectID] Integer,
+    [Preview] Blob, [AnnotaterType] Integer, [BackColor] Text, [BackgroundImage] Blob,
+    [BackgroundImageFlip] Integer, [BackOpacity] Integer, [BorderColor] Text, [BorderLine] Integer,
+    [BorderType] Integer, [BorderWidth] Integer, [ClipByCover] Boolean, [Font] Text, [HorizontalSkew] Integer,
+    [IsCover] Boolean, [IsMerge] Boolean, [KeepRatio] Boolean, [Locked] Boolean, [Mask] Text, [Object_X] Integer,
+    [Object_Y] Integer, [Object_H] Integer, [Object_W] Integer, [Radius] Integer, [RotateAngle] Integer,
+    [SkipBuild] Boolean, [Text] Text, [TextColor] Text, [TextMargin] Text, [TextOpacity] Integer, [TextOutline] Integer,
+    [TextOutlineColor] Text, [TextOutlineLineJoin] Integer, [TextOutlineOpacity] Integer, [TextType] Integer, [Title] Text,
+    [VerticalSkew] Integer, [Svg] text, [SvgColor] text
+);
+
+-- Pack 1 is the reserved pack: ucManage lists it first and refuses to delete it. A plain
+-- (non-SVG) pack with no icons yet and a blank logo.
+INSERT INTO tblPacks (ID, clmPackName, clmLogo, clmShell, clmIsSvg, clmSerial, clmTemplate, clmColor)
+VALUES (1, 'My Icons',
+    X'89504E470D0A1A0A0000000D4948445200000080000000800806000000C33E61CB000000564944415478DAEDC13101000000C2A0F54F6D0C1FA0000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000000E06F008F00018AF9823E0000000049454E44AE426082',
+    X'89504E470D0A1A0A0000000D49484452000000100000001008060000001FF3FF61000000124944415478DA63601805A360148C0208000004100001AF45882C0000000049454E44AE426082',
+    0, '', 0, '246;220;111');
+
+-- The built-in palette: the first in the list (index 0, My.Settings.PaletteIdx), which
+-- frmColorPalettes refuses to delete or edit; PreparePalette knows it as ID 1.
+INSERT INTO tblColors (ID, clmTitle, clmColors, clmImage)
+VALUES (1, 'Default',
+    '246;220;111' || char(13, 10) || '231;76;60' || char(13, 10) || '46;204;113' || char(13, 10) ||
+    '52;152;219' || char(13, 10) || '155;89;182' || char(13, 10) || '149;165;166',
+    X'89504E470D0A1A0A0000000D494844520000006A000000100806000000FE98EA300000006F4944415478DAEDD1310D80401044D155444589040CA082208684841A24A00207477F0EAE1D1A56C154247F92DF4EF3A23DB39CE25B1D0739E54F772F72CA9F7E2B72CA9F7DBAE4943FEB71CA2980020A28A080020A28A080020A28A080020A28A080020A28A080020A28A0FE09F502A21346F195FABEC80000000049454E44AE426082');
