@@ -7,7 +7,15 @@ Friend Module DataAccess
     ''' The database file sits beside the executable, and this one connection is shared by every
     ''' query in the module.
     ''' </summary>
-    Public Connection As New SQLiteConnection("Data Source=" & My.Application.Info.DirectoryPath & "\db_Icons.db" & ";Version=3")
+    Public Connection As New SQLiteConnection("Data Source=" & IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DataAccess).Assembly.Location), "db_Icons.db") & ";Version=3")
+
+    ''' <summary>
+    ''' The connection is opened once, when the module is first used, and stays open: every query,
+    ''' save and transaction runs on this one open connection.
+    ''' </summary>
+    Sub New()
+        Connection.Open()
+    End Sub
 
 #Region " Saving  "
 
@@ -248,7 +256,9 @@ Friend Module DataAccess
 
         table = GetData(table, "ID=" & id)
 
-        ' This throws when no row has this ID. If IDs repeat, it returns the first row read.
+        ' Nothing when no row has this ID. If IDs repeat, it returns the first row read.
+        If table.Rows.Count = 0 Then Return Nothing
+
         Return table.Rows(0)
 
     End Function

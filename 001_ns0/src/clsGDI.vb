@@ -87,7 +87,7 @@ Module GdiTools
     Private Function Merge_Free(ByVal sourceImage As Image, ByVal _Trans As System.Collections.Generic.List(Of PointF)) As Image
         Dim img_Output As Bitmap = New Bitmap(512, 512)
         Dim Graph As Graphics = Graphics.FromImage(img_Output)
-        Dim img_back As Image = ImageTools.GetImageFromImage(sourceImage)
+        Dim img_back As Image = New Bitmap(sourceImage)
 
         Dim f As New FreeTransform
         f.Bitmap = img_back
@@ -106,7 +106,7 @@ Module GdiTools
     Private Function Merge_FreeLayer(ByVal imagePath As String, ByVal _Trans As System.Collections.Generic.List(Of PointF)) As Image
         Dim img_Output As Bitmap = New Bitmap(512, 512)
         Dim Graph As Graphics = Graphics.FromImage(img_Output)
-        Dim img_back As Image = ImageTools.GetImageFromFile(imagePath)
+        Dim img_back As Image = Utilities.ByteToImage(IO.File.ReadAllBytes(imagePath))
 
         Dim f As New FreeTransform
         f.Bitmap = img_back

@@ -37,6 +37,28 @@ Public Class OwnLibrariesTests
     End Sub
 
     <Fact>
+    Public Sub ColorSettings_GivenAColour_RaisesSelectedColorChangedWithIt()
+        Using uc As New TelmeTo.ucColorSettings
+            Dim seen As New List(Of Color)
+            AddHandler uc.SelectedColorChanged, Sub() seen.Add(uc.SelectedColor)
+
+            uc.SelectedColor = Color.Red
+            Assert.Equal({Color.Red}, seen.ToArray)
+
+            ' The same colour again is no change.
+            uc.SelectedColor = Color.Red
+            Assert.Single(seen)
+
+            ' Picking a swatch in the control's colour table.
+            Dim table As TelvaLin.ColorPicker.ColorTable = uc.Controls.OfType(Of TelvaLin.ColorPicker.ColorPickerCtrl).Single.m_colorTable
+            table.SelectedIndex = 3
+            Assert.Equal(2, seen.Count)
+            Assert.Equal(table.Colors(3), seen(1))
+            Assert.Equal(table.Colors(3), uc.SelectedColor)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub FileDownloader_FileUrl_RaisesDownloadFinishedAndWritesTheFile()
         Dim source As String = Path.Combine(Path.GetTempPath(), "telmeto_src_" & Guid.NewGuid.ToString("N") & ".bin")
         Dim target As String = Path.Combine(Path.GetTempPath(), "telmeto_dst_" & Guid.NewGuid.ToString("N") & ".bin")

@@ -183,7 +183,7 @@ namespace WelbeVan
         {
             try
             {
-                string path = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + @"\TelvaLin (Bluefield Labs)\TelmeTo\Command.mst_cmd";
+                string path = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + @"\TelvaLin (Brightleaf Studio)\TelmeTo\Command.mst_cmd";
                 // With the cursor at (120, 340) and two paths, the first line is "120;340" and
                 // each path follows on its own line, all separated by CRLF.
                 string content = MousePos.X + ";" + MousePos.Y + "\r\n" + string.Join("\r\n", _List.ToArray());

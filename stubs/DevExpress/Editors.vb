@@ -539,6 +539,13 @@ Namespace DevExpress.XtraEditors
     ''' </summary>
     Public Class ListBoxControl
         Inherits ListBox
+        Implements ISupportInitialize
+
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
 
         Public Sub New()
             AddHandler Appearance.Changed, Sub() LabelControl.ApplyAppearance(Me, Appearance)

@@ -12,17 +12,17 @@ Public Class frmRandomChange
     Public Property Paths As List(Of String) = New List(Of String)(0)
     Private Sub frmRandomChange_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Icon
-        Dim dt = FilterTable(PacksTable, "clmIsSvg=1")
+        Dim dt = GetData(dtPacks, "clmIsSvg=1")
         Dim allowPacks As New List(Of String)(0)
         ' The placeholder keeps the IN list from being empty when no SVG pack qualifies.
         allowPacks.Add("-1")
         For i = 0 To dt.Rows.Count - 1
             ' Only packs with exactly one path row are offered.
-            If FilterTable(PackPathsTable, "clmPackID=" & dt.Rows(i)("ID")).Rows.Count = 1 Then
+            If GetData(dtIconDetails, "clmPackID=" & dt.Rows(i)("ID")).Rows.Count = 1 Then
                 allowPacks.Add(dt.Rows(i)("ID"))
             End If
         Next
-        gc00.DataSource = FilterTable(PacksTable, "ID IN (" & Join(allowPacks.ToArray, ",") & ")")
+        gc00.DataSource = GetData(dtPacks, "ID IN (" & Join(allowPacks.ToArray, ",") & ")")
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click

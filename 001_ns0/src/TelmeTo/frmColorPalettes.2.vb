@@ -2,7 +2,10 @@ Namespace TelmeTo
 Partial Public Class frmColorPalettes
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private mColor As Color
+    ''' <summary>
+    ''' Color.Transparent (no colour given) until a colour is set or picked.
+    ''' </summary>
+    Private mColor As Color = Color.Transparent
 
     Public Property SelectedColor As Color
         Get
@@ -15,11 +18,13 @@ Partial Public Class frmColorPalettes
 
     Private Sub frmColorPalettes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Icon
-        Dim dt As DataTable = DT_Color(DT_List)
+        ' Read first: selecting the first palette below already saves PaletteIdx.
+        Dim paletteIdx As Integer = My.Settings.PaletteIdx
+        Dim dt As DataTable = DataAccess.GetData(DataAccess.dtColors)
         For i = 0 To dt.Rows.Count - 1
             ' Images are added in row order, so image index i matches row i. That is why
             ' ReloadPalette clears the images along with the items.
-            ImageCollection1.AddImage(Get_Image(dt.Rows(i)("clmImage")))
+            ImageCollection1.AddImage(TryCast(dt.Rows(i)("clmImage"), Byte()).ByteToImage)
             Dim imgCbItem As New DevExpress.XtraEditors.Controls.ImageComboBoxItem
             imgCbItem.Description = dt.Rows(i)("clmTitle")
             imgCbItem.ImageIndex = i
@@ -31,14 +36,14 @@ Partial Public Class frmColorPalettes
         If mColor = Color.Transparent Then mColor = Color.White
         cpcColors.SelectedColor = mColor
         ' Restores the last palette by its position in the list, not by its ID.
-        cbPalettes.SelectedIndex = My.Settings.PaletteIdx
+        cbPalettes.SelectedIndex = paletteIdx
     End Sub
     Sub ReloadPalette()
         cbPalettes.Properties.Items.Clear()
         ImageCollection1.Images.Clear()
-        Dim dt As DataTable = DT_Color(DT_List)
+        Dim dt As DataTable = DataAccess.GetData(DataAccess.dtColors)
         For i = 0 To dt.Rows.Count - 1
-            ImageCollection1.AddImage(Get_Image(dt.Rows(i)("clmImage")))
+            ImageCollection1.AddImage(TryCast(dt.Rows(i)("clmImage"), Byte()).ByteToImage)
             Dim imgCbItem As New DevExpress.XtraEditors.Controls.ImageComboBoxItem
             imgCbItem.Description = dt.Rows(i)("clmTitle")
             imgCbItem.ImageIndex = i
@@ -103,18 +108,21 @@ Partial Public Class frmColorPalettes
         ' The stored palette is split on carriage returns, one RGB string per entry. Trimming
         ' drops any line feed left from CRLF, and entries that are blank after trimming are
         ' skipped in every pass.
-        Dim arr() As String = DT_Deco("tblColors", _ID)("clmColors").ToString.Split(vbCr)
+        Dim arr() As String = DataAccess.GetDataRowByID("tblColors", _ID)("clmColors").ToString.Split(vbCr)
         Dim _List As New List(Of Color)
         _List.Capacity = 0
 
         ' Counts the non-blank entries, so it becomes the table's column count. Every later pass
         ' skips the same entries, so each row has exactly _Col colors.
         Dim _Col As Integer = 0
+        ' The first row is the stored palette itself, which clbColors lists for editing.
+        clbColors.Items.Clear()
         ' nhóm vạch thứ 1
         For i = 0 To arr.Length - 1
             If arr(i).Trim <> "" Then
                 Dim cCol As Color = ConvertRgbStringToColor(arr(i).Trim)
                 _List.Add(cCol)
+                clbColors.Items.Add(cCol)
                 _Col += 1
             End If
         Next
@@ -204,8 +212,8 @@ Partial Public Class frmColorPalettes
         cpeColor.Color = ecpColor.SelectedColor
     End Sub
     Private Sub ctCustomTable_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ctCustomTable.SelectedIndexChanged
-        ' Only the backing field is set, and SelectedColorChanged is not raised.
-        mColor = ctCustomTable.SelectedItem
+        ' Goes through cpcColors, which shows it and makes it SelectedColor.
+        cpcColors.SelectedColor = ctCustomTable.SelectedItem
     End Sub
 End Class
 End Namespace

@@ -53,12 +53,6 @@ Partial Public Class frmColorPalettes
     Public Event SelectedColorChanged As SelectedColorChangedEventHandler
 
     ''' <summary>
-    ''' Holds Color.Transparent until another value is assigned; a Color field left uninitialized
-    ''' would be Color.Empty instead.
-    ''' </summary>
-    Private _SelectedColor As Color = Color.Transparent
-
-    ''' <summary>
     ''' InitializeComponent must run before any control field is touched: the WithEvents fields stay
     ''' Nothing until it assigns them, and their Handles clauses attach only on that assignment.
     ''' </summary>

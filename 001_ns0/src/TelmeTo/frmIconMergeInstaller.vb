@@ -84,10 +84,11 @@ Public Class frmIconMergeInstaller
             Exit Sub
         End If
         ' HWI is read before branching because InstallPackMerge needs it for clmData.
-        HWI = AppSettings.MyHardWareID()
+        HWI = AppSettings.MyHardWareID
 
-        ' This checks the PackName property, not the clmPack value shown in txtPath.
-        If Transactions.IsPackExists(_PackName) = True Then
+        ' This checks the PackName property, not the clmPack value shown in txtPath, against the
+        ' icon-merge packs the rows go into.
+        If DataAccess.GetData(DataAccess.dtIconMerge, "clmPack Like '" & _PackName.Replace("'", "''") & "'").Rows.Count > 0 Then
             msgDuplicate.Show()
             Exit Sub
         End If
@@ -108,7 +109,7 @@ Public Class frmIconMergeInstaller
                 tmrCounter.Start()
             ElseIf Str = "OK" Then
                 ' Commit is reached only after every row's Save has returned.
-                Dim myTransaction As System.Data.SQLite.SQLiteTransaction = Database.Connection.BeginTransaction()
+                Dim myTransaction As System.Data.SQLite.SQLiteTransaction = DataAccess.Connection.BeginTransaction()
                 InstallPackMerge()
                 myTransaction.Commit()
                 msgInstall.Show()
@@ -120,7 +121,7 @@ Public Class frmIconMergeInstaller
             End If
         Else
             ' Unlike the protected branch, this leaves the dialog open and DialogResult unset.
-            Dim myTransaction As System.Data.SQLite.SQLiteTransaction = Database.Connection.BeginTransaction()
+            Dim myTransaction As System.Data.SQLite.SQLiteTransaction = DataAccess.Connection.BeginTransaction()
             InstallPackMerge()
             myTransaction.Commit()
             msgInstall.Show()
@@ -197,7 +198,7 @@ Public Class frmIconMergeInstaller
         Dim tosend10 As String = String.Format("P='{0}'&", HardwareID)
         Dim tosend61 As String = String.Format("S='{0}'&", PackName)
         Dim tosend7122 As String = String.Format("O='{0}'", PackSerialNumber)
-        Dim A As String = "https://license-server.example"
+        Dim A As String = My.Settings.LicenseServerUrl
         Dim res1 As String = PHP(A & "/lic/checksh.php", "POST", tosend10 & tosend61 & tosend7122)
 
         ' Only this exact server reply leads to a new license request. Any other text, including

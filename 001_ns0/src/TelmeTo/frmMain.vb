@@ -446,10 +446,10 @@ Public Class frmMain
     ''' </summary>
     Public Sub RefreshTreeIcon()
         Try
-            expExplorer.SelectedItem.Parent.ResetIconIndex()
-            expExplorer.SelectedItem.Parent.UpdateRefresh(True, True)
-            expExplorer.SelectedItem.UpdateRefresh(True, True)
-            expExplorer.SelectedItem.ResetIconIndex()
+            ExpTree1.SelectedItem.Parent.ResetIconIndex()
+            ExpTree1.SelectedItem.Parent.UpdateRefresh(True, True)
+            ExpTree1.SelectedItem.UpdateRefresh(True, True)
+            ExpTree1.SelectedItem.ResetIconIndex()
         Catch
         End Try
     End Sub
@@ -608,11 +608,11 @@ Public Class frmMain
         ' update, so they have their own Catch.
         Try
             Try
-                Me.expExplorer.SelectedItem.ClearItems(True, True)
-                Me.expExplorer.SelectedItem.ResetIconIndex()
-                Me.expExplorer.SelectedItem.UpdateRefresh(True, True)
-                Me.expExplorer.SelectedItem.Parent.ResetIconIndex()
-                Me.expExplorer.SelectedItem.Parent.UpdateRefresh(True, True)
+                Me.ExpTree1.SelectedItem.ClearItems(True, True)
+                Me.ExpTree1.SelectedItem.ResetIconIndex()
+                Me.ExpTree1.SelectedItem.UpdateRefresh(True, True)
+                Me.ExpTree1.SelectedItem.Parent.ResetIconIndex()
+                Me.ExpTree1.SelectedItem.Parent.UpdateRefresh(True, True)
             Catch
             End Try
             ' This shell item path is mapped to the Desktop folder on disk so it can be used as a

@@ -98,7 +98,7 @@ Partial Class frmNewIconMergePack
         '
         'btnAdd
         '
-        Me.btnAdd.Image = Global.My.Resources.Images.panorama_16px
+        Me.btnAdd.Image = Global.My.Resources.Resources.panorama_16px
         Me.btnAdd.Location = New System.Drawing.Point(201, 436)
         Me.btnAdd.MinimumSize = New System.Drawing.Size(90, 25)
         Me.btnAdd.Name = "btnAdd"
@@ -109,7 +109,7 @@ Partial Class frmNewIconMergePack
         '
         'btnRemove
         '
-        Me.btnRemove.Image = Global.My.Resources.Images.Delete_16px
+        Me.btnRemove.Image = Global.My.Resources.Resources.Delete_16px
         Me.btnRemove.Location = New System.Drawing.Point(295, 436)
         Me.btnRemove.MinimumSize = New System.Drawing.Size(90, 25)
         Me.btnRemove.Name = "btnRemove"
@@ -120,7 +120,7 @@ Partial Class frmNewIconMergePack
         '
         'btnOK
         '
-        Me.btnOK.Image = Global.My.Resources.Images.ok_16px
+        Me.btnOK.Image = Global.My.Resources.Resources.ok_16px
         Me.btnOK.Location = New System.Drawing.Point(401, 436)
         Me.btnOK.MinimumSize = New System.Drawing.Size(90, 25)
         Me.btnOK.Name = "btnOK"
@@ -131,7 +131,7 @@ Partial Class frmNewIconMergePack
         '
         'btnCancel
         '
-        Me.btnCancel.Image = Global.My.Resources.Images.cancel_16px
+        Me.btnCancel.Image = Global.My.Resources.Resources.cancel_16px
         Me.btnCancel.Location = New System.Drawing.Point(495, 436)
         Me.btnCancel.MinimumSize = New System.Drawing.Size(90, 25)
         Me.btnCancel.Name = "btnCancel"

@@ -24,7 +24,7 @@ Public Class frmNewIconMergePack
         Else
             ' Apostrophes are doubled so the name stays one string literal inside the filter
             ' expression.
-            Dim Tbl As DataTable = Data.SelectRows(Data.tblIconMerge, "clmPack Like '" & txtPackName.Text.Trim.Replace("'", "''") & "'")
+            Dim Tbl As DataTable = DataAccess.GetData(DataAccess.dtIconMerge, "clmPack Like '" & txtPackName.Text.Trim.Replace("'", "''") & "'")
             If (Tbl.Rows.Count > 0) Then
                 ' Yes adds these images to the existing pack; No leaves the dialog open with
                 ' nothing written.
@@ -33,7 +33,7 @@ Public Class frmNewIconMergePack
                 End If
             End If
 
-            Dim trans As SQLiteTransaction = sqliteConnection.BeginTransaction()
+            Dim trans As SQLiteTransaction = DataAccess.Connection.BeginTransaction()
             For i As Integer = 0 To lstFiles.Items.Count - 1
                 ' Only a lowercase ".svg" ending takes this branch; every other path is read as
                 ' image bytes.
@@ -41,7 +41,7 @@ Public Class frmNewIconMergePack
                     Try
                         Dim Image As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48))
                         ' The SVG text itself is stored, while the hash comes from a 48x48 render.
-                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, ImageConversions.ConvertImageHashcode(ImageConversions.ResizeImage(Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
+                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, Utilities.ToByte(Utilities.ResizeImage(Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
                         ' Worked example: the second of four files gives (2 / 4) * 100 = 50.
                         prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
                         Application.DoEvents()
@@ -49,8 +49,8 @@ Public Class frmNewIconMergePack
                     End Try
                 Else
                     Try
-                        Dim _Image As Image = ImageConversions.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i)))
-                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, ImageConversions.ConvertImageHashcode(ImageConversions.ResizeImage(_Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), CStr(ImageConversions.ConvertByteImage(_Image, ImageFormat.Png)), "", "", True)
+                        Dim _Image As Image = Utilities.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i)))
+                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, Utilities.ToByte(Utilities.ResizeImage(_Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), Convert.ToBase64String(Utilities.ToByte(_Image)), "", "", True)
                         prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
                         Application.DoEvents()
                     Catch
@@ -86,7 +86,7 @@ Public Class frmNewIconMergePack
     End Sub
 
     Private Sub frmNewIconMergePack_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Icon = My.Resources.Images.Icon
+        Icon = My.Resources.Resources.Icon
     End Sub
 End Class
 End Namespace

@@ -32,7 +32,7 @@ Public Class frmNewPack
         ' so keep IDs at -1 or above.
         If Me._id <> -1 Then
             _managePack = New SingleItem_Pack(Me._id)
-            pbLogo.Image = _managePack.clmLogo.ToImage()
+            pbLogo.Image = _managePack.clmLogo.ByteToImage()
             TextEdit1.Text = _managePack.clmPackName
         Else
             _managePack = New SingleItem_Pack()
@@ -59,8 +59,8 @@ Public Class frmNewPack
                 Dim small As Image = pbLogo.Image.ResizeImage(New Size(16, 16), True)
                 With _managePack
                     .clmIsSvg = False
-                    .clmLogo = large.ToBytes
-                    .clmShell = small.ToBytes
+                    .clmLogo = large.ToByte
+                    .clmShell = small.ToByte
                     .clmPackName = TextEdit1.Text
                     .clmSerial = ""
                     .clmTemplate = False
@@ -78,8 +78,8 @@ Public Class frmNewPack
                     Dim small As Image = pbLogo.Image.ResizeImage(New Size(16, 16), True)
                     With _managePack
                         .clmIsSvg = False
-                        .clmLogo = large.ToBytes
-                        .clmShell = small.ToBytes
+                        .clmLogo = large.ToByte
+                        .clmShell = small.ToByte
                         .clmPackName = TextEdit1.Text
                         .clmSerial = ""
                         .clmTemplate = False

@@ -2,7 +2,7 @@ Namespace TelmeTo
 Public Class frmTrial
 
     Private Sub btnRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRequest.Click
-        Process.Start("https://www.software-vendor.example/download/?sname=" & frmStart.Info.Title)
+        Process.Start("https://www.software-vendor.example/download/?sname=" & My.Application.Info.Title)
     End Sub
 
     Private Sub btnTry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTry.Click
@@ -16,7 +16,7 @@ Public Class frmTrial
             Dim tdes As New TripleDES("569325845")
             Dim str As String = tdes.Decrypt(txtTrial.Text, "569325845")
             Dim arr() As String = str.Split(Chr(124))
-            If arr(0).Trim = frmStart.Info.Title AndAlso arr(1).Trim.ToLower = txtEmail.Text.Trim.ToLower Then
+            If arr(0).Trim = My.Application.Info.Title AndAlso arr(1).Trim.ToLower = txtEmail.Text.Trim.ToLower Then
                 My.Settings.TrialKey = txtTrial.Text
                 My.Settings.TrialMail = txtEmail.Text.ToLower.Trim
                 My.Settings.Save()
@@ -42,7 +42,7 @@ Public Class frmTrial
     End Sub
 
     Private Sub frmTrial_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        lblSoftware.Text = frmStart.Info.Title
+        lblSoftware.Text = My.Application.Info.Title
     End Sub
 
     Private Sub btnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPaste.Click

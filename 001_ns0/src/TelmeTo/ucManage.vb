@@ -39,7 +39,7 @@ Public Class ucManage
     ''' reading row 0 fails, and the empty Catch leaves the icon grid as it was.
     ''' </summary>
     Public Sub LoadDetails()
-        gc00.DataSource = DetailedSql.GetData(DetailedSql.tblPacks)
+        gc00.DataSource = DataAccess.GetData(DataAccess.dtPacks)
         Try
             dgv00.FocusedRowHandle = 0
             ' Called with Nothing arguments, so dgv00_ItemClick must read only the focused row and
@@ -73,7 +73,7 @@ Public Class ucManage
                 ' the tblIconDetails ID, which btnApply_Click relies on.
                 If _details.IsPack Then
                     LayoutControlGroup2.Enabled = True
-                    Dim packInfo As DataTable = DetailedSql.GetData(DetailedSql.tblIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
+                    Dim packInfo As DataTable = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
 
                     For i = 0 To packInfo.Rows.Count - 1
                         Dim tblDetail As New GetSvgDetails(dgv00.GetFocusedDataRow()("ID"), packInfo.Rows(i)("ID"))
@@ -104,7 +104,7 @@ Public Class ucManage
                     ' Images are paired with the rows above by position. Both tables must list the
                     ' same number of rows in the same order, or a missing row index throws and the
                     ' outer Catch ends the load.
-                    Dim tblIcons = DetailedSql.GetData(DetailedSql.tblSvgImages, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
+                    Dim tblIcons = DataAccess.GetData(DataAccess.dtImages, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
                     For i = 0 To tblIcons.Rows.Count - 1
                         tblIcon.Rows(i).Item("clmImage") = tblIcons.Rows(i).Item("clmImage")
                     Next
@@ -114,16 +114,17 @@ Public Class ucManage
                 gc01.RefreshDataSource()
             Else
                 LayoutControlGroup2.Enabled = False
-                Dim packInfo As DataTable = DetailedSql.GetData(DetailedSql.tblIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
+                Dim packInfo As DataTable = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
                 tblIcon.Rows.Clear()
                 RowCanceled = False
 
                 ' For normal packs the title falls back to the icon's ID when clmTitle is empty.
-                ' Only the first three columns are filled.
+                ' ID is the tblIconDetails ID, which btnDeleteIcon_Click deletes by.
                 For i = 0 To packInfo.Rows.Count - 1
                     tblIcon.Rows.Add("",
                                      packInfo.Rows(i)("clmImage"),
-                                     IIf(packInfo.Rows(i)("clmTitle").ToString <> "", packInfo.Rows(i)("clmTitle").ToString, packInfo.Rows(i)("ID"))
+                                     IIf(packInfo.Rows(i)("clmTitle").ToString <> "", packInfo.Rows(i)("clmTitle").ToString, packInfo.Rows(i)("ID")),
+                                     packInfo.Rows(i)("ID")
                                      )
                 Next
                 packInfo.Dispose()
@@ -446,6 +447,44 @@ Public Class ucManage
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub btnExportPack_Click(sender As Object, e As EventArgs) Handles btnExportPack.Click
+        If dgv00.FocusedRowHandle >= 0 Then
+            If sfdExportPack.ShowDialog = DialogResult.OK Then
+                ExportPack(sfdExportPack.FileName)
+                msgExport.Show()
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the focused pack to _Path as a pack file, the format IconPack opens and btnInstall
+    ''' installs: an SQLite file holding the pack's tblPacks row and its tblIconDetails rows, in
+    ''' tables made as the program's database has them. An existing file is replaced.
+    ''' </summary>
+    Public Sub ExportPack(_Path As String)
+        Dim packID As Integer = dgv00.GetFocusedDataRow()("ID")
+        If IO.File.Exists(_Path) Then IO.File.Delete(_Path)
+        Using cnn As New SQLite.SQLiteConnection("Data Source=" & _Path & ";Version=3")
+            cnn.Open()
+            For Each rows As DataTable In {DataAccess.GetData(DataAccess.dtPacks, "ID=" & packID), DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & packID)}
+                Using ddl As New SQLite.SQLiteCommand("Select sql From sqlite_master Where type='table' And name=@name", DataAccess.Connection)
+                    ddl.Parameters.AddWithValue("@name", rows.TableName)
+                    Using create As New SQLite.SQLiteCommand(CStr(ddl.ExecuteScalar()), cnn)
+                        create.ExecuteNonQuery()
+                    End Using
+                End Using
+                ' The rows are marked as new, so the adapter inserts them into the file.
+                Using adapter As New SQLite.SQLiteDataAdapter("Select * From " & rows.TableName, cnn), builder As New SQLite.SQLiteCommandBuilder(adapter)
+                    adapter.InsertCommand = builder.GetInsertCommand
+                    For Each row As DataRow In rows.Rows
+                        row.SetAdded()
+                    Next
+                    adapter.Update(rows)
+                End Using
+            Next
+        End Using
     End Sub
 
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click

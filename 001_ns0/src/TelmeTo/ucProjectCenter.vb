@@ -13,7 +13,7 @@ Public Class ucProjectCenter
     Private Sub ucProjectCenter_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Transactions.CreateProjectRequirements()
-            dgv00.DataSource = Assistant.FillDataTable(Assistant.dtProjects)
+            dgv00.DataSource = DataAccess.GetData(DataAccess.dtProject)
         Catch
 
         End Try
@@ -95,7 +95,7 @@ Public Class ucProjectCenter
             If msgDelete.Show() = Windows.Forms.DialogResult.Yes Then
                 Dim _0 As New SingleItem_Project(CInt(dgv01.GetFocusedDataRow()("ID")))
                 _0.Delete()
-                dgv00.DataSource = Assistant.FillDataTable(Assistant.dtProjects)
+                dgv00.DataSource = DataAccess.GetData(DataAccess.dtProject)
             End If
         Else
             msgSelectProject.Show()

@@ -2,8 +2,6 @@ Imports System.Diagnostics.Eventing.Reader
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.IconLib
 Imports System.IO
-Imports TelmeTo.FileOperations
-Imports TelmeTo.IOServices
 
 Namespace TelmeTo
 Public Class ucWindowsIcons
@@ -73,7 +71,7 @@ Public Class ucWindowsIcons
                         ' the row count before the add, so numbering runs on across both
                         ' libraries: if the first library yields 3 rows, the second starts at
                         ' "Icon Code 3".
-                        tblFolders.Rows.Add(Image2BinaryByte(icon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
+                        tblFolders.Rows.Add(Utilities.ToByte(icon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
                                     icons(i)))
                         Application.DoEvents()
                     End If
@@ -96,7 +94,7 @@ Public Class ucWindowsIcons
                     If icon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format24bppRgb Or
                     icon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppRgb Or
                     icon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppArgb Then
-                        tblFolders.Rows.Add(Image2BinaryByte(icon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
+                        tblFolders.Rows.Add(Utilities.ToByte(icon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
                                     icons(i)))
                         Application.DoEvents()
                     End If

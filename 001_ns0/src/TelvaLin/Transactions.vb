@@ -2,10 +2,10 @@ Imports System.Data.SQLite
 Namespace TelvaLin
 ''' <summary>
 ''' Write helpers for the local tables. Each table is worked through a shared DataTable and adapter
-''' pair: CheckDataTableState prepares the table for the given ID, the row is changed in memory, and
-''' UpdateDataBase writes it to the database. Update and Delete always act on Rows(0), so they
+''' pair: GetDataRowByID prepares the table for the given ID, the row is changed in memory, and
+''' SaveData writes it to the database. Update and Delete always act on Rows(0), so they
 ''' depend on that row being the one for ID. Batch deletes and schema changes run SQL directly on
-''' MainConnection.
+''' Connection.
 ''' </summary>
 Public Module Transactions
 
@@ -16,31 +16,31 @@ Public Module Transactions
                                        clmName As String,
                                        clmSvg As String,
                                        clmSerial As String) As String
-        CheckDataTableState(Backgrounds, BackgroundsAdapter, ID)
+        GetDataRowByID(dtBackgrounds, Adapter1, ID)
         ' Rows.Add fills columns by position, so the argument order must stay the same as the
         ' column order of tblBackgrounds.
-        Backgrounds.Rows.Add(ID, clmImage, clmName, clmSvg, clmSerial)
-        UpdateDataBase(Backgrounds, BackgroundsAdapter)
+        dtBackgrounds.Rows.Add(ID, clmImage, clmName, clmSvg, clmSerial)
+        SaveData(dtBackgrounds, Adapter1)
     End Function
     Public Function tblBackgrounds_Update(ID As Integer,
                                            clmImage() As Byte,
                                            clmName As String,
                                            clmSvg As String,
                                            clmSerial As String) As String
-        CheckDataTableState(Backgrounds, BackgroundsAdapter, ID)
-        ' Every column is rewritten, ID included, on the row left first by CheckDataTableState.
-        Backgrounds.Rows(0)("ID") = ID
-        Backgrounds.Rows(0)("clmImage") = clmImage
-        Backgrounds.Rows(0)("clmName") = clmName
-        Backgrounds.Rows(0)("clmSvg") = clmSvg
-        Backgrounds.Rows(0)("clmSerial") = clmSerial
-        UpdateDataBase(Backgrounds, BackgroundsAdapter)
+        GetDataRowByID(dtBackgrounds, Adapter1, ID)
+        ' Every column is rewritten, ID included, on the row left first by GetDataRowByID.
+        dtBackgrounds.Rows(0)("ID") = ID
+        dtBackgrounds.Rows(0)("clmImage") = clmImage
+        dtBackgrounds.Rows(0)("clmName") = clmName
+        dtBackgrounds.Rows(0)("clmSvg") = clmSvg
+        dtBackgrounds.Rows(0)("clmSerial") = clmSerial
+        SaveData(dtBackgrounds, Adapter1)
     End Function
     Public Function tblBackgrounds_Delete(ID As Integer) As String
-        CheckDataTableState(Backgrounds, BackgroundsAdapter, ID)
-        ' Delete only marks the row; UpdateDataBase sends the removal to the database.
-        Backgrounds.Rows(0).Delete()
-        UpdateDataBase(Backgrounds, BackgroundsAdapter)
+        GetDataRowByID(dtBackgrounds, Adapter1, ID)
+        ' Delete only marks the row; SaveData sends the removal to the database.
+        dtBackgrounds.Rows(0).Delete()
+        SaveData(dtBackgrounds, Adapter1)
     End Function
 #End Region
 
@@ -52,9 +52,9 @@ Public Module Transactions
                                        clmIcon As String,
                                        clmColor As String,
                                        clmTime As String) As String
-        CheckDataTableState(History, HistoryAdapter, ID)
-        History.Rows.Add(ID, clmPath, clmPack, clmIcon, clmColor, clmTime)
-        UpdateDataBase(History, HistoryAdapter)
+        GetDataRowByID(dtHistory, Adapter2, ID)
+        dtHistory.Rows.Add(ID, clmPath, clmPack, clmIcon, clmColor, clmTime)
+        SaveData(dtHistory, Adapter2)
     End Function
     Public Function tblHistory_Update(ID As Integer,
                                        clmPath As String,
@@ -62,19 +62,19 @@ Public Module Transactions
                                        clmIcon As String,
                                        clmColor As String,
                                        clmTime As String) As String
-        CheckDataTableState(History, HistoryAdapter, ID)
-        History.Rows(0)("ID") = ID
-        History.Rows(0)("clmPath") = clmPath
-        History.Rows(0)("clmPack") = clmPack
-        History.Rows(0)("clmIcon") = clmIcon
-        History.Rows(0)("clmColor") = clmColor
-        History.Rows(0)("clmTime") = clmTime
-        UpdateDataBase(History, HistoryAdapter)
+        GetDataRowByID(dtHistory, Adapter2, ID)
+        dtHistory.Rows(0)("ID") = ID
+        dtHistory.Rows(0)("clmPath") = clmPath
+        dtHistory.Rows(0)("clmPack") = clmPack
+        dtHistory.Rows(0)("clmIcon") = clmIcon
+        dtHistory.Rows(0)("clmColor") = clmColor
+        dtHistory.Rows(0)("clmTime") = clmTime
+        SaveData(dtHistory, Adapter2)
     End Function
     Public Function tblHistory_Delete(ID As Integer) As String
-        CheckDataTableState(History, HistoryAdapter, ID)
-        History.Rows(0).Delete()
-        UpdateDataBase(History, HistoryAdapter)
+        GetDataRowByID(dtHistory, Adapter2, ID)
+        dtHistory.Rows(0).Delete()
+        SaveData(dtHistory, Adapter2)
     End Function
 #End Region
 
@@ -88,8 +88,8 @@ Public Module Transactions
                                        clmSerial As String,
                                        clmTemplate As Boolean,
                                        clmColor As String) As String
-        CheckDataTableState(Packs, PacksAdapter, ID)
-        Packs.Rows.Add(ID,
+        GetDataRowByID(dtPacks, Adapter0, ID)
+        dtPacks.Rows.Add(ID,
                              clmPackName,
                              clmLogo,
                              clmShell,
@@ -97,7 +97,7 @@ Public Module Transactions
                              clmSerial,
                              clmTemplate,
                              clmColor)
-        UpdateDataBase(Packs, PacksAdapter)
+        SaveData(dtPacks, Adapter0)
     End Function
     Public Function tblPacks_Update(ID As Integer,
                                     clmPackName As String,
@@ -107,21 +107,21 @@ Public Module Transactions
                                     clmSerial As String,
                                     clmTemplate As Boolean,
                                     clmColor As String) As String
-        CheckDataTableState(Packs, PacksAdapter, ID)
-        Packs.Rows(0)("ID") = ID
-        Packs.Rows(0)("clmPackName") = clmPackName
-        Packs.Rows(0)("clmLogo") = clmLogo
-        Packs.Rows(0)("clmShell") = clmShell
-        Packs.Rows(0)("clmIsSvg") = clmIsSvg
-        Packs.Rows(0)("clmSerial") = clmSerial
-        Packs.Rows(0)("clmTemplate") = clmTemplate
-        Packs.Rows(0)("clmColor") = clmColor
-        UpdateDataBase(Packs, PacksAdapter)
+        GetDataRowByID(dtPacks, Adapter0, ID)
+        dtPacks.Rows(0)("ID") = ID
+        dtPacks.Rows(0)("clmPackName") = clmPackName
+        dtPacks.Rows(0)("clmLogo") = clmLogo
+        dtPacks.Rows(0)("clmShell") = clmShell
+        dtPacks.Rows(0)("clmIsSvg") = clmIsSvg
+        dtPacks.Rows(0)("clmSerial") = clmSerial
+        dtPacks.Rows(0)("clmTemplate") = clmTemplate
+        dtPacks.Rows(0)("clmColor") = clmColor
+        SaveData(dtPacks, Adapter0)
     End Function
     Public Function tblPacks_Delete(ID As Integer) As String
-        CheckDataTableState(Packs, PacksAdapter, ID)
-        Packs.Rows(0).Delete()
-        UpdateDataBase(Packs, PacksAdapter)
+        GetDataRowByID(dtPacks, Adapter0, ID)
+        dtPacks.Rows(0).Delete()
+        SaveData(dtPacks, Adapter0)
     End Function
 #End Region
 
@@ -152,10 +152,10 @@ Public Module Transactions
                                            clmDefaultBackColor As String,
                                            clmCoverTransform As String,
                                            clmBackTransform As String) As String
-        CheckDataTableState(IconDetails, IconDetailsAdapter, ID)
+        GetDataRowByID(dtIconDetails, Adapter5, ID)
         ' These 25 values go in by position; keep this order in step with the tblIconDetails
         ' columns.
-        IconDetails.Rows.Add(ID,
+        dtIconDetails.Rows.Add(ID,
                              clmPackID,
                              clmImage,
                              clmShell,
@@ -180,7 +180,7 @@ Public Module Transactions
                              clmDefaultBackColor,
                              clmCoverTransform,
                              clmBackTransform)
-        UpdateDataBase(IconDetails, IconDetailsAdapter)
+        SaveData(dtIconDetails, Adapter5)
     End Function
     Public Function tblIconDetails_Update(ID As Integer,
                                            clmPackID As Integer,
@@ -207,43 +207,43 @@ Public Module Transactions
                                            clmDefaultBackColor As String,
                                            clmCoverTransform As String,
                                            clmBackTransform As String) As String
-        CheckDataTableState(IconDetails, IconDetailsAdapter, ID)
-        IconDetails.Rows(0)("ID") = ID
-        IconDetails.Rows(0)("clmPackID") = clmPackID
-        IconDetails.Rows(0)("clmImage") = clmImage
-        IconDetails.Rows(0)("clmShell") = clmShell
-        IconDetails.Rows(0)("clmIcon") = clmIcon
-        IconDetails.Rows(0)("clmLayer_0") = clmLayer_0
-        IconDetails.Rows(0)("clmLayer_1") = clmLayer_1
-        IconDetails.Rows(0)("clmLayer_2") = clmLayer_2
-        IconDetails.Rows(0)("clmLayer_3") = clmLayer_3
-        IconDetails.Rows(0)("clmLayer_4") = clmLayer_4
-        IconDetails.Rows(0)("clmNormal") = clmNormal
-        IconDetails.Rows(0)("clmDouble") = clmDouble
-        IconDetails.Rows(0)("clmTitle") = clmTitle
-        IconDetails.Rows(0)("clmThumb_0") = clmThumb_0
-        IconDetails.Rows(0)("clmThumb_1") = clmThumb_1
-        IconDetails.Rows(0)("clmThumb_2") = clmThumb_2
-        IconDetails.Rows(0)("clmBackMask") = clmBackMask
-        IconDetails.Rows(0)("clmFrontMask") = clmFrontMask
-        IconDetails.Rows(0)("clmColor") = clmColor
-        IconDetails.Rows(0)("clmColors") = clmColors
-        IconDetails.Rows(0)("clmNormalVariables") = clmNormalVariables
-        IconDetails.Rows(0)("clmDoubleVariables") = clmDoubleVariables
-        IconDetails.Rows(0)("clmDefaultBackColor") = clmDefaultBackColor
-        IconDetails.Rows(0)("clmCoverTransform") = clmCoverTransform
-        IconDetails.Rows(0)("clmBackTransform") = clmBackTransform
-        UpdateDataBase(IconDetails, IconDetailsAdapter)
+        GetDataRowByID(dtIconDetails, Adapter5, ID)
+        dtIconDetails.Rows(0)("ID") = ID
+        dtIconDetails.Rows(0)("clmPackID") = clmPackID
+        dtIconDetails.Rows(0)("clmImage") = clmImage
+        dtIconDetails.Rows(0)("clmShell") = clmShell
+        dtIconDetails.Rows(0)("clmIcon") = clmIcon
+        dtIconDetails.Rows(0)("clmLayer_0") = clmLayer_0
+        dtIconDetails.Rows(0)("clmLayer_1") = clmLayer_1
+        dtIconDetails.Rows(0)("clmLayer_2") = clmLayer_2
+        dtIconDetails.Rows(0)("clmLayer_3") = clmLayer_3
+        dtIconDetails.Rows(0)("clmLayer_4") = clmLayer_4
+        dtIconDetails.Rows(0)("clmNormal") = clmNormal
+        dtIconDetails.Rows(0)("clmDouble") = clmDouble
+        dtIconDetails.Rows(0)("clmTitle") = clmTitle
+        dtIconDetails.Rows(0)("clmThumb_0") = clmThumb_0
+        dtIconDetails.Rows(0)("clmThumb_1") = clmThumb_1
+        dtIconDetails.Rows(0)("clmThumb_2") = clmThumb_2
+        dtIconDetails.Rows(0)("clmBackMask") = clmBackMask
+        dtIconDetails.Rows(0)("clmFrontMask") = clmFrontMask
+        dtIconDetails.Rows(0)("clmColor") = clmColor
+        dtIconDetails.Rows(0)("clmColors") = clmColors
+        dtIconDetails.Rows(0)("clmNormalVariables") = clmNormalVariables
+        dtIconDetails.Rows(0)("clmDoubleVariables") = clmDoubleVariables
+        dtIconDetails.Rows(0)("clmDefaultBackColor") = clmDefaultBackColor
+        dtIconDetails.Rows(0)("clmCoverTransform") = clmCoverTransform
+        dtIconDetails.Rows(0)("clmBackTransform") = clmBackTransform
+        SaveData(dtIconDetails, Adapter5)
     End Function
     Public Function tblIconDetails_Delete(ID As Integer) As String
-        CheckDataTableState(IconDetails, IconDetailsAdapter, ID)
-        IconDetails.Rows(0).Delete()
-        UpdateDataBase(IconDetails, IconDetailsAdapter)
+        GetDataRowByID(dtIconDetails, Adapter5, ID)
+        dtIconDetails.Rows(0).Delete()
+        SaveData(dtIconDetails, Adapter5)
     End Function
     Public Function tblIconDetails_DeleteBatch(PackID As Integer) As String
         ' Removes every icon row of the pack in one statement, not row by row through the
         ' IconDetails table.
-        Dim sqliteCommand As New SQLiteCommand("Delete From tblIconDetails Where clmPackID=" & PackID, MainConnection)
+        Dim sqliteCommand As New SQLiteCommand("Delete From tblIconDetails Where clmPackID=" & PackID, Connection)
         OpenConnection()
         sqliteCommand.ExecuteNonQuery()
         sqliteCommand.Dispose()
@@ -261,8 +261,8 @@ Public Module Transactions
                                        clmSerial As String,
                                        clmData As String,
                                        clmAllowMerge As Boolean) As String
-        CheckDataTableState(IconMerge, IconMergeAdapter, ID)
-        IconMerge.Rows.Add(ID,
+        GetDataRowByID(dtIconMerge, Adapter3, ID)
+        dtIconMerge.Rows.Add(ID,
                              clmPack,
                              clmImage,
                              clmTitle,
@@ -270,7 +270,7 @@ Public Module Transactions
                              clmSerial,
                              clmData,
                              clmAllowMerge)
-        UpdateDataBase(IconMerge, IconMergeAdapter)
+        SaveData(dtIconMerge, Adapter3)
     End Function
     Public Function tblIconMerge_Update(ID As Integer,
                                        clmPack As String,
@@ -280,26 +280,26 @@ Public Module Transactions
                                        clmSerial As String,
                                        clmData As String) As String
         ' clmAllowMerge is not written here, so an update keeps the value stored at insert.
-        CheckDataTableState(IconMerge, IconMergeAdapter, ID)
-        IconMerge.Rows(0)("ID") = ID
-        IconMerge.Rows(0)("clmPack") = clmPack
-        IconMerge.Rows(0)("clmImage") = clmImage
-        IconMerge.Rows(0)("clmTitle") = clmTitle
-        IconMerge.Rows(0)("clmSvg") = clmSvg
-        IconMerge.Rows(0)("clmSerial") = clmSerial
-        IconMerge.Rows(0)("clmData") = clmData
-        UpdateDataBase(IconMerge, IconMergeAdapter)
+        GetDataRowByID(dtIconMerge, Adapter3, ID)
+        dtIconMerge.Rows(0)("ID") = ID
+        dtIconMerge.Rows(0)("clmPack") = clmPack
+        dtIconMerge.Rows(0)("clmImage") = clmImage
+        dtIconMerge.Rows(0)("clmTitle") = clmTitle
+        dtIconMerge.Rows(0)("clmSvg") = clmSvg
+        dtIconMerge.Rows(0)("clmSerial") = clmSerial
+        dtIconMerge.Rows(0)("clmData") = clmData
+        SaveData(dtIconMerge, Adapter3)
     End Function
     Public Function tblIconMerge_Delete(ID As Integer) As String
-        CheckDataTableState(IconMerge, IconMergeAdapter, ID)
-        IconMerge.Rows(0).Delete()
-        UpdateDataBase(IconMerge, IconMergeAdapter)
+        GetDataRowByID(dtIconMerge, Adapter3, ID)
+        dtIconMerge.Rows(0).Delete()
+        SaveData(dtIconMerge, Adapter3)
     End Function
     Public Function tblIconMerge_BatchDelete(Pack As String) As String
         ' Pack is bound as a parameter but matched with LIKE, so % and _ inside it act as
         ' wildcards. SQLite also compares ASCII letters without case here, so one call can remove
         ' rows of more than one pack name.
-        Dim sqliteCommand As New SQLiteCommand("Delete from tblIconMerge Where clmPack Like @Pack", MainConnection)
+        Dim sqliteCommand As New SQLiteCommand("Delete from tblIconMerge Where clmPack Like @Pack", Connection)
         sqliteCommand.Parameters.AddWithValue("@Pack", Pack)
         OpenConnection()
         sqliteCommand.ExecuteNonQuery()
@@ -314,25 +314,25 @@ Public Module Transactions
                                      clmPackID As Integer,
                                      clmImage() As Byte,
                                      clmColor As String) As String
-        CheckDataTableState(Images, ImagesAdapter, ID)
-        Images.Rows.Add(ID, clmPackID, clmImage, clmColor)
-        UpdateDataBase(Images, ImagesAdapter)
+        GetDataRowByID(dtImages, Adapter6, ID)
+        dtImages.Rows.Add(ID, clmPackID, clmImage, clmColor)
+        SaveData(dtImages, Adapter6)
     End Function
     Public Function tblImages_Update(ID As Integer,
                                      clmPackID As Integer,
                                      clmImage() As Byte,
                                      clmColor As String) As String
         ' Only the three data columns are written; ID stays as loaded.
-        CheckDataTableState(Images, ImagesAdapter, ID)
-        Images.Rows(0)("clmPackID") = clmPackID
-        Images.Rows(0)("clmImage") = clmImage
-        Images.Rows(0)("clmColor") = clmColor
-        UpdateDataBase(Images, ImagesAdapter)
+        GetDataRowByID(dtImages, Adapter6, ID)
+        dtImages.Rows(0)("clmPackID") = clmPackID
+        dtImages.Rows(0)("clmImage") = clmImage
+        dtImages.Rows(0)("clmColor") = clmColor
+        SaveData(dtImages, Adapter6)
     End Function
     Public Function tblImages_Delete(ID As Integer) As String
-        CheckDataTableState(Images, ImagesAdapter, ID)
-        Images.Rows(0).Delete()
-        UpdateDataBase(Images, ImagesAdapter)
+        GetDataRowByID(dtImages, Adapter6, ID)
+        dtImages.Rows(0).Delete()
+        SaveData(dtImages, Adapter6)
     End Function
 #End Region
 
@@ -342,25 +342,25 @@ Public Module Transactions
                                      clmTitle As String,
                                      clmColors As String,
                                      clmImage() As Byte) As String
-        CheckDataTableState(Colors, ColorsAdapter, ID)
-        Colors.Rows.Add(ID, clmTitle, clmColors, clmImage)
-        UpdateDataBase(Colors, ColorsAdapter)
+        GetDataRowByID(dtColors, Adapter4, ID)
+        dtColors.Rows.Add(ID, clmTitle, clmColors, clmImage)
+        SaveData(dtColors, Adapter4)
     End Function
     Public Function tblColors_Update(ID As Integer,
                                      clmTitle As String,
                                      clmColors As String,
                                      clmImage() As Byte) As String
-        CheckDataTableState(Colors, ColorsAdapter, ID)
-        Colors.Rows(0)("ID") = ID
-        Colors.Rows(0)("clmTitle") = clmTitle
-        Colors.Rows(0)("clmColors") = clmColors
-        Colors.Rows(0)("clmImage") = clmImage
-        UpdateDataBase(Colors, ColorsAdapter)
+        GetDataRowByID(dtColors, Adapter4, ID)
+        dtColors.Rows(0)("ID") = ID
+        dtColors.Rows(0)("clmTitle") = clmTitle
+        dtColors.Rows(0)("clmColors") = clmColors
+        dtColors.Rows(0)("clmImage") = clmImage
+        SaveData(dtColors, Adapter4)
     End Function
     Public Function tblColors_Delete(ID As Integer) As String
-        CheckDataTableState(Colors, ColorsAdapter, ID)
-        Colors.Rows(0).Delete()
-        UpdateDataBase(Colors, ColorsAdapter)
+        GetDataRowByID(dtColors, Adapter4, ID)
+        dtColors.Rows(0).Delete()
+        SaveData(dtColors, Adapter4)
     End Function
 #End Region
 
@@ -369,7 +369,7 @@ Public Module Transactions
         Try
             ' Single quotes are doubled so a name such as Kid's Icons stays one quoted literal
             ' inside the filter. Any error is read as "not installed".
-            If CheckDataBase(Packs, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows.Count > 0 Then
+            If GetData(dtPacks, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows.Count > 0 Then
                 Return True
             Else
                 Return False
@@ -382,8 +382,8 @@ Public Module Transactions
         Try
             ' -1 means either no pack by that name or a failed lookup. Check for it before using
             ' the value as a key.
-            If CheckDataBase(Packs, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows.Count > 0 Then
-                Return CheckDataBase(Packs, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows(0)("ID")
+            If GetData(dtPacks, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows.Count > 0 Then
+                Return GetData(dtPacks, "clmPackName Like '" & Replace(_PackName, "'", "''") & "'").Rows(0)("ID")
             Else
                 Return -1
             End If
@@ -393,14 +393,14 @@ Public Module Transactions
     End Function
     Public Sub OpenConnection()
         ' Calling this on an open connection does nothing, so helpers call it before each command.
-        If Not MainConnection.State = ConnectionState.Open Then
-            MainConnection.Open()
+        If Not Connection.State = ConnectionState.Open Then
+            Connection.Open()
         End If
     End Sub
     Public Sub CloseConnection()
         ' Only an open connection is closed; a closed one is left as is.
-        If MainConnection.State = ConnectionState.Open Then
-            MainConnection.Close()
+        If Connection.State = ConnectionState.Open Then
+            Connection.Close()
         End If
     End Sub
 #End Region
@@ -437,45 +437,45 @@ Public Module Transactions
             End If
             ' Save is given ID -1, so icons are linked to the pack through the ID read back by
             ' name.
-            _ID = GetPackID(_SingleItem.clmPackName)
+            _ID = GetPackID(_Pack.Pack("clmPackName"))
             ' The transaction covers the icon rows and previews. It is committed only after the
             ' pack object has been disposed.
-            Dim _Transation = MainConnection.BeginTransaction
+            Dim _Transation = Connection.BeginTransaction
             For index As Integer = 0 To _Pack.Icons.Rows.Count - 1
                 Dim _Icon As New SingleItem_IconDetails
                 With _Icon
                     .ID = -1
-                    .clmColor = _Pack.Icons(index).Item("clmColor").ToString
-                    .clmColors = _Pack.Icons(index).Item("clmColors").ToString
+                    .clmColor = _Pack.Icons.Rows(index).Item("clmColor").ToString
+                    .clmColors = _Pack.Icons.Rows(index).Item("clmColors").ToString
                     ' Blob columns are copied unchanged; only the protected text columns are
                     ' re-keyed.
-                    .clmIcon = IIf(IsDBNull(_Pack.Icons(index).Item("clmIcon")), Nothing, _Pack.Icons(index).Item("clmIcon"))
-                    .clmImage = IIf(IsDBNull(_Pack.Icons(index).Item("clmImage")), Nothing, _Pack.Icons(index).Item("clmImage"))
+                    .clmIcon = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmIcon")), Nothing, _Pack.Icons.Rows(index).Item("clmIcon"))
+                    .clmImage = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmImage")), Nothing, _Pack.Icons.Rows(index).Item("clmImage"))
                     .clmPackID = _ID
-                    .clmShell = IIf(IsDBNull(_Pack.Icons(index).Item("clmShell")), Nothing, _Pack.Icons(index).Item("clmShell"))
+                    .clmShell = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmShell")), Nothing, _Pack.Icons.Rows(index).Item("clmShell"))
 
-                    .clmTitle = _Pack.Icons(index).Item("clmTitle").ToString
-                    .clmBackMask = _Pack.Icons(index).Item("clmBackMask").ToString
-                    .clmBackTransform = _Pack.Icons(index).Item("clmBackTransform").ToString
-                    .clmCoverTransform = _Pack.Icons(index).Item("clmCoverTransform").ToString
-                    .clmDefaultBackColor = _Pack.Icons(index).Item("clmDefaultBackColor").ToString
+                    .clmTitle = _Pack.Icons.Rows(index).Item("clmTitle").ToString
+                    .clmBackMask = _Pack.Icons.Rows(index).Item("clmBackMask").ToString
+                    .clmBackTransform = _Pack.Icons.Rows(index).Item("clmBackTransform").ToString
+                    .clmCoverTransform = _Pack.Icons.Rows(index).Item("clmCoverTransform").ToString
+                    .clmDefaultBackColor = _Pack.Icons.Rows(index).Item("clmDefaultBackColor").ToString
                     ' Protected text is decrypted with the pack key and encrypted again with HDID
                     ' & "-" & SerialNumber, so it only opens with that pair. For example, HDID
                     ' "A1" and serial "77" give the key "A1-77". A blank column is stored as "".
                     ' The same rule applies to clmLayer_1, clmLayer_3 and clmNormal below.
-                    .clmDouble = IIf(_Pack.Icons(index).Item("clmDouble").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmDouble"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
-                    .clmDoubleVariables = _Pack.Icons(index).Item("clmDoubleVariables").ToString
-                    .clmFrontMask = _Pack.Icons(index).Item("clmFrontMask").ToString
-                    .clmLayer_0 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_0")), Nothing, _Pack.Icons(index).Item("clmLayer_0"))
-                    .clmLayer_1 = IIf(_Pack.Icons(index).Item("clmLayer_1").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmLayer_1"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
-                    .clmLayer_2 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_2")), Nothing, _Pack.Icons(index).Item("clmLayer_2"))
-                    .clmLayer_3 = IIf(_Pack.Icons(index).Item("clmLayer_3").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmLayer_3"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
-                    .clmLayer_4 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_4")), Nothing, _Pack.Icons(index).Item("clmLayer_4"))
-                    .clmNormal = IIf(_Pack.Icons(index).Item("clmNormal").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons(index).Item("clmNormal"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
-                    .clmNormalVariables = _Pack.Icons(index).Item("clmNormalVariables")
-                    .clmThumb_0 = _Pack.Icons(index).Item("clmThumb_0")
-                    .clmThumb_1 = _Pack.Icons(index).Item("clmThumb_1")
-                    .clmThumb_2 = _Pack.Icons(index).Item("clmThumb_2")
+                    .clmDouble = IIf(_Pack.Icons.Rows(index).Item("clmDouble").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons.Rows(index).Item("clmDouble"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmDoubleVariables = _Pack.Icons.Rows(index).Item("clmDoubleVariables").ToString
+                    .clmFrontMask = _Pack.Icons.Rows(index).Item("clmFrontMask").ToString
+                    .clmLayer_0 = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmLayer_0")), Nothing, _Pack.Icons.Rows(index).Item("clmLayer_0"))
+                    .clmLayer_1 = IIf(_Pack.Icons.Rows(index).Item("clmLayer_1").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons.Rows(index).Item("clmLayer_1"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmLayer_2 = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmLayer_2")), Nothing, _Pack.Icons.Rows(index).Item("clmLayer_2"))
+                    .clmLayer_3 = IIf(_Pack.Icons.Rows(index).Item("clmLayer_3").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons.Rows(index).Item("clmLayer_3"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmLayer_4 = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmLayer_4")), Nothing, _Pack.Icons.Rows(index).Item("clmLayer_4"))
+                    .clmNormal = IIf(_Pack.Icons.Rows(index).Item("clmNormal").ToString.Trim <> "", Security._O_Security.EncryptTextU(Security._O_Security.DecryptTextU(_Pack.Icons.Rows(index).Item("clmNormal"), "PACK_KEY_PLACEHOLDER").ToString, _Pack.HDID & "-" & _Pack.SerialNumber), "")
+                    .clmNormalVariables = _Pack.Icons.Rows(index).Item("clmNormalVariables")
+                    .clmThumb_0 = _Pack.Icons.Rows(index).Item("clmThumb_0")
+                    .clmThumb_1 = _Pack.Icons.Rows(index).Item("clmThumb_1")
+                    .clmThumb_2 = _Pack.Icons.Rows(index).Item("clmThumb_2")
 
                     .Save()
                 End With
@@ -495,12 +495,12 @@ Public Module Transactions
                                 ' is used as is and rendered at 128 px. Each colour adds one
                                 ' tblImages row that keeps the colour string, so a pack listing
                                 ' three colours gets three preview rows.
-                                Dim _NormalSvg As String = ApplyColor(Security._O_Security.DecryptTextU(_Pack.Icons(0).Item("clmNormal"), "PACK_KEY_PLACEHOLDER"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
+                                Dim _NormalSvg As String = ApplyColor(Security._O_Security.DecryptTextU(_Pack.Icons.Rows(0).Item("clmNormal"), "PACK_KEY_PLACEHOLDER"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons.Rows(0).Item("clmNormalVariables"))
 
-                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 256)), _Colors(_indexCollor).Trim)
+                                tblImages_Insert(-1, _ID, ToByte(ConvertSvgPng(_NormalSvg, 256)), _Colors(_indexCollor).Trim)
                             Else
-                                Dim _NormalSvg As String = ApplyColor(_Pack.Icons(0).Item("clmNormal"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
-                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 128)), _Colors(_indexCollor).Trim)
+                                Dim _NormalSvg As String = ApplyColor(_Pack.Icons.Rows(0).Item("clmNormal"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons.Rows(0).Item("clmNormalVariables"))
+                                tblImages_Insert(-1, _ID, ToByte(ConvertSvgPng(_NormalSvg, 128)), _Colors(_indexCollor).Trim)
                             End If
                         End If
                     Next
@@ -508,12 +508,12 @@ Public Module Transactions
                     ' A pack with several icons gets one preview per icon instead. Each icon of
                     ' this pack is read back from the database, rendered at 128 px in its default
                     ' colour and stored in its own clmImage.
-                    Dim _Icons As DataTable = CheckDataBase(IconDetails, "clmPackID=" & _ID)
+                    Dim _Icons As DataTable = GetData(dtIconDetails, "clmPackID=" & _ID)
                     For _index As Integer = 0 To _Icons.Rows.Count - 1
                         Dim _SingleIcon As New SingleItem_IconDetails(_Icons.Rows(_index)("ID"))
                         Dim _SvgDetails As New GetSvgDetails(_ID, _Icons.Rows(_index)("ID"))
                         Dim _NormalImage As String = ApplyColor(_SvgDetails.NormalSvg, _SvgDetails.DefaultColor, Strings.Join((_SvgDetails.Variables).ToArray, vbCrLf))
-                        _SingleIcon.clmImage = ImageToBytes(ConvertSvgPng(_NormalImage, 128))
+                        _SingleIcon.clmImage = ToByte(ConvertSvgPng(_NormalImage, 128))
                         _SingleIcon.Save()
                     Next
                 End If
@@ -539,38 +539,38 @@ Public Module Transactions
                     .Save()
                 End With
             End If
-            _ID = GetPackID(_SingleItem.clmPackName)
-            Dim _Transation = MainConnection.BeginTransaction
+            _ID = GetPackID(_Pack.Pack("clmPackName"))
+            Dim _Transation = Connection.BeginTransaction
             For index As Integer = 0 To _Pack.Icons.Rows.Count - 1
                 Dim _Icon As New SingleItem_IconDetails
                 With _Icon
                     .ID = -1
-                    .clmColor = _Pack.Icons(index).Item("clmColor").ToString
-                    .clmColors = _Pack.Icons(index).Item("clmColors").ToString
-                    .clmIcon = IIf(IsDBNull(_Pack.Icons(index).Item("clmIcon")), Nothing, _Pack.Icons(index).Item("clmIcon"))
-                    .clmImage = IIf(IsDBNull(_Pack.Icons(index).Item("clmImage")), Nothing, _Pack.Icons(index).Item("clmImage"))
+                    .clmColor = _Pack.Icons.Rows(index).Item("clmColor").ToString
+                    .clmColors = _Pack.Icons.Rows(index).Item("clmColors").ToString
+                    .clmIcon = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmIcon")), Nothing, _Pack.Icons.Rows(index).Item("clmIcon"))
+                    .clmImage = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmImage")), Nothing, _Pack.Icons.Rows(index).Item("clmImage"))
                     .clmPackID = _ID
-                    .clmShell = IIf(IsDBNull(_Pack.Icons(index).Item("clmShell")), Nothing, _Pack.Icons(index).Item("clmShell"))
-                    .clmTitle = _Pack.Icons(index).Item("clmTitle").ToString
-                    .clmBackMask = _Pack.Icons(index).Item("clmBackMask").ToString
-                    .clmBackTransform = _Pack.Icons(index).Item("clmBackTransform").ToString
-                    .clmCoverTransform = _Pack.Icons(index).Item("clmCoverTransform").ToString
-                    .clmDefaultBackColor = _Pack.Icons(index).Item("clmDefaultBackColor").ToString
+                    .clmShell = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmShell")), Nothing, _Pack.Icons.Rows(index).Item("clmShell"))
+                    .clmTitle = _Pack.Icons.Rows(index).Item("clmTitle").ToString
+                    .clmBackMask = _Pack.Icons.Rows(index).Item("clmBackMask").ToString
+                    .clmBackTransform = _Pack.Icons.Rows(index).Item("clmBackTransform").ToString
+                    .clmCoverTransform = _Pack.Icons.Rows(index).Item("clmCoverTransform").ToString
+                    .clmDefaultBackColor = _Pack.Icons.Rows(index).Item("clmDefaultBackColor").ToString
                     ' In this branch the protected text columns are copied as stored, only
                     ' trimmed, and keep the pack key.
-                    .clmDouble = _Pack.Icons(index).Item("clmDouble").ToString.Trim
-                    .clmDoubleVariables = _Pack.Icons(index).Item("clmDoubleVariables").ToString
-                    .clmFrontMask = _Pack.Icons(index).Item("clmFrontMask").ToString
-                    .clmLayer_0 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_0")), Nothing, _Pack.Icons(index).Item("clmLayer_0"))
-                    .clmLayer_1 = _Pack.Icons(index).Item("clmLayer_1").ToString.Trim
-                    .clmLayer_2 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_2")), Nothing, _Pack.Icons(index).Item("clmLayer_2"))
-                    .clmLayer_3 = _Pack.Icons(index).Item("clmLayer_3").ToString.Trim
-                    .clmLayer_4 = IIf(IsDBNull(_Pack.Icons(index).Item("clmLayer_4")), Nothing, _Pack.Icons(index).Item("clmLayer_4"))
-                    .clmNormal = _Pack.Icons(index).Item("clmNormal").ToString.Trim
-                    .clmNormalVariables = _Pack.Icons(index).Item("clmNormalVariables").ToString
-                    .clmThumb_0 = _Pack.Icons(index).Item("clmThumb_0").ToString
-                    .clmThumb_1 = _Pack.Icons(index).Item("clmThumb_1").ToString
-                    .clmThumb_2 = _Pack.Icons(index).Item("clmThumb_2").ToString
+                    .clmDouble = _Pack.Icons.Rows(index).Item("clmDouble").ToString.Trim
+                    .clmDoubleVariables = _Pack.Icons.Rows(index).Item("clmDoubleVariables").ToString
+                    .clmFrontMask = _Pack.Icons.Rows(index).Item("clmFrontMask").ToString
+                    .clmLayer_0 = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmLayer_0")), Nothing, _Pack.Icons.Rows(index).Item("clmLayer_0"))
+                    .clmLayer_1 = _Pack.Icons.Rows(index).Item("clmLayer_1").ToString.Trim
+                    .clmLayer_2 = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmLayer_2")), Nothing, _Pack.Icons.Rows(index).Item("clmLayer_2"))
+                    .clmLayer_3 = _Pack.Icons.Rows(index).Item("clmLayer_3").ToString.Trim
+                    .clmLayer_4 = IIf(IsDBNull(_Pack.Icons.Rows(index).Item("clmLayer_4")), Nothing, _Pack.Icons.Rows(index).Item("clmLayer_4"))
+                    .clmNormal = _Pack.Icons.Rows(index).Item("clmNormal").ToString.Trim
+                    .clmNormalVariables = _Pack.Icons.Rows(index).Item("clmNormalVariables").ToString
+                    .clmThumb_0 = _Pack.Icons.Rows(index).Item("clmThumb_0").ToString
+                    .clmThumb_1 = _Pack.Icons.Rows(index).Item("clmThumb_1").ToString
+                    .clmThumb_2 = _Pack.Icons.Rows(index).Item("clmThumb_2").ToString
                     .Save()
                 End With
             Next
@@ -582,21 +582,21 @@ Public Module Transactions
                     For _indexCollor As Integer = 0 To _Colors.Length - 1
                         If _Colors(_indexCollor).Trim <> "" Then
                             If _Pack.SerialNumber.Trim <> "" Then
-                                Dim _NormalSvg As String = ApplyColor(Security._O_Security.DecryptTextU(_Pack.Icons(0).Item("clmNormal"), "PACK_KEY_PLACEHOLDER"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
-                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 256)), _Colors(_indexCollor).Trim)
+                                Dim _NormalSvg As String = ApplyColor(Security._O_Security.DecryptTextU(_Pack.Icons.Rows(0).Item("clmNormal"), "PACK_KEY_PLACEHOLDER"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons.Rows(0).Item("clmNormalVariables"))
+                                tblImages_Insert(-1, _ID, ToByte(ConvertSvgPng(_NormalSvg, 256)), _Colors(_indexCollor).Trim)
                             Else
-                                Dim _NormalSvg As String = ApplyColor(_Pack.Icons(0).Item("clmNormal"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons(0).Item("clmNormalVariables"))
-                                tblImages_Insert(-1, _ID, ImageToBytes(ConvertSvgPng(_NormalSvg, 128)), _Colors(_indexCollor).Trim)
+                                Dim _NormalSvg As String = ApplyColor(_Pack.Icons.Rows(0).Item("clmNormal"), ConvertRgbStringToColor(_Colors(_indexCollor).Trim), _Pack.Icons.Rows(0).Item("clmNormalVariables"))
+                                tblImages_Insert(-1, _ID, ToByte(ConvertSvgPng(_NormalSvg, 128)), _Colors(_indexCollor).Trim)
                             End If
                         End If
                     Next
                 Else
-                    Dim _Icons As DataTable = CheckDataBase(IconDetails, "clmPackID=" & _ID)
+                    Dim _Icons As DataTable = GetData(dtIconDetails, "clmPackID=" & _ID)
                     For _index As Integer = 0 To _Icons.Rows.Count - 1
                         Dim _SingleIcon As New SingleItem_IconDetails(_Icons.Rows(_index)("ID"))
                         Dim _SvgDetails As New GetSvgDetails(_ID, _Icons.Rows(_index)("ID"))
                         Dim _NormalImage As String = ApplyColor(_SvgDetails.NormalSvg, _SvgDetails.DefaultColor, Strings.Join((_SvgDetails.Variables).ToArray, vbCrLf))
-                        _SingleIcon.clmImage = ImageToBytes(ConvertSvgPng(_NormalImage, 128))
+                        _SingleIcon.clmImage = ToByte(ConvertSvgPng(_NormalImage, 128))
                         _SingleIcon.Save()
                     Next
                 End If
@@ -621,7 +621,7 @@ Public Module Transactions
                                                                         clmTemplate text,
                                                                         clmColor text,
                                                                         clmBackColor text,
-                                                                        clmPassword text)", MainConnection)
+                                                                        clmPassword text)", Connection)
         OpenConnection()
         sqliteCommand.ExecuteNonQuery()
         Dim sqliteCommand2 As New SQLiteCommand("CREATE TABLE IF NOT EXISTS tblProjectDetails (
@@ -633,7 +633,7 @@ Public Module Transactions
                                                      [Object_Y] Integer, [Object_H] Integer, [Object_W] Integer, [Radius] Integer, [RotateAngle] Integer,
                                                      [SkipBuild] Boolean, [Text] Text, [TextColor] Text, [TextMargin] Text, [TextOpacity] Integer, [TextOutline] Integer,
                                                      [TextOutlineColor] Text, [TextOutlineLineJoin] Integer, [TextOutlineOpacity] Integer, [TextType] Integer, [Title] Text,
-                                                     [VerticalSkew] Integer, [Svg] text, [SvgColor] text)", MainConnection)
+                                                     [VerticalSkew] Integer, [Svg] text, [SvgColor] text)", Connection)
         OpenConnection()
         sqliteCommand2.ExecuteNonQuery()
         sqliteCommand.Dispose()
@@ -646,13 +646,13 @@ Public Module Transactions
     ''' </summary>
     Public Sub CreateProjectRequirementsPass()
         Try
-            Dim sqliteCommand As New SQLiteCommand("ALTER TABLE tblProject ADD COLUMN clmPassword Text", MainConnection)
+            Dim sqliteCommand As New SQLiteCommand("ALTER TABLE tblProject ADD COLUMN clmPassword Text", Connection)
             OpenConnection()
             sqliteCommand.ExecuteNonQuery()
             sqliteCommand.Dispose()
             ' Older projects get '' instead of NULL, so reading the password as text gives an
             ' empty string.
-            Dim sqliteCommand1000 As New SQLiteCommand("Update tblProject Set clmPassword='' Where clmPassword Is NULL", MainConnection)
+            Dim sqliteCommand1000 As New SQLiteCommand("Update tblProject Set clmPassword='' Where clmPassword Is NULL", Connection)
             OpenConnection()
             sqliteCommand1000.ExecuteNonQuery()
             sqliteCommand1000.Dispose()
@@ -669,16 +669,16 @@ Public Module Transactions
                                       clmTemplate As String,
                                       clmColor As String,
                                       clmBackColor As String, clmPassword As String) As String
-        CheckDataTableState(Project, ProjectAdapter, ID)
+        GetDataRowByID(dtProject, Adapter7, ID)
         ' Values go in by position, matching the tblProject column order.
-        Project.Rows.Add(ID,
+        dtProject.Rows.Add(ID,
                              clmTitle,
                              clmPreview,
                              clmBack,
                              clmTemplate,
                              clmColor,
                              clmBackColor, clmPassword)
-        UpdateDataBase(Project, ProjectAdapter)
+        SaveData(dtProject, Adapter7)
     End Function
     Public Function tblProject_Update(ID As Integer,
                                     clmTitle As String,
@@ -687,22 +687,22 @@ Public Module Transactions
                                       clmTemplate As String,
                                       clmColor As String,
                                       clmBackColor As String, clmPassword As String) As String
-        CheckDataTableState(Project, ProjectAdapter, ID)
-        Project.Rows(0)("ID") = ID
-        Project.Rows(0)("clmTitle") = clmTitle
-        Project.Rows(0)("clmPreview") = clmPreview
-        Project.Rows(0)("clmBack") = clmBack
-        Project.Rows(0)("clmTemplate") = clmTemplate
-        Project.Rows(0)("clmColor") = clmColor
-        Project.Rows(0)("clmBackColor") = clmBackColor
+        GetDataRowByID(dtProject, Adapter7, ID)
+        dtProject.Rows(0)("ID") = ID
+        dtProject.Rows(0)("clmTitle") = clmTitle
+        dtProject.Rows(0)("clmPreview") = clmPreview
+        dtProject.Rows(0)("clmBack") = clmBack
+        dtProject.Rows(0)("clmTemplate") = clmTemplate
+        dtProject.Rows(0)("clmColor") = clmColor
+        dtProject.Rows(0)("clmBackColor") = clmBackColor
 
-        Project.Rows(0)("clmPassword") = clmPassword
-        UpdateDataBase(Project, ProjectAdapter)
+        dtProject.Rows(0)("clmPassword") = clmPassword
+        SaveData(dtProject, Adapter7)
     End Function
     Public Function tblProject_Delete(ID As Integer) As String
-        CheckDataTableState(Project, ProjectAdapter, ID)
-        Project.Rows(0).Delete()
-        UpdateDataBase(Project, ProjectAdapter)
+        GetDataRowByID(dtProject, Adapter7, ID)
+        dtProject.Rows(0).Delete()
+        SaveData(dtProject, Adapter7)
     End Function
 
     Public Function tblProjectDetails_Insert(ID As Integer,
@@ -745,10 +745,10 @@ Public Module Transactions
                                              VerticalSkew As Integer,
                                              Svg As String,
                                              SvgColor As String) As String
-        CheckDataTableState(ProjectDetails, ProjectDetailsAdapter, ID)
+        GetDataRowByID(dtProjectDetails, Adapter8, ID)
         ' Values go in by position, matching the tblProjectDetails column order from
         ' CreateProjectRequirements.
-        ProjectDetails.Rows.Add(ID,
+        dtProjectDetails.Rows.Add(ID,
                              ProjectID,
                              Preview,
                              AnnotaterType,
@@ -788,7 +788,7 @@ Public Module Transactions
                              VerticalSkew,
                              Svg,
                              SvgColor)
-        UpdateDataBase(ProjectDetails, ProjectDetailsAdapter)
+        SaveData(dtProjectDetails, Adapter8)
     End Function
     Public Function tblProjectDetails_Update(ID As Integer,
                                              ProjectID As Integer,
@@ -830,57 +830,57 @@ Public Module Transactions
                                              VerticalSkew As Integer,
                                              Svg As String,
                                              SvgColor As String) As String
-        CheckDataTableState(ProjectDetails, ProjectDetailsAdapter, ID)
-        ProjectDetails.Rows(0)("ID") = ID
-        ProjectDetails.Rows(0)("ProjectID") = ProjectID
-        ProjectDetails.Rows(0)("Preview") = Preview
-        ProjectDetails.Rows(0)("AnnotaterType") = AnnotaterType
-        ProjectDetails.Rows(0)("BackColor") = BackColor
-        ProjectDetails.Rows(0)("BackgroundImage") = BackgroundImage
-        ProjectDetails.Rows(0)("BackgroundImageFlip") = BackgroundImageFlip
-        ProjectDetails.Rows(0)("BackOpacity") = BackOpacity
-        ProjectDetails.Rows(0)("BorderColor") = BorderColor
-        ProjectDetails.Rows(0)("BorderLine") = BorderLine
-        ProjectDetails.Rows(0)("BorderType") = BorderType
-        ProjectDetails.Rows(0)("BorderWidth") = BorderWidth
-        ProjectDetails.Rows(0)("ClipByCover") = ClipByCover
-        ProjectDetails.Rows(0)("Font") = Font
-        ProjectDetails.Rows(0)("HorizontalSkew") = HorizontalSkew
-        ProjectDetails.Rows(0)("IsCover") = IsCover
-        ProjectDetails.Rows(0)("IsMerge") = IsMerge
-        ProjectDetails.Rows(0)("KeepRatio") = KeepRatio
-        ProjectDetails.Rows(0)("Locked") = Locked
-        ProjectDetails.Rows(0)("Mask") = Mask
-        ProjectDetails.Rows(0)("Object_X") = Object_X
-        ProjectDetails.Rows(0)("Object_Y") = Object_Y
-        ProjectDetails.Rows(0)("Object_H") = Object_H
-        ProjectDetails.Rows(0)("Object_W") = Object_W
-        ProjectDetails.Rows(0)("Radius") = Radius
-        ProjectDetails.Rows(0)("RotateAngle") = RotateAngle
-        ProjectDetails.Rows(0)("SkipBuild") = SkipBuild
-        ProjectDetails.Rows(0)("Text") = Text
-        ProjectDetails.Rows(0)("TextColor") = TextColor
-        ProjectDetails.Rows(0)("TextMargin") = TextMargin
-        ProjectDetails.Rows(0)("TextOpacity") = TextOpacity
-        ProjectDetails.Rows(0)("TextOutline") = TextOutline
-        ProjectDetails.Rows(0)("TextOutlineColor") = TextOutlineColor
-        ProjectDetails.Rows(0)("TextOutlineLineJoin") = TextOutlineLineJoin
-        ProjectDetails.Rows(0)("TextOutlineOpacity") = TextOutlineOpacity
-        ProjectDetails.Rows(0)("TextType") = TextType
-        ProjectDetails.Rows(0)("Title") = Title
-        ProjectDetails.Rows(0)("VerticalSkew") = VerticalSkew
-        ProjectDetails.Rows(0)("Svg") = Svg
-        ProjectDetails.Rows(0)("SvgColor") = SvgColor
-        UpdateDataBase(ProjectDetails, ProjectDetailsAdapter)
+        GetDataRowByID(dtProjectDetails, Adapter8, ID)
+        dtProjectDetails.Rows(0)("ID") = ID
+        dtProjectDetails.Rows(0)("ProjectID") = ProjectID
+        dtProjectDetails.Rows(0)("Preview") = Preview
+        dtProjectDetails.Rows(0)("AnnotaterType") = AnnotaterType
+        dtProjectDetails.Rows(0)("BackColor") = BackColor
+        dtProjectDetails.Rows(0)("BackgroundImage") = BackgroundImage
+        dtProjectDetails.Rows(0)("BackgroundImageFlip") = BackgroundImageFlip
+        dtProjectDetails.Rows(0)("BackOpacity") = BackOpacity
+        dtProjectDetails.Rows(0)("BorderColor") = BorderColor
+        dtProjectDetails.Rows(0)("BorderLine") = BorderLine
+        dtProjectDetails.Rows(0)("BorderType") = BorderType
+        dtProjectDetails.Rows(0)("BorderWidth") = BorderWidth
+        dtProjectDetails.Rows(0)("ClipByCover") = ClipByCover
+        dtProjectDetails.Rows(0)("Font") = Font
+        dtProjectDetails.Rows(0)("HorizontalSkew") = HorizontalSkew
+        dtProjectDetails.Rows(0)("IsCover") = IsCover
+        dtProjectDetails.Rows(0)("IsMerge") = IsMerge
+        dtProjectDetails.Rows(0)("KeepRatio") = KeepRatio
+        dtProjectDetails.Rows(0)("Locked") = Locked
+        dtProjectDetails.Rows(0)("Mask") = Mask
+        dtProjectDetails.Rows(0)("Object_X") = Object_X
+        dtProjectDetails.Rows(0)("Object_Y") = Object_Y
+        dtProjectDetails.Rows(0)("Object_H") = Object_H
+        dtProjectDetails.Rows(0)("Object_W") = Object_W
+        dtProjectDetails.Rows(0)("Radius") = Radius
+        dtProjectDetails.Rows(0)("RotateAngle") = RotateAngle
+        dtProjectDetails.Rows(0)("SkipBuild") = SkipBuild
+        dtProjectDetails.Rows(0)("Text") = Text
+        dtProjectDetails.Rows(0)("TextColor") = TextColor
+        dtProjectDetails.Rows(0)("TextMargin") = TextMargin
+        dtProjectDetails.Rows(0)("TextOpacity") = TextOpacity
+        dtProjectDetails.Rows(0)("TextOutline") = TextOutline
+        dtProjectDetails.Rows(0)("TextOutlineColor") = TextOutlineColor
+        dtProjectDetails.Rows(0)("TextOutlineLineJoin") = TextOutlineLineJoin
+        dtProjectDetails.Rows(0)("TextOutlineOpacity") = TextOutlineOpacity
+        dtProjectDetails.Rows(0)("TextType") = TextType
+        dtProjectDetails.Rows(0)("Title") = Title
+        dtProjectDetails.Rows(0)("VerticalSkew") = VerticalSkew
+        dtProjectDetails.Rows(0)("Svg") = Svg
+        dtProjectDetails.Rows(0)("SvgColor") = SvgColor
+        SaveData(dtProjectDetails, Adapter8)
     End Function
     Public Function tblProjectDetails_Delete(ID As Integer) As String
-        CheckDataTableState(ProjectDetails, ProjectDetailsAdapter, ID)
-        ProjectDetails.Rows(0).Delete()
-        UpdateDataBase(ProjectDetails, ProjectDetailsAdapter)
+        GetDataRowByID(dtProjectDetails, Adapter8, ID)
+        dtProjectDetails.Rows(0).Delete()
+        SaveData(dtProjectDetails, Adapter8)
     End Function
     Public Function tblProjectDetails_DeleteByPoject(_ProjectID As Integer) As String
         ' Removes all detail rows of one project in a single statement.
-        Dim sqliteCommand As New SQLiteCommand("Delete From tblProjectDetails Where ProjectID=" & _ProjectID, MainConnection)
+        Dim sqliteCommand As New SQLiteCommand("Delete From tblProjectDetails Where ProjectID=" & _ProjectID, Connection)
         OpenConnection()
         sqliteCommand.ExecuteNonQuery()
         sqliteCommand.Dispose()

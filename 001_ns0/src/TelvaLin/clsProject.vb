@@ -213,7 +213,7 @@ Public Class SingleItem_Project
         Annotates = New List(Of SingleItem_ProjectDetails)
         Annotates.Capacity = 0
 
-        Dim dtr As DataRow = DataAccess.SelectRowByID(DataAccess.tblProject.TableName, _mID)
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtProject.TableName, _mID)
         If dtr IsNot Nothing Then
             ID = dtr("ID")
             clmTitle = dtr("clmTitle")
@@ -222,7 +222,7 @@ Public Class SingleItem_Project
             clmPreview = IIf(IsDBNull(dtr("clmPreview")), Nothing, dtr("clmPreview"))
             clmBack = IIf(IsDBNull(dtr("clmBack")), Nothing, dtr("clmBack"))
 
-            Dim dtPr As DataTable = DataAccess.SelectRows(DataAccess.tblProjectDetails, "ProjectID=" & _mID)
+            Dim dtPr As DataTable = DataAccess.GetData(DataAccess.dtProjectDetails, "ProjectID=" & _mID)
 
             ' These text columns are assigned straight from the row, so a DBNull in any of them
             ' fails the implicit conversion to String. The columns must hold a value, even if it
@@ -327,7 +327,7 @@ Public Class SingleItem_ProjectDetails
     Public Sub New(ByVal _mID As Integer)
         ' Loads one layer row by ID. If no row matches, every field gets the same defaults as the
         ' parameterless constructor.
-        Dim dtr As DataRow = DataAccess.SelectRowByID(DataAccess.tblProjectDetails.TableName, _mID)
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtProjectDetails.TableName, _mID)
         If dtr IsNot Nothing Then
             ' Every column except Preview and BackgroundImage is converted without a DBNull check.
             ' Those columns must therefore be non-null for the load to succeed.
@@ -473,6 +473,308 @@ Public Class SingleItem_ProjectDetails
     End Sub
     Public Sub Delete()
         Transactions.tblProjectDetails_Delete(ID)
+    End Sub
+End Class
+End Namespace
+Namespace TelvaLin
+''' <summary>
+''' One icon pack row of tblPacks. An ID of -1 marks a pack that has not been saved yet, and Save
+''' checks that value to decide between insert and update.
+''' </summary>
+Public Class SingleItem_Pack
+    Public Sub New()
+        ID = -1
+        clmPackName = ""
+        clmLogo = Nothing
+        clmShell = Nothing
+        clmIsSvg = False
+        clmSerial = ""
+        clmTemplate = False
+        clmColor = ""
+    End Sub
+    ''' <summary>
+    ''' Loads the pack with the given ID. If no row matches, the object keeps the unsaved state of
+    ''' the parameterless constructor, with ID = -1.
+    ''' </summary>
+    Public Sub New(ByVal _mID As Integer)
+        Me.New()
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtPacks.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ' Null blobs become Nothing and null text becomes "", so no column needs a value.
+            ID = dtr("ID")
+            clmPackName = dtr("clmPackName").ToString
+            clmLogo = IIf(IsDBNull(dtr("clmLogo")), Nothing, dtr("clmLogo"))
+            clmShell = IIf(IsDBNull(dtr("clmShell")), Nothing, dtr("clmShell"))
+            clmIsSvg = IIf(IsDBNull(dtr("clmIsSvg")), False, dtr("clmIsSvg"))
+            clmSerial = dtr("clmSerial").ToString
+            clmTemplate = IIf(IsDBNull(dtr("clmTemplate")), False, dtr("clmTemplate"))
+            clmColor = dtr("clmColor").ToString
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property clmPackName() As String
+    Public Property clmLogo() As Byte()
+    Public Property clmShell() As Byte()
+    Public Property clmIsSvg() As Boolean
+    Public Property clmSerial() As String
+    Public Property clmTemplate() As Boolean
+    Public Property clmColor() As String
+
+    ''' <summary>
+    ''' Inserts when ID is -1 and updates otherwise. An insert leaves ID at -1; read the new ID back
+    ''' with Transactions.GetPackID.
+    ''' </summary>
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblPacks_Insert(ID, clmPackName, clmLogo, clmShell, clmIsSvg, clmSerial, clmTemplate, clmColor)
+        Else
+            Transactions.tblPacks_Update(ID, clmPackName, clmLogo, clmShell, clmIsSvg, clmSerial, clmTemplate, clmColor)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Deletes the pack row only; its icons are removed with Transactions.tblIconDetails_DeleteBatch.
+    ''' </summary>
+    Public Sub Delete()
+        Transactions.tblPacks_Delete(ID)
+    End Sub
+End Class
+
+''' <summary>
+''' One icon row of tblIconDetails, linked to its pack through clmPackID. An ID of -1 means the icon
+''' has not been saved.
+''' </summary>
+Public Class SingleItem_IconDetails
+    Public Sub New()
+        ID = -1
+        clmPackID = -1
+        clmImage = Nothing
+        clmShell = Nothing
+        clmIcon = Nothing
+        clmLayer_0 = Nothing
+        clmLayer_1 = ""
+        clmLayer_2 = Nothing
+        clmLayer_3 = ""
+        clmLayer_4 = Nothing
+        clmNormal = ""
+        clmDouble = ""
+        clmTitle = ""
+        clmThumb_0 = ""
+        clmThumb_1 = ""
+        clmThumb_2 = ""
+        clmBackMask = ""
+        clmFrontMask = ""
+        clmColor = ""
+        clmColors = ""
+        clmNormalVariables = ""
+        clmDoubleVariables = ""
+        clmDefaultBackColor = ""
+        clmCoverTransform = ""
+        clmBackTransform = ""
+    End Sub
+    ''' <summary>
+    ''' Loads the icon with the given ID. Null blobs become Nothing and null text becomes "". If no
+    ''' row matches, the object keeps the defaults of the parameterless constructor.
+    ''' </summary>
+    Public Sub New(ByVal _mID As Integer)
+        Me.New()
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtIconDetails.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ID = dtr("ID")
+            clmPackID = IIf(IsDBNull(dtr("clmPackID")), -1, dtr("clmPackID"))
+            clmImage = IIf(IsDBNull(dtr("clmImage")), Nothing, dtr("clmImage"))
+            clmShell = IIf(IsDBNull(dtr("clmShell")), Nothing, dtr("clmShell"))
+            clmIcon = IIf(IsDBNull(dtr("clmIcon")), Nothing, dtr("clmIcon"))
+            clmLayer_0 = IIf(IsDBNull(dtr("clmLayer_0")), Nothing, dtr("clmLayer_0"))
+            clmLayer_1 = dtr("clmLayer_1").ToString
+            clmLayer_2 = IIf(IsDBNull(dtr("clmLayer_2")), Nothing, dtr("clmLayer_2"))
+            clmLayer_3 = dtr("clmLayer_3").ToString
+            clmLayer_4 = IIf(IsDBNull(dtr("clmLayer_4")), Nothing, dtr("clmLayer_4"))
+            clmNormal = dtr("clmNormal").ToString
+            clmDouble = dtr("clmDouble").ToString
+            clmTitle = dtr("clmTitle").ToString
+            clmThumb_0 = dtr("clmThumb_0").ToString
+            clmThumb_1 = dtr("clmThumb_1").ToString
+            clmThumb_2 = dtr("clmThumb_2").ToString
+            clmBackMask = dtr("clmBackMask").ToString
+            clmFrontMask = dtr("clmFrontMask").ToString
+            clmColor = dtr("clmColor").ToString
+            clmColors = dtr("clmColors").ToString
+            clmNormalVariables = dtr("clmNormalVariables").ToString
+            clmDoubleVariables = dtr("clmDoubleVariables").ToString
+            clmDefaultBackColor = dtr("clmDefaultBackColor").ToString
+            clmCoverTransform = dtr("clmCoverTransform").ToString
+            clmBackTransform = dtr("clmBackTransform").ToString
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property clmPackID() As Integer
+    Public Property clmImage() As Byte()
+    Public Property clmShell() As Byte()
+    Public Property clmIcon() As Byte()
+    Public Property clmLayer_0() As Byte()
+    Public Property clmLayer_1() As String
+    Public Property clmLayer_2() As Byte()
+    Public Property clmLayer_3() As String
+    Public Property clmLayer_4() As Byte()
+    Public Property clmNormal() As String
+    Public Property clmDouble() As String
+    Public Property clmTitle() As String
+    Public Property clmThumb_0() As String
+    Public Property clmThumb_1() As String
+    Public Property clmThumb_2() As String
+    Public Property clmBackMask() As String
+    Public Property clmFrontMask() As String
+    Public Property clmColor() As String
+    Public Property clmColors() As String
+    Public Property clmNormalVariables() As String
+    Public Property clmDoubleVariables() As String
+    Public Property clmDefaultBackColor() As String
+    Public Property clmCoverTransform() As String
+    Public Property clmBackTransform() As String
+
+    ''' <summary>
+    ''' Inserts when ID is -1 and updates otherwise. The argument order must match the parameter
+    ''' order of both Transactions methods.
+    ''' </summary>
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblIconDetails_Insert(ID, clmPackID, clmImage, clmShell, clmIcon, clmLayer_0, clmLayer_1, clmLayer_2, clmLayer_3, clmLayer_4, clmNormal, clmDouble, clmTitle, clmThumb_0, clmThumb_1, clmThumb_2, clmBackMask, clmFrontMask, clmColor, clmColors, clmNormalVariables, clmDoubleVariables, clmDefaultBackColor, clmCoverTransform, clmBackTransform)
+        Else
+            Transactions.tblIconDetails_Update(ID, clmPackID, clmImage, clmShell, clmIcon, clmLayer_0, clmLayer_1, clmLayer_2, clmLayer_3, clmLayer_4, clmNormal, clmDouble, clmTitle, clmThumb_0, clmThumb_1, clmThumb_2, clmBackMask, clmFrontMask, clmColor, clmColors, clmNormalVariables, clmDoubleVariables, clmDefaultBackColor, clmCoverTransform, clmBackTransform)
+        End If
+    End Sub
+    Public Sub Delete()
+        Transactions.tblIconDetails_Delete(ID)
+    End Sub
+End Class
+
+''' <summary>
+''' One overlay row of tblIconMerge. clmSvg holds a base64 image, SVG markup or ciphertext, and
+''' clmData the encrypted key ("" when clmSvg is not encrypted).
+''' </summary>
+Public Class SingleItem_IconMerge
+    Public Sub New()
+        ID = -1
+        clmPack = ""
+        clmImage = Nothing
+        clmTitle = ""
+        clmSvg = ""
+        clmSerial = ""
+        clmData = ""
+        clmAllowMerge = False
+    End Sub
+    Public Sub New(ByVal _mID As Integer)
+        Me.New()
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtIconMerge.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ID = dtr("ID")
+            clmPack = dtr("clmPack").ToString
+            clmImage = IIf(IsDBNull(dtr("clmImage")), Nothing, dtr("clmImage"))
+            clmTitle = dtr("clmTitle").ToString
+            clmSvg = dtr("clmSvg").ToString
+            clmSerial = dtr("clmSerial").ToString
+            clmData = dtr("clmData").ToString
+            clmAllowMerge = IIf(IsDBNull(dtr("clmAllowMerge")), False, dtr("clmAllowMerge"))
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property clmPack() As String
+    Public Property clmImage() As Byte()
+    Public Property clmTitle() As String
+    Public Property clmSvg() As String
+    Public Property clmSerial() As String
+    Public Property clmData() As String
+    Public Property clmAllowMerge() As Boolean
+
+    ''' <summary>
+    ''' Inserts when ID is -1 and updates otherwise. An update keeps the stored clmAllowMerge.
+    ''' </summary>
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblIconMerge_Insert(ID, clmPack, clmImage, clmTitle, clmSvg, clmSerial, clmData, clmAllowMerge)
+        Else
+            Transactions.tblIconMerge_Update(ID, clmPack, clmImage, clmTitle, clmSvg, clmSerial, clmData)
+        End If
+    End Sub
+    Public Sub Delete()
+        Transactions.tblIconMerge_Delete(ID)
+    End Sub
+End Class
+
+''' <summary>
+''' One colour palette row of tblColors: clmColors holds one "R;G;B" line per colour.
+''' </summary>
+Public Class SingleItem_Colors
+    Public Sub New()
+        ID = -1
+        clmTitle = ""
+        clmColors = ""
+        clmImage = Nothing
+    End Sub
+    Public Sub New(ByVal _mID As Integer)
+        Me.New()
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtColors.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ID = dtr("ID")
+            clmTitle = dtr("clmTitle").ToString
+            clmColors = dtr("clmColors").ToString
+            clmImage = IIf(IsDBNull(dtr("clmImage")), Nothing, dtr("clmImage"))
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property clmTitle() As String
+    Public Property clmColors() As String
+    Public Property clmImage() As Byte()
+
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblColors_Insert(ID, clmTitle, clmColors, clmImage)
+        Else
+            Transactions.tblColors_Update(ID, clmTitle, clmColors, clmImage)
+        End If
+    End Sub
+    Public Sub Delete()
+        Transactions.tblColors_Delete(ID)
+    End Sub
+End Class
+
+''' <summary>
+''' One folder background template row of tblBackgrounds.
+''' </summary>
+Public Class SingleItem_Background
+    Public Sub New()
+        ID = -1
+        clmImage = Nothing
+        clmName = ""
+        clmSvg = ""
+        clmSerial = ""
+    End Sub
+    Public Sub New(ByVal _mID As Integer)
+        Me.New()
+        Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtBackgrounds.TableName, _mID)
+        If dtr IsNot Nothing Then
+            ID = dtr("ID")
+            clmImage = IIf(IsDBNull(dtr("clmImage")), Nothing, dtr("clmImage"))
+            clmName = dtr("clmName").ToString
+            clmSvg = dtr("clmSvg").ToString
+            clmSerial = dtr("clmSerial").ToString
+        End If
+    End Sub
+    Public Property ID() As Integer
+    Public Property clmImage() As Byte()
+    Public Property clmName() As String
+    Public Property clmSvg() As String
+    Public Property clmSerial() As String
+
+    Public Sub Save()
+        If ID = -1 Then
+            Transactions.tblBackgrounds_Insert(ID, clmImage, clmName, clmSvg, clmSerial)
+        Else
+            Transactions.tblBackgrounds_Update(ID, clmImage, clmName, clmSvg, clmSerial)
+        End If
+    End Sub
+    Public Sub Delete()
+        Transactions.tblBackgrounds_Delete(ID)
     End Sub
 End Class
 End Namespace

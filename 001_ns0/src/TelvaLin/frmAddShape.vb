@@ -8,7 +8,7 @@ Public Class frmAddShape
             Me.Icon = My.Resources.Icon
             Call chkGroup_CheckedChanged(Nothing, Nothing)
 
-            Dim dt As DataTable = LoadDataTable(dtCache, "ID>0", "Distinct(clmPack)")
+            Dim dt As DataTable = DataAccess.GetData(DataAccess.dtIconMerge, "ID>0", "Distinct(clmPack)")
             lstGroups.Items.Clear()
             For i As Integer = 0 To dt.Rows.Count - 1 Step 1
                 lstGroups.Items.Add(dt.Rows(i)("clmPack"))
@@ -48,7 +48,7 @@ Public Class frmAddShape
         Try
             ' Without wildcards, Like compares the whole pack name; any error leaves the grid
             ' empty.
-            gc01.DataSource = LoadDataTable(dtCache, "clmPack Like '" & lstGroups.SelectedItem & "'")
+            gc01.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "clmPack Like '" & lstGroups.SelectedItem & "'")
         Catch : gc01.DataSource = Nothing : End Try
     End Sub
 
@@ -57,7 +57,7 @@ Public Class frmAddShape
         If chkGroup.Checked Then
             Call lstGroups_SelectedIndexChanged(Nothing, Nothing)
         ElseIf chkTotal.Checked Then
-            gc01.DataSource = LoadDataTable(dtCache, "ID=-1")
+            gc01.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "ID=-1")
         End If
     End Sub
 
@@ -78,7 +78,7 @@ Public Class frmAddShape
                     Exit Sub
                 End If
 
-                Dim ar = MyZipHelper.ConvertImageToByteArray(img)
+                Dim ar = Utilities.ToByte(img)
                 img.Dispose()
 
                 FileIO.FileSystem.WriteAllBytes(Of2, ar, False)
@@ -106,7 +106,7 @@ Public Class frmAddShape
         Try
             ' Quotes are doubled so the text stays one filter literal; no wildcards are added, so
             ' without * or % only exact titles match.
-            gc01.DataSource = LoadDataTable(dtCache, "clmTitle Like '" & Replace(Me.txtSearch.Text, "'", "''") & "'")
+            gc01.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "clmTitle Like '" & Replace(Me.txtSearch.Text, "'", "''") & "'")
         Catch : gc01.DataSource = Nothing : End Try
     End Sub
 End Class

@@ -67,7 +67,7 @@ Public Class ucCreateIconPackFromOtherSources
                                 .clmColors = ""
                                 .clmIcon = CType(tblFolders.Rows(_Counter).Item("clmIcon"), Byte())
                                 .clmImage = CType(tblFolders.Rows(_Counter).Item("clmImage"), Byte())
-                                .clmPack = _PackID
+                                .clmPackID = _PackID
                                 .clmShell = CType(tblFolders.Rows(_Counter).Item("clmShell"), Byte())
                                 .clmTitle = tblFolders.Rows(_Counter).Item("clmName")
 
@@ -138,11 +138,11 @@ Public Class ucCreateIconPackFromOtherSources
                     For _Counter = 0 To _Path.Length - 1
                         If _Path(_Counter).Trim <> "" Then
                             Dim _ImageAsBytes As Byte() = FileIO.FileSystem.ReadAllBytes(_Path(_Counter))
-                            Dim _ImageAsImage As Image = GetImageFromStream(_ImageAsBytes)
-                            Dim _ImageAsMedium As Image = Resize16to256(_ImageAsImage, New Size(256, 256), True)
-                            Dim _ImageAsSmall As Image = Resize16to256(_ImageAsImage, New Size(48, 48), True)
+                            Dim _ImageAsImage As Image = Utilities.ByteToImage(_ImageAsBytes)
+                            Dim _ImageAsMedium As Image = Utilities.ResizeImage(_ImageAsImage, New Size(256, 256), True)
+                            Dim _ImageAsSmall As Image = Utilities.ResizeImage(_ImageAsImage, New Size(48, 48), True)
 
-                            Dim _ImageAsTiny As Image = Resize16to256(_ImageAsImage, New Size(16, 16), True)
+                            Dim _ImageAsTiny As Image = Utilities.ResizeImage(_ImageAsImage, New Size(16, 16), True)
 
                             'Create Icon from image
                             Dim _ImageAsMultiIcon As New IconLib.MultiIcon
@@ -151,7 +151,7 @@ Public Class ucCreateIconPackFromOtherSources
                             _ImageAsMultiIcon = Conversions.ConvertImgIcon(Conversions.AlignImageForIcon(_ImageAsMedium))
                             ' Column order is image (48 px), name, icon bytes, state, shell (16
                             ' px). A state of 0 stores False, so new rows start unchecked.
-                            tblFolders.Rows.Add(GetBytes(_ImageAsSmall), "Icon Code " & _Counter, Conversions.ConvertIconByte(_ImageAsMultiIcon(0)), 0, GetBytes(_ImageAsTiny))
+                            tblFolders.Rows.Add(Utilities.ToByte(_ImageAsSmall), "Icon Code " & _Counter, Conversions.ConvertIconByte(_ImageAsMultiIcon(0)), 0, Utilities.ToByte(_ImageAsTiny))
                         End If
                     Next
                 ElseIf _FileExtension = ".ico" Or _FileExtension = ".icl" Then
@@ -189,13 +189,13 @@ Public Class ucCreateIconPackFromOtherSources
                     (_SubIcon.PixelFormat = Drawing.Imaging.PixelFormat.Format24bppRgb Or
                     _SubIcon.PixelFormat = Drawing.Imaging.PixelFormat.Format32bppRgb Or
                     _SubIcon.PixelFormat = Drawing.Imaging.PixelFormat.Format32bppArgb) Then
-                    Dim _TinyIcon As Image = Resize16to256(_SubIcon.Icon.ToBitmap, New Size(16, 16), True)
+                    Dim _TinyIcon As Image = Utilities.ResizeImage(_SubIcon.Icon.ToBitmap, New Size(16, 16), True)
                     If _Path.ToLower.EndsWith(".ico") Then
-                        tblFolders.Rows.Add(GetBytes(_SubIcon.Icon.ToBitmap), _IconName, Conversions.ConvertIconByte(_Icon(_Counter)), 0, GetBytes(_TinyIcon))
+                        tblFolders.Rows.Add(Utilities.ToByte(_SubIcon.Icon.ToBitmap), _IconName, Conversions.ConvertIconByte(_Icon(_Counter)), 0, Utilities.ToByte(_TinyIcon))
                     Else
                         ' Numbers follow the running row count, so names keep counting across
                         ' several files, e.g. the third row gets "Icon Code 2".
-                        tblFolders.Rows.Add(GetBytes(_SubIcon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, Conversions.ConvertIconByte(_Icon(_Counter)), 0, GetBytes(_TinyIcon))
+                        tblFolders.Rows.Add(Utilities.ToByte(_SubIcon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, Conversions.ConvertIconByte(_Icon(_Counter)), 0, Utilities.ToByte(_TinyIcon))
                     End If
                     ' Keeps the panel painting during long loads. Button clicks can also run
                     ' inside this loop.

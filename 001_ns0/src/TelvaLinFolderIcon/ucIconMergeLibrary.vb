@@ -8,7 +8,7 @@ Public Class ucIconMergeLibrary
     Public Sub LoadPacks()
         Dim Packs As DataTable
         ' Distinct(clmPack) gives one list entry per pack, however many icons it holds.
-        Packs = DataProvider.SelectFromTable(TB_ICONMERGE, "ID>0", "Distinct(clmPack)")
+        Packs = DataAccess.GetData(DataAccess.dtIconMerge, "ID>0", "Distinct(clmPack)")
         lstPacks.Items.Clear()
         For i As Integer = 0 To Packs.Rows.Count - 1
             lstPacks.Items.Add(Packs.Rows(i)("clmPack"))
@@ -19,7 +19,7 @@ Public Class ucIconMergeLibrary
         Try
             ' Single quotes are doubled so a pack name such as "Bob's Icons" stays inside the SQL
             ' literal; any query failure leaves the grid empty.
-            dgv00.DataSource = DataProvider.SelectFromTable(TB_ICONMERGE, "clmPack Like '" & Replace(CStr(lstPacks.SelectedItem), "'", "''") & "'")
+            dgv00.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "clmPack Like '" & Replace(CStr(lstPacks.SelectedItem), "'", "''") & "'")
         Catch ex As Exception
             dgv00.DataSource = Nothing
         End Try
@@ -84,7 +84,7 @@ Public Class ucIconMergeLibrary
                         End If
                     Else
                         'UNSECURED
-                        Dim tr As SQLite.SQLiteTransaction = DataProvider.sqliteConnection.BeginTransaction()
+                        Dim tr As SQLite.SQLiteTransaction = DataAccess.Connection.BeginTransaction()
 
                         For i As Integer = 0 To Icons.Rows.Count - 1
 

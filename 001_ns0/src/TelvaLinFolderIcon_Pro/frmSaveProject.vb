@@ -77,7 +77,7 @@ Public Class frmSaveProject
         ' The project tables must exist before tblProjects is read for the gallery.
         Transactions.CreateProjectRequirements()
         Transactions.CreateProjectRequirementsPass()
-        dgv00.DataSource = DataStore.GetAll(DataStore.tblProjects)
+        dgv00.DataSource = DataAccess.GetData(DataAccess.dtProject)
         ' rbNew and rbUpdate share radio group 1, so checking rbNew raises CheckedChanged and sets
         ' which of the name box and the gallery is enabled.
         rbNew.Checked = True
@@ -109,12 +109,14 @@ Public Class frmSaveProject
                 Dim i As New SingleItem_Project
                 ' ProjectPath must name a readable file; ReadAllBytes throws otherwise.
                 i.clmBack = FileIO.FileSystem.ReadAllBytes(ProjectPath)
-                i.clmPreview = _Canvas.AnnotatedImage.GetPhotoBytes
+                i.clmPreview = _Canvas.AnnotatedImage.ToByte
                 i.clmTitle = txtProjectName.Text.Trim
                 i.clmTemplate = _Canvas.Template
                 i.clmBackColor = _Canvas.CustomBackColor
                 i.clmColor = _Canvas.BaseColor
                 i.Save()
+                ' The new project row has the highest ID.
+                SaveLayers(CInt(DataAccess.GetData(DataAccess.dtProject, "ID>0", "Max(ID)").Rows(0)(0)))
                 Me.DialogResult = DialogResult.OK
                 Me.Close()
             End If
@@ -135,7 +137,7 @@ Public Class frmSaveProject
                         Transactions.tblProjectDetails_DeleteByPoject(CInt(dgv01.GetFocusedDataRow()("ID")))
 
                         Dim i As New SingleItem_Project(CInt(dgv01.GetFocusedDataRow()("ID")))
-                        i.clmPreview = Canvas.AnnotatedImage.GetPhotoBytes
+                        i.clmPreview = Canvas.AnnotatedImage.ToByte
                         i.clmBack = FileIO.FileSystem.ReadAllBytes(ProjectPath)
 
                         ' The update path takes the template and colours from Theme,
@@ -146,12 +148,39 @@ Public Class frmSaveProject
                         i.clmColor = ThemeDefaultColor
 
                         i.Save()
+                        SaveLayers(i.ID)
                         Me.DialogResult = DialogResult.OK
                         Me.Close()
                     End If
                 End If
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Saves every layer of the canvas as a detail row of the project, in the form frmLoadProject
+    ''' reads back: colours through GetColor, the font as "name|size|style", a bitmap layer with
+    ''' its image bytes and a drawn layer (SVG or text) with its SVG markup.
+    ''' </summary>
+    Private Sub SaveLayers(_ProjectID As Integer)
+        If _Canvas.gAnnotates Is Nothing Then Return
+        For Each a As Annotater In _Canvas.gAnnotates
+            Dim layer As New SingleItem_ProjectDetails With {
+                .ProjectID = _ProjectID, .AnnotaterType = a.AnnotaterType, .Title = a.Title,
+                .BackColor = GetColor(a.BackColor), .BackOpacity = a.BackOpacity, .BackgroundImageFlip = a.BackgroundImageFlip,
+                .BackgroundImage = If(a.SvgImage = "" AndAlso a.BackgroundImage IsNot Nothing, a.BackgroundImage.ToByte, Nothing),
+                .Svg = a.SvgImage,
+                .BorderColor = GetColor(a.BorderColor), .BorderLine = a.BorderLine, .BorderType = a.BorderType, .BorderWidth = a.BorderWidth,
+                .ClipByCover = a.IsMaskActive, .HorizontalSkew = a.HorizontalSkew, .VerticalSkew = a.VerticalSkew,
+                .IsCover = a.IsCover, .IsMerge = a.IsMerge, .KeepRatio = a.KeepRatio, .Locked = a.Locked,
+                .Object_X = a.Object_X, .Object_Y = a.Object_Y, .Object_W = a.ObjectWidth, .Object_H = a.ObjectHeight,
+                .Radius = a.Radius, .RotateAngle = a.RotateAngle, .SkipBuild = a.SkipBuild,
+                .Text = a.Text, .Font = a.Font.Name & "|" & a.Font.Size & "|" & CInt(a.Font.Style),
+                .TextColor = GetColor(a.TextColor), .TextOpacity = a.TextOpacity, .TextMargin = a.TextMargin.Left.ToString,
+                .TextOutline = a.TextOutline, .TextOutlineColor = GetColor(a.TextOutlineColor),
+                .TextOutlineLineJoin = a.TextOutlineLineJoin, .TextOutlineOpacity = a.TextOutlineOpacity, .TextType = a.TextType}
+            layer.Save()
+        Next
     End Sub
 
     Public Function GetColor(ByVal _Color As Color) As String

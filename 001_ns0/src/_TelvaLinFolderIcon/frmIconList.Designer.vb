@@ -27,7 +27,7 @@ Partial Class frmIconList
         Me.clmImage = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.clmState = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
-        Me.cpeColor = New _TelvaLinFolderIcon.ucColorSettings()
+        Me.cpeColor = New TelmeTo.ucColorSettings()
         Me.TextEdit1 = New DevExpress.XtraEditors.TextEdit()
         Me.LabelControl1 = New DevExpress.XtraEditors.LabelControl()
         Me.btnOK = New DevExpress.XtraEditors.SimpleButton()
@@ -346,7 +346,7 @@ Partial Class frmIconList
     Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents TextEdit1 As DevExpress.XtraEditors.TextEdit
     Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents cpeColor As _TelvaLinFolderIcon.ucColorSettings
+    Friend WithEvents cpeColor As TelmeTo.ucColorSettings
     Friend WithEvents LayoutControlItem8 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents SimpleButton2 As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents SimpleButton1 As DevExpress.XtraEditors.SimpleButton

@@ -99,7 +99,7 @@ Public Class GetSvgDetails
             ' An icon ID of -1 means no specific icon. The first row matching the pack is loaded,
             ' and IsPack is set only when the pack has more than one icon row.
             If _IconID = -1 Then
-                Dim DT_Data = Fast_Method.Select_Item(Fast_Method.DT_IconDetails, "clmPackID=" & _PackID)
+                Dim DT_Data = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & _PackID, "ID")
                 If DT_Data.Rows.Count > 1 Then
                     Me.IsPack = True
                 End If
@@ -118,11 +118,11 @@ Public Class GetSvgDetails
                     Me.DefaultColor = Conversions.ConvertRgbStringToColor(_IconDetails.clmColor)
                     Me.DoubleSvg = IIf(Not IsDBNull(_IconDetails.clmDouble), GetSvg(_IconDetails.clmDouble, _IconPack.clmSerial), "")
                     Me.ID = _IconDetails.ID
-                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Image_Function.SByteToImage(_IconDetails.clmLayer_0), Nothing)
+                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Utilities.ByteToImage(_IconDetails.clmLayer_0), Nothing)
                     Me.Layer_1 = IIf(Not IsDBNull(_IconDetails.clmLayer_1), GetSvg(_IconDetails.clmLayer_1, _IconPack.clmSerial), "")
-                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Image_Function.SByteToImage(_IconDetails.clmLayer_2), Nothing)
+                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Utilities.ByteToImage(_IconDetails.clmLayer_2), Nothing)
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), GetSvg(_IconDetails.clmLayer_3, _IconPack.clmSerial), "")
-                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Image_Function.SByteToImage(_IconDetails.clmLayer_4), Nothing)
+                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = GetSvg(_IconDetails.clmNormal, _IconPack.clmSerial)
                     ' A DBNull thumbnail column gives Nothing rather than an empty list. The paint
                     ' methods test for Nothing to skip that preview slot.
@@ -142,11 +142,11 @@ Public Class GetSvgDetails
                     Me.DefaultColor = Conversions.ConvertRgbStringToColor(_IconDetails.clmColor)
                     Me.DoubleSvg = IIf(Not IsDBNull(_IconDetails.clmDouble), _IconDetails.clmDouble, "")
                     Me.ID = _IconDetails.ID
-                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Image_Function.SByteToImage(_IconDetails.clmLayer_0), Nothing)
+                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Utilities.ByteToImage(_IconDetails.clmLayer_0), Nothing)
                     Me.Layer_1 = IIf(Not IsDBNull(_IconDetails.clmLayer_1), _IconDetails.clmLayer_1, "")
-                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Image_Function.SByteToImage(_IconDetails.clmLayer_2), Nothing)
+                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Utilities.ByteToImage(_IconDetails.clmLayer_2), Nothing)
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), _IconDetails.clmLayer_3, "")
-                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Image_Function.SByteToImage(_IconDetails.clmLayer_4), Nothing)
+                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = _IconDetails.clmNormal
                     Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
                     Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)
@@ -158,7 +158,7 @@ Public Class GetSvgDetails
             Else
                 ' Loading by ID still takes the serial from _PackID, so the icon must belong to
                 ' that pack for its encrypted columns to decrypt.
-                Dim DT_Data = Fast_Method.Select_Item(Fast_Method.DT_IconDetails, "ID=" & _IconID)
+                Dim DT_Data = DataAccess.GetData(DataAccess.dtIconDetails, "ID=" & _IconID, "ID")
                 _IconDetails = New SingleItem_IconDetails(DT_Data.Rows(0).Item(0))
                 If _IconPack.clmSerial.Trim() <> "" Then
                     Me.BackTexture = _IconDetails.clmBackMask
@@ -170,11 +170,11 @@ Public Class GetSvgDetails
                     Me.DefaultColor = Conversions.ConvertRgbStringToColor(_IconDetails.clmColor)
                     Me.DoubleSvg = IIf(Not IsDBNull(_IconDetails.clmDouble), GetSvg(_IconDetails.clmDouble, _IconPack.clmSerial), "")
                     Me.ID = _IconDetails.ID
-                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Image_Function.SByteToImage(_IconDetails.clmLayer_0), Nothing)
+                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Utilities.ByteToImage(_IconDetails.clmLayer_0), Nothing)
                     Me.Layer_1 = IIf(Not IsDBNull(_IconDetails.clmLayer_1), GetSvg(_IconDetails.clmLayer_1, _IconPack.clmSerial), "")
-                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Image_Function.SByteToImage(_IconDetails.clmLayer_2), Nothing)
+                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Utilities.ByteToImage(_IconDetails.clmLayer_2), Nothing)
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), GetSvg(_IconDetails.clmLayer_3, _IconPack.clmSerial), "")
-                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Image_Function.SByteToImage(_IconDetails.clmLayer_4), Nothing)
+                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = IIf(Not IsDBNull(_IconDetails.clmNormal), GetSvg(_IconDetails.clmNormal, _IconPack.clmSerial), "")
                     Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
                     Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)
@@ -192,11 +192,11 @@ Public Class GetSvgDetails
                     Me.DefaultColor = Conversions.ConvertRgbStringToColor(_IconDetails.clmColor)
                     Me.DoubleSvg = IIf(Not IsDBNull(_IconDetails.clmDouble), _IconDetails.clmDouble, "")
                     Me.ID = _IconDetails.ID
-                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Image_Function.SByteToImage(_IconDetails.clmLayer_0), Nothing)
+                    Me.Layer_0 = IIf(Not IsDBNull(_IconDetails.clmLayer_0), Utilities.ByteToImage(_IconDetails.clmLayer_0), Nothing)
                     Me.Layer_1 = IIf(Not IsDBNull(_IconDetails.clmLayer_1), _IconDetails.clmLayer_1, "")
-                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Image_Function.SByteToImage(_IconDetails.clmLayer_2), Nothing)
+                    Me.Layer_2 = IIf(Not IsDBNull(_IconDetails.clmLayer_2), Utilities.ByteToImage(_IconDetails.clmLayer_2), Nothing)
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), _IconDetails.clmLayer_3, "")
-                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Image_Function.SByteToImage(_IconDetails.clmLayer_4), Nothing)
+                    Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = IIf(Not IsDBNull(_IconDetails.clmNormal), _IconDetails.clmNormal, "")
                     Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
                     Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)

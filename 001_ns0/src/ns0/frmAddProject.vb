@@ -22,20 +22,20 @@ Public Class frmAddProject
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        If dt(0).Item("clmPassword").ToString <> "" Then
+        If dt.Rows(0).Item("clmPassword").ToString <> "" Then
             If txtSerial.Text.Trim = "" Then
                 msgPassword.Show()
                 Exit Sub
             End If
         End If
         Dim pack As New SingleItem_Project
-        If dt(0).Item("clmPassword").ToString <> "" Then
+        If dt.Rows(0).Item("clmPassword").ToString <> "" Then
 
-            Dim n = CStr(Mydata.RegistrationInfo.GetByIndex(3))
-            Dim v = CStr(Mydata.RegistrationInfo.GetByIndex(1))
-            Dim r = CStr(Mydata.RegistrationInfo.GetByIndex(2))
-            Dim cMail = CStr(Mydata.RegistrationInfo.GetByIndex(7))
-            Dim cCountry = CStr(Mydata.RegistrationInfo.GetByIndex(6))
+            Dim n = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(3))
+            Dim v = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(1))
+            Dim r = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(2))
+            Dim cMail = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(7))
+            Dim cCountry = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(6))
             Dim result = _Submit(CStr(dt.Rows(0).Item(1)), txtSerial.Text, n, v, r, "1.0", hardwareId, "", "", cCountry, cMail)
             If result = "Submitted" Then
                 tmrCounter.Start()
@@ -48,7 +48,7 @@ Public Class frmAddProject
                 pack.clmTemplate = CStr(dt.Rows(0).Item(4))
                 pack.clmColor = CStr(dt.Rows(0).Item(5))
                 pack.clmBackColor = CStr(dt.Rows(0).Item(6))
-                pack.clmPassword = CStr(dt(0).Item(7))
+                pack.clmPassword = CStr(dt.Rows(0).Item(7))
                 pack.Save()
                 msgInstall.Show()
                 Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -99,7 +99,7 @@ Public Class frmAddProject
 
     End Sub
 
-    Dim hardwareId As String = Common.CheckHDID(True, False, False, True, False, False)
+    Dim hardwareId As String = AppSettings.SystemID(True, False, False, True, False, False)
     Public Function _Submit(ByVal PackName As String, ByVal PackSerialNumber As String, ByVal Title As String, _
                            ByVal FirstName As String, ByVal LastName As String, _
                            ByVal SoftwareSerialNumber As String, ByVal HardwareID As String, _
@@ -127,7 +127,7 @@ Public Class frmAddProject
         Dim sPSW As String = String.Format("S='{0}'&", PackName)
         Dim sPOF As String = String.Format("O='{0}'", PackSerialNumber)
 
-        Dim url As String = "https://licensing.example"
+        Dim url As String = My.Settings.ProjectLicenseServerUrl
 
         Dim res As String = PHP(url & "/lic/checksh.php", "POST", sPHD & sPSW & sPOF)
         If res = "بدون نتیجه" Then

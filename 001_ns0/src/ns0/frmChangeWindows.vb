@@ -1,7 +1,7 @@
 Namespace ns0
 Public Class frmChangeWindows
     Private Sub frmChangeWindows_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = frmMainForm.Icon
+        Me.Icon = AppSettings.MainForm.Icon
         Try
             ' First throws on an empty Paths list; the empty Catch then leaves the title without a
             ' folder name.

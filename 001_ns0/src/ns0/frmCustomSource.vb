@@ -1,7 +1,7 @@
 Namespace ns0
 Public Class frmCustomSource
     Private Sub frmCustomSource_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = frmMainForm.Icon
+        Me.Icon = AppSettings.MainForm.Icon
         Try
             ' An empty Paths list makes First throw, and the Catch keeps the plain title.
             Me.Text = Me.Text & " -» " & FileIO.FileSystem.GetName(UcFrom1.Paths.First)

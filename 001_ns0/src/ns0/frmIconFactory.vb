@@ -13,7 +13,7 @@ Public Class frmIconFactory
     End Sub
 
     Private Sub frmIconFactory_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = frmMainForm.Icon
+        Me.Icon = AppSettings.MainForm.Icon
         Try
             ' First throws when Paths is empty; swallowing it leaves the title as "Icon Factory".
             Me.Text = Me.Text & " -» " & FileIO.FileSystem.GetName(UcIconFactory1.Paths.First)

@@ -1,7 +1,7 @@
 Namespace ns0
 Public Class frmIconLibrary
     Private Sub frmIconLibrary_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = frmMainForm.Icon
+        Me.Icon = AppSettings.MainForm.Icon
         Try
             ' If Paths is empty, First throws and the title keeps only "Icon Library".
             Me.Text = Me.Text & " -» " & FileIO.FileSystem.GetName(UcLibrary1.Paths.First)

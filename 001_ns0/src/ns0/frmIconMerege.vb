@@ -1,7 +1,7 @@
 Namespace ns0
 Public Class frmIconMerege
     Private Sub frmIconMerege_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = frmMainForm.Icon
+        Me.Icon = AppSettings.MainForm.Icon
         Try
             ' First throws on an empty Paths list; the Catch keeps the plain title.
             Me.Text = Me.Text & " -» " & FileIO.FileSystem.GetName(UcIconMerge1.Paths.First)

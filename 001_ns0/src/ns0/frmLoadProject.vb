@@ -20,7 +20,7 @@ Public Class frmLoadProject
         Me.Icon = My.Resources.Icon
         Transactions.CreateProjectRequirements()
         Transactions.CreateProjectRequirementsPass()
-        Me.dgv00.DataSource = DataAccess.GetDataTable(DataAccess.ProjectsTable)
+        Me.dgv00.DataSource = DataAccess.GetData(DataAccess.dtProject)
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
@@ -53,7 +53,7 @@ Public Class frmLoadProject
         End If
     End Sub
     Function _Go()
-        Dim dTableLayers = DataAccess.GetDataTable(DataAccess.ProjectDetailsTable, "ProjectID=" & Me.dgv01.GetFocusedDataRow()("ID"))
+        Dim dTableLayers = DataAccess.GetData(DataAccess.dtProjectDetails, "ProjectID=" & Me.dgv01.GetFocusedDataRow()("ID"))
         Dim oLayers As List(Of Annotater) = New List(Of Annotater)() With {.Capacity = 0}
         For index As Integer = 0 To dTableLayers.Rows.Count - 1 Step 1
             Dim OLayer As New SingleItem_ProjectDetails(dTableLayers.Rows(index)(0))
@@ -76,7 +76,7 @@ Public Class frmLoadProject
                 ' rendered SVG image set above.
                 If Not IsDBNull(OLayer.BackgroundImage) And OLayer.BackgroundImage IsNot Nothing Then
                     .AnnotaterType = Annotater.ObjectModes.ModeBitmap
-                    .BackgroundImage = ImageTools.BytesToImage(OLayer.BackgroundImage)
+                    .BackgroundImage = Utilities.ByteToImage(OLayer.BackgroundImage)
                 Else
                     .AnnotaterType = Annotater.ObjectModes.ModeReactDrawRotate
 
@@ -124,6 +124,7 @@ Public Class frmLoadProject
         Return oLayers
     End Function
     Function GetPath(pathData As String) As Region
+        If pathData.Trim = "" Then Return Nothing
         ' The mask is drawn at 512 pixels, so the region uses that bitmap's pixel coordinates.
         Return CreateBitmapRegion(Conversions.ConvertSvgPng(pathData, 512), Color.Transparent)
     End Function
@@ -181,7 +182,7 @@ Public Class frmLoadProject
         If _f.ToString = "" Then
             Return Color.Transparent
         End If
-        Return _f.ToString().Trim.ToColor()
+        Return Conversions.ConvertHexToColor(_f.ToString().Trim)
     End Function
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
@@ -192,7 +193,7 @@ Public Class frmLoadProject
                 Dim OSP As New SingleItem_Project(CInt(dgv01.GetFocusedDataRow()("ID")))
                 OSP.Delete()
                 ' Rebinding drops the deleted row from the list.
-                Me.dgv00.DataSource = DataAccess.GetDataTable(DataAccess.ProjectsTable)
+                Me.dgv00.DataSource = DataAccess.GetData(DataAccess.dtProject)
             End If
 
         Else

@@ -39,11 +39,11 @@ Public Class frmPackInstaller
             Else
                 If _pack.HasPass Then
                     _counter = 0
-                    Dim Title As String = CStr(UserProfile.GetInstance().GetUserInfo().GetByIndex(3))
-                    Dim FirstName As String = CStr(UserProfile.GetInstance().GetUserInfo().GetByIndex(1))
-                    Dim LastName As String = CStr(UserProfile.GetInstance().GetUserInfo().GetByIndex(2))
-                    Dim Email As String = CStr(UserProfile.GetInstance().GetUserInfo().GetByIndex(7))
-                    Dim Mobile As String = CStr(UserProfile.GetInstance().GetUserInfo().GetByIndex(6))
+                    Dim Title As String = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(3))
+                    Dim FirstName As String = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(1))
+                    Dim LastName As String = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(2))
+                    Dim Email As String = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(7))
+                    Dim Mobile As String = CStr(Registration.GetInstance().GetRegistrationInfo().GetByIndex(6))
 
                     Dim res = _Submit(CStr(_pack.Pack("clmPackName")), txtSerial.Text,
                                       Title, FirstName, LastName, "1.0", MyHardWareID, "", "", Mobile, Email)
@@ -98,7 +98,7 @@ Public Class frmPackInstaller
         Dim Param02 As String = String.Format("S='{0}'&", PackName)
         Dim Param03 As String = String.Format("O='{0}'", PackSerialNumber)
 
-        Dim siteUrl As String = "https://license-server.example"
+        Dim siteUrl As String = My.Settings.LicenseServerUrl
         Dim Data_SH = PHP(siteUrl & "/lic/checksh.php", "POST", Param01 & Param02 & Param03)
         Dim data1 As String
         If Data_SH = "بدون نتیجه" Then

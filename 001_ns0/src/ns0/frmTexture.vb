@@ -21,7 +21,7 @@ Public Class frmTexture
     End Sub
 
     Private Sub frmTexture_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = frmMainForm.Icon
+        Me.Icon = AppSettings.MainForm.Icon
         Try
             ' First throws on an empty Paths list; the title then stays plain.
             Me.Text = Me.Text & " -» " & FileIO.FileSystem.GetName(UcTexture1.Paths.First)

@@ -130,16 +130,16 @@ Partial Class ucCreateIconPackFromImages
                             Dim _Bytes As Byte() = FileIO.FileSystem.ReadAllBytes(_Paths(I))
 
                             'Image From File
-                            Dim _Img As System.Drawing.Image = Imaging.ConvertBytesToImage(_Bytes)
-                            Dim _Img256 As Image = Imaging.ResizeImage(_Img, New System.Drawing.Size(256, 256), True)
-                            Dim _Img48 As Image = Imaging.ResizeImage(_Img, New System.Drawing.Size(48, 48), True)
-                            Dim _Img16 As Image = Imaging.ResizeImage(_Img, New System.Drawing.Size(16, 16), True)
+                            Dim _Img As System.Drawing.Image = Utilities.ByteToImage(_Bytes)
+                            Dim _Img256 As Image = Utilities.ResizeImage(_Img, New System.Drawing.Size(256, 256), True)
+                            Dim _Img48 As Image = Utilities.ResizeImage(_Img, New System.Drawing.Size(48, 48), True)
+                            Dim _Img16 As Image = Utilities.ResizeImage(_Img, New System.Drawing.Size(16, 16), True)
                             Dim mi As MultiIcon = New MultiIcon()
                             mi = Conversions.ConvertImgIcon(Conversions.AlignImageForIcon(_Img256))
                             ' The argument order must match the designer's column order: 48px
                             ' thumbnail, name, icon bytes built from the 256px copy, unchecked
                             ' state, then the 16px image for clmShell.
-                            tblFolders.Rows.Add(Imaging.ImageToBytes(_Img48), _Name, Conversions.ConvertIconByte(mi(0)), 0, Imaging.ImageToBytes(_Img16))
+                            tblFolders.Rows.Add(Utilities.ToByte(_Img48), _Name, Conversions.ConvertIconByte(mi(0)), 0, Utilities.ToByte(_Img16))
                         End If
                     Next
                 ElseIf _Ext = ".ico" Or _Ext = ".icl" Then
@@ -163,9 +163,6 @@ Partial Class ucCreateIconPackFromImages
     End Sub
 
     Public Sub LoadWindowsIcons(ByVal _Path As String)
-        ' The table is cleared on every call, so when several files are loaded in a loop, only the
-        ' last file's rows remain.
-        tblFolders.Rows.Clear()
         Dim _WindowsIcons As String = _Path
         Dim icons As MultiIcon
         icons = New MultiIcon()
@@ -180,7 +177,7 @@ Partial Class ucCreateIconPackFromImages
                     If singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format24bppRgb Or singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppRgb Or singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppArgb Then
                         ' The number in the title is the row count before the add, so titles start
                         ' at "Icon Code 0". clmShell is left empty.
-                        tblFolders.Rows.Add(Imaging.ImageToBytes(singleIcon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count,
+                        tblFolders.Rows.Add(Utilities.ToByte(singleIcon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count,
                                              Conversions.ConvertIconByte(icons.Item(SC)), 0)
                         ' Lets the grid repaint during long loads. Other UI events can run before
                         ' the loop ends.

@@ -28,7 +28,7 @@ Partial Class ucIconMerge
         Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
         Me.SimpleButton2 = New DevExpress.XtraEditors.SimpleButton()
         Me.btnSwitchTo = New DevExpress.XtraEditors.SimpleButton()
-        Me.cpcColor = New ns0.ucColorSettings()
+        Me.cpcColor = New TelmeTo.ucColorSettings()
         Me.gc01 = New DevExpress.XtraGrid.GridControl()
         Me.dgv01 = New DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView()
         Me.clmImage = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -1022,7 +1022,7 @@ Partial Class ucIconMerge
     Friend WithEvents lblWebsite As System.Windows.Forms.LinkLabel
     Friend WithEvents LayoutControlItem22 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents msgUnRegistered As TelvaLin.Message.Message
-    Friend WithEvents cpcColor As ns0.ucColorSettings
+    Friend WithEvents cpcColor As TelmeTo.ucColorSettings
     Friend WithEvents LayoutControlItem23 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents btnSwitchTo As DevExpress.XtraEditors.SimpleButton

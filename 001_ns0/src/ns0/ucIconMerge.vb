@@ -65,7 +65,7 @@ Public Class ucIconMerge
     Sub LoadPacks()
         ' Only packs flagged clmAllowMerge=1 are listed. The combo is sorted, so index 0 is the
         ' alphabetically first pack.
-        Dim tmp As DataTable = DataAccess.SelectDistinct(DataAccess.IconsTable, "ID>0 And clmAllowMerge=1", "Distinct(clmPack)")
+        Dim tmp As DataTable = DataAccess.GetData(DataAccess.dtIconMerge, "ID>0 And clmAllowMerge=1", "Distinct(clmPack)")
         cbIconPacks.Properties.Items.Clear()
         For items As Integer = 0 To tmp.Rows.Count - 1
             cbIconPacks.Properties.Items.Add(tmp.Rows(items)("clmPack"))
@@ -151,7 +151,7 @@ Public Class ucIconMerge
         Try
             If dgv00.GetFocusedDataRow()("clmIsSvg") = True Then
                 Dim Str As String = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1).NormalSvg
-                Dim s As String = DataAccess.FilterTable(DataAccess.TemplateDetailsTable, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
+                Dim s As String = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
                 Dim strVariables As String = Conversions.ApplyColor(Str, _Color, s)
                 Canvas1.Image = Conversions.ConvertSvgPng(strVariables, 512)
             End If
@@ -173,7 +173,7 @@ Public Class ucIconMerge
                         Return
                     End If
 
-                    strVariables = DataAccess.FilterTable(DataAccess.TemplateDetailsTable, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
+                    strVariables = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
 
                     If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater) With {.Capacity = 0}
 
@@ -229,7 +229,7 @@ Public Class ucIconMerge
     End Sub
 
     Sub LoadDetails()
-        Dim dt As DataTable = DataAccess.FilterTable(DataAccess.TemplateDetailsTable, "clmImage Is Null")
+        Dim dt As DataTable = DataAccess.GetData(DataAccess.dtIconDetails, "clmImage Is Null")
         Dim lst As List(Of String) = New List(Of String) With {.Capacity = 0}
         ' Seeding -1 keeps the IN list from being empty. With no qualifying template the filter
         ' becomes "ID IN (-1)", which matches nothing instead of failing to parse.
@@ -240,7 +240,7 @@ Public Class ucIconMerge
             If dt.Rows(rows)("clmLayer_3").ToString = "" OrElse dt.Rows(rows)("clmLayer_1").ToString = "" Then Continue For
             lst.Add(dt.Rows(rows)("clmPackID"))
         Next
-        gc00.DataSource = DataAccess.FilterTable(DataAccess.TemplatesTable, "clmIsSvg=1 AND ID IN (" & Join(lst.ToArray, ", ") & ")")
+        gc00.DataSource = DataAccess.GetData(DataAccess.dtPacks, "clmIsSvg=1 AND ID IN (" & Join(lst.ToArray, ", ") & ")")
     End Sub
 #End Region
 
@@ -256,7 +256,7 @@ Public Class ucIconMerge
         Try
             ' Single quotes are doubled for the DataTable filter syntax. With no wildcards, Like
             ' matches the exact pack name.
-            gc01.DataSource = DataAccess.FilterTable(DataAccess.IconsTable, "clmPack Like '" & cbIconPacks.Text.Replace("'", "''") & "'")
+            gc01.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "clmPack Like '" & cbIconPacks.Text.Replace("'", "''") & "'")
         Catch
             gc01.DataSource = Nothing
         End Try
@@ -491,7 +491,7 @@ Public Class ucIconMerge
             Canvas1.gAnnotates.Clear()
             dgv00_ItemClick(Nothing, Nothing)
             Dim _Bytes As Byte() = FileIO.FileSystem.ReadAllBytes(txtImage.Text)
-            pbIconMerge.Image = ImageTools.BytesToImage(_Bytes)
+            pbIconMerge.Image = Utilities.ByteToImage(_Bytes)
         Catch
             pbIconMerge.Image = Nothing
         End Try

@@ -7,7 +7,7 @@ Public Class ucManageBackgrounds
             With Back
                 ' The list thumbnail is stored prerendered at 150; the preview re-renders the
                 ' stored SVG at 256.
-                .clmImage = ImageTools.ImageToBytes(ConvertSvgPng(FileIO.FileSystem.ReadAllText(ofdBackGround.FileName), 150))
+                .clmImage = Utilities.ToByte(ConvertSvgPng(FileIO.FileSystem.ReadAllText(ofdBackGround.FileName), 150))
                 .clmName = FileIO.FileSystem.GetName(ofdBackGround.FileName)
                 .clmSvg = FileIO.FileSystem.ReadAllText(ofdBackGround.FileName)
                 .Save()
@@ -17,7 +17,7 @@ Public Class ucManageBackgrounds
     End Sub
 
     Sub LoadBacks()
-        dgv00.DataSource = DataAccess.ToDataView(DataAccess.dtBackgrounds)
+        dgv00.DataSource = DataAccess.GetData(DataAccess.dtBackgrounds)
     End Sub
 
     Private Sub dgv01_ItemClick(sender As Object, e As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerViewItemClickEventArgs) Handles dgv01.ItemClick

@@ -1,7 +1,7 @@
 Namespace TelvaLin.FolderIcon
 Public Class frmAnyColor
     Private Sub frmAnyColor_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Icon = TelvaLin.FolderIcon.My.Resources.ColorWheel
+        Me.Icon = My.Resources.ColorWheel
         Try
             ' Paths.First throws when the list is empty; the catch then keeps the plain title.
             Me.Text = Me.Text & " -» " & FileIO.FileSystem.GetName(UcAnyColor1.Paths.First)

@@ -10,7 +10,7 @@ Public Class frmChangeBackground
     End Sub
 
     Private Sub frmChangeBackground_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Icon = TelvaLin.FolderIcon.My.Resources.imageBackground
+        Me.Icon = My.Resources.imageBackground
         ' Shows only the first selected folder; First throws when none is selected.
         Me.TextEdit1.Text = AppSettings.SelectedFolders.First
 

@@ -6,6 +6,34 @@ Namespace TelvaLin.Folder_Icon
 Public Module AppSettings
     Public MyHardWareID As String = SystemID(True, False, False, True, False, False)
 
+    ''' <summary>
+    ''' The hardware fingerprint of this machine (also called as Common.CheckHDID). Each switch adds
+    ''' one part the machine offers: machine name, processor count, operating system, network (MAC)
+    ''' address, size of the program's drive, processor architecture. The parts are hashed with
+    ''' SHA-256 into a stable string of five groups of four hex digits, e.g. "1A2B-3C4D-5E6F-7A8B-9C0D".
+    ''' </summary>
+    Public Function SystemID(ByVal _MachineName As Boolean, ByVal _ProcessorCount As Boolean, ByVal _OperatingSystem As Boolean,
+                             ByVal _MacAddress As Boolean, ByVal _DriveSize As Boolean, ByVal _Architecture As Boolean) As String
+        Dim parts As New List(Of String)(capacity:=0)
+        If _MachineName Then parts.Add(Environment.MachineName)
+        If _ProcessorCount Then parts.Add(Environment.ProcessorCount.ToString)
+        If _OperatingSystem Then parts.Add(Environment.OSVersion.Platform.ToString)
+        If _MacAddress Then
+            ' The lowest real network card address, so the choice does not depend on card order.
+            Dim nic = Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().
+                Select(Function(n) n.GetPhysicalAddress().ToString).
+                Where(Function(a) a.Trim("0"c) <> "").OrderBy(Function(a) a).FirstOrDefault()
+            parts.Add(If(nic, ""))
+        End If
+        If _DriveSize Then parts.Add(New DriveInfo(Path.GetPathRoot(AppDomain.CurrentDomain.BaseDirectory)).TotalSize.ToString)
+        If _Architecture Then parts.Add(Runtime.InteropServices.RuntimeInformation.OSArchitecture.ToString)
+
+        Using sha As System.Security.Cryptography.SHA256 = System.Security.Cryptography.SHA256.Create()
+            Dim hash As String = BitConverter.ToString(sha.ComputeHash(Encoding.UTF8.GetBytes(Join(parts.ToArray, "|")))).Replace("-", "")
+            Return String.Join("-", Enumerable.Range(0, 5).Select(Function(i) hash.Substring(i * 4, 4)))
+        End Using
+    End Function
+
     Public SelectedFolders As New List(Of String)(capacity:=0)
     Public FontList As New List(Of String)(capacity:=0)
     ''' <summary>
@@ -64,22 +92,23 @@ Public Module AppSettings
     End Sub
 
     Public Sub AddIconToShell(ByVal _Sec As Integer, ByVal _img As Image)
-        ResizeImage(_img)
+        _img = Utilities.ResizeImage(_img, New Size(16, 16), True)
         Dim S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3")
         ' This query is only used to get the table's column layout into S_DT; Rows.Add then fills
-        ' the first two columns in order.
+        ' the columns in order: ID (left to the database), section, image as PNG bytes.
         Dim S_DA As New SQLiteDataAdapter("Select * From tblShell Where ID=-1", S_Con)
         Dim S_DT As New DataTable
         S_DA.Fill(S_DT)
-        S_DT.Rows.Add(_Sec, _img)
+        S_DT.Rows.Add(Nothing, _Sec, _img.ToByte)
         Dim S_CMD As New SQLiteCommandBuilder(S_DA)
         S_DA.InsertCommand = S_CMD.GetInsertCommand
         S_DA.DeleteCommand = S_CMD.GetDeleteCommand
         S_DA.UpdateCommand = S_CMD.GetUpdateCommand
         S_DA.Update(S_DT)
+        ' The builder goes first: its Dispose still reaches the adapter.
+        S_CMD.Dispose()
         S_DA.Dispose()
         S_DT.Dispose()
-        S_CMD.Dispose()
         S_Con.Dispose()
     End Sub
 

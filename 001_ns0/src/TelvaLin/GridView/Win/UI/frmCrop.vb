@@ -20,7 +20,7 @@ Public Class frmCrop
         End Set
     End Property
     Private Sub frmCrop_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = modCommon.Icon
+        Me.Icon = My.Resources.Icon
         ' _Base_Image must be set before the form loads. Zoom is used when either side exceeds the
         ' box, CenterImage otherwise.
         If _Base_Image.Width > pbImage.Width Or _Base_Image.Height > pbImage.Height Then

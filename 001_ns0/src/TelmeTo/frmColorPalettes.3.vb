@@ -5,24 +5,10 @@ Imports TelvaLin.Message
 Imports TelvaLin.Paint
 Imports IconLib
 
-Namespace ns0
+Namespace TelmeTo
 
 Partial Public Class frmColorPalettes
     Inherits DevExpress.XtraEditors.XtraForm
-
-#Region "Components"
-
-    Friend WithEvents cbPalettes As DevExpress.XtraEditors.ImageComboBoxEdit
-    Friend WithEvents cpcColors As TelvaLin.ColorPicker.ColorPickerCtrl
-    Friend WithEvents clbColors As TelvaLin.ColorPicker.ColorListBox
-    Friend WithEvents cpeColor As DevExpress.XtraEditors.ColorPickEdit
-    Friend WithEvents ImageCollection1 As DevExpress.Utils.ImageCollection
-    Friend WithEvents msgListFull As TelvaLin.Message.Message
-    Friend WithEvents msgDelete As TelvaLin.Message.Message
-    Friend WithEvents msgColorLimit As TelvaLin.Message.Message
-
-#End Region
-
 
 #Region "Add Color"
 
@@ -40,7 +26,7 @@ Partial Public Class frmColorPalettes
             ' palette must be selected.
             Dim color As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
             With color
-                .clmImage = CreateBanner.ConvertToArray
+                .clmImage = CreateBanner.ToByte
                 .clmColors = ColorsToString()
                 .Save()
 
@@ -106,7 +92,7 @@ Partial Public Class frmColorPalettes
 
                     Dim color As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
                     With color
-                        .clmImage = CreateBanner.ConvertToArray
+                        .clmImage = CreateBanner.ToByte
                         .clmColors = ColorsToString()
                         .Save()
 
@@ -122,14 +108,13 @@ Partial Public Class frmColorPalettes
     End Sub
 #End Region
 
-    Private color As Drawing.Color
-
+    ''' <summary>
+    ''' The colour picked in the palette is the form's SelectedColor.
+    ''' </summary>
     Private Sub cpcColors_SelectedColorChanged() Handles cpcColors.SelectedColorChanged
-        color = cpcColors.SelectedColor
-        RaiseEvent SelectedColorChanged(color)
+        mColor = cpcColors.SelectedColor
+        RaiseEvent SelectedColorChanged(mColor)
     End Sub
-
-    Public Event SelectedColorChanged As SelectedColorChangedEventHandler
 
     Public Delegate Sub SelectedColorChangedEventHandler(_color As Drawing.Color)
 
