@@ -11,6 +11,43 @@ Public Class frmNotify
     Public mstLicense As New LicenseFront
 
     ''' <summary>
+    ''' Looks for the Explorer menu's Command.mst_cmd twice a second; it runs from the start, as
+    ''' this form is never shown.
+    ''' </summary>
+    Private WithEvents tmrCommand As New System.Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+
+    Private Sub tmrCommand_Tick(sender As Object, e As EventArgs) Handles tmrCommand.Tick
+        ReadCommandFile()
+    End Sub
+
+    ''' <summary>
+    ''' Picks up Command.mst_cmd, which the Explorer menu (002_WelbeVan) writes into the settings
+    ''' folder: the cursor "X;Y" on the first line, then one selected path a line. The paths become
+    ''' AppSettings.SelectedFolders, frmSwitchTo opens at the cursor with them, and the file is
+    ''' deleted.
+    ''' </summary>
+    Public Sub ReadCommandFile()
+        Dim commandFile As String = AppSettings.SettingsPath & "Command.mst_cmd"
+        If Not IO.File.Exists(commandFile) Then Return
+        Dim lines() As String
+        Try
+            lines = IO.File.ReadAllLines(commandFile)
+            IO.File.Delete(commandFile)
+        Catch ex As IO.IOException
+            ' The menu is still writing it; the next tick reads it.
+            Return
+        End Try
+        Dim cursor() As String = lines(0).Split(";"c)
+        Dim paths As List(Of String) = lines.Skip(1).Where(Function(l) l <> "").ToList()
+        AppSettings.SelectedFolders = paths
+        Dim chooser As New frmSwitchTo
+        chooser.Paths = paths
+        chooser.Location = New Point(CInt(cursor(0)), CInt(cursor(1)))
+        chooser.Show()
+        chooser.Activate()
+    End Sub
+
+    ''' <summary>
     ''' Shows the main window again (closing it only hides it).
     ''' </summary>
     Private Sub mnuOpen_Click(sender As Object, e As EventArgs) Handles mnuOpen.Click, niTray.DoubleClick

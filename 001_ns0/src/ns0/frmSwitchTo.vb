@@ -11,11 +11,9 @@ Public Class frmSwitchTo
 
     Private Sub frmSwitchTo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Icon
-        ' Folder backgrounds are offered only on Windows 7, as in the main window; the form then
-        ' loses the button's row.
+        ' Folder backgrounds are offered only on Windows 7, as in the main window.
         If Not My.Computer.Info.OSFullName.ToLower.Contains("windows 7") Then
             LayoutControlItem10.Visibility = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
-            Me.ClientSize = New Size(Me.ClientSize.Width, Me.ClientSize.Height - LayoutControlItem10.Size.Height)
         End If
     End Sub
 

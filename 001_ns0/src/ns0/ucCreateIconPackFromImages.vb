@@ -176,9 +176,9 @@ Partial Class ucCreateIconPackFromImages
                 If singleIcon.Size = New Size(48, 48) Then
                     If singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format24bppRgb Or singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppRgb Or singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppArgb Then
                         ' The number in the title is the row count before the add, so titles start
-                        ' at "Icon Code 0". clmShell is left empty.
+                        ' at "Icon Code 0". clmShell gets the 16px image Create Pack stores.
                         tblFolders.Rows.Add(Utilities.ToByte(singleIcon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count,
-                                             Conversions.ConvertIconByte(icons.Item(SC)), 0)
+                                             Conversions.ConvertIconByte(icons.Item(SC)), 0, Utilities.ToByte(Utilities.ResizeImage(singleIcon.Icon.ToBitmap, New Size(16, 16), True)))
                         ' Lets the grid repaint during long loads. Other UI events can run before
                         ' the loop ends.
                         Application.DoEvents()

@@ -1,0 +1,120 @@
+Imports System.Windows.Forms
+Imports TelvaLin
+Imports TelvaLin.Folder_Icon
+Imports TelmeTo
+Imports ns0
+Imports FolderIconMaker
+
+''' <summary>
+''' The Explorer menu (002_WelbeVan) driving TelmeTo: the menu's click writes Command.mst_cmd,
+''' TelmeTo's tray form turns it into the tool chooser, and Random Color gives folders their icons.
+''' </summary>
+Public Class Issue11Tests
+
+    Private Shared ReadOnly CommandFile As String = AppSettings.SettingsPath & "Command.mst_cmd"
+
+    Private Shared Function NewFolder() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "telmeto_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(path)
+        Return path
+    End Function
+
+    ''' <summary>
+    ''' WelbeVan looks for a process named TelmeTo; a copy of sleep under that name is one.
+    ''' </summary>
+    Private Shared Function StartProcessNamedTelmeTo() As Process
+        Dim exe As String = IO.Path.Combine(NewFolder(), "TelmeTo")
+        File.Copy("/bin/sleep", exe)
+        Process.Start("chmod", "+x """ & exe & """").WaitForExit()
+        Return Process.Start(exe, "60")
+    End Function
+
+    ''' <summary>
+    ''' The example's steps: hand the paths in, ask CanShowMenu, get the menu and click its item.
+    ''' </summary>
+    Private Shared Function ClickMenu(ParamArray paths As String()) As Boolean
+        Dim extension As New WelbeVan.WelbeVan With {.SelectedItemPaths = paths}
+        If Not extension.QueryCanShowMenu() Then Return False
+        CType(extension.QueryCreateMenu().Items(0), ToolStripMenuItem).PerformClick()
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub MenuClick_WithTelmeToRunning_WritesCursorAndBothPaths()
+        Dim a As String = NewFolder(), b As String = NewFolder()
+        Directory.CreateDirectory(AppSettings.SettingsPath)
+        File.Delete(CommandFile)
+        Using running As Process = StartProcessNamedTelmeTo()
+            Try
+                Assert.True(ClickMenu(a, b))
+            Finally
+                running.Kill()
+            End Try
+        End Using
+
+        Dim lines As String() = File.ReadAllLines(CommandFile)
+        File.Delete(CommandFile)
+        Assert.Matches("^-?\d+;-?\d+$", lines(0))
+        Assert.Equal(New String() {a, b}, lines.Skip(1).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub MenuClick_NoSelection_ShowsNoMenu()
+        Assert.False(ClickMenu())
+    End Sub
+
+    <Fact>
+    Public Sub ReadCommandFile_OpensSwitchToWithBothPathsAtTheCursor()
+        Dim a As String = NewFolder(), b As String = NewFolder()
+        Directory.CreateDirectory(AppSettings.SettingsPath)
+        File.WriteAllText(CommandFile, "120;340" & vbCrLf & a & vbCrLf & b)
+
+        Using tray As New frmNotify
+            tray.ReadCommandFile()
+        End Using
+
+        Dim chooser As frmSwitchTo = Application.OpenForms.OfType(Of frmSwitchTo)().Single()
+        Try
+            Assert.Equal(New String() {a, b}, chooser.Paths.ToArray())
+            Assert.Equal(New Point(120, 340), chooser.Location)
+            Assert.Equal(New String() {a, b}, AppSettings.SelectedFolders.ToArray())
+            Assert.False(File.Exists(CommandFile))
+        Finally
+            chooser.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RandomChange_GivesBothFoldersAnIconOfTheChosenPack()
+        Dim packName As String = "Random " & Guid.NewGuid.ToString("N")
+        Dim blank As Byte() = Utilities.ToByte(New Bitmap(16, 16))
+        Transactions.tblPacks_Insert(-1, packName, blank, blank, True, "", False, "246;220;111")
+        Dim packID As Integer = Transactions.GetPackID(packName)
+        Transactions.tblIconDetails_Insert(-1, packID, blank, blank, Nothing, Nothing, "", Nothing, "", Nothing,
+            "<svg xmlns=""http://www.w3.org/2000/svg"" width=""64"" height=""64""><rect width=""64"" height=""64"" fill=""#111111""/></svg>",
+            "", "Square", Nothing, Nothing, Nothing, "", "", "246;220;111", "", "#111111", "", "246;220;111", "", "")
+        Dim a As String = NewFolder(), b As String = NewFolder()
+        Try
+            Using f As New frmRandomChange
+                f.Paths = New List(Of String) From {a, b}
+                f.Show()
+                Dim packs = CType(CType(f.Controls.Find("gc00", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView)
+                For i = 0 To packs.RowCount - 1
+                    If CInt(packs.GetRowCellValue(i, "ID")) = packID Then packs.FocusedRowHandle = i
+                Next
+                CType(f.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+            End Using
+
+            For Each folder In {a, b}
+                Dim ini As String() = File.ReadAllLines(IO.Path.Combine(folder, "desktop.ini"))
+                Dim iconName As String = ini.First(Function(l) l.StartsWith("IconResource=")).Substring(13).Replace(",0", "")
+                Assert.True(File.Exists(IO.Path.Combine(folder, iconName)))
+                Assert.Contains("Pack=" & packName, ini)
+                Assert.Matches("^Code_1=#[0-9A-F]{6}$", ini.First(Function(l) l.StartsWith("Code_1=")))
+            Next
+        Finally
+            Transactions.tblIconDetails_DeleteBatch(packID)
+            Transactions.tblPacks_Delete(packID)
+        End Try
+    End Sub
+End Class
