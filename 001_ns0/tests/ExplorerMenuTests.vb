@@ -9,7 +9,7 @@ Imports FolderIconMaker
 ''' The Explorer menu (002_WelbeVan) driving TelmeTo: the menu's click writes Command.mst_cmd,
 ''' TelmeTo's tray form turns it into the tool chooser, and Random Color gives folders their icons.
 ''' </summary>
-Public Class Issue11Tests
+Public Class ExplorerMenuTests
 
     Private Shared ReadOnly CommandFile As String = AppSettings.SettingsPath & "Command.mst_cmd"
 

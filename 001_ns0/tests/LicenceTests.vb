@@ -10,7 +10,7 @@ Imports TelvaLin.Folder_Icon
 ''' The licence front, the trial key, the serial check against the licence server stand-in and
 ''' check for update: every check refuses, and only newer updates are offered.
 ''' </summary>
-Public Class Issue10Tests
+Public Class LicenceTests
 
     ''' <summary>
     ''' Starts as Program.Main does, without its message loop: the tray form, then the main window.
@@ -84,7 +84,7 @@ Public Class Issue10Tests
     ''' Sets a My.Settings value in memory (the settings class is Friend to TelmeTo) and returns the
     ''' value it had.
     ''' </summary>
-    Private Shared Function SetSetting(name As String, value As String) As String
+    Friend Shared Function SetSetting(name As String, value As String) As String
         Dim settings As Object = GetType(frmMain).Assembly.GetType("My.MySettings").GetProperty("Default", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
         Dim old As String = CStr(settings.Item(name))
         settings.Item(name) = value
@@ -163,7 +163,7 @@ Public Class Issue10Tests
     ''' The licence server stand-in (stubs/LicenseServer), listening on 127.0.0.1 on a free port for
     ''' the rest of the test run; returns its base address.
     ''' </summary>
-    Private Shared ReadOnly LicenseServerUrl As New Lazy(Of String)(
+    Friend Shared ReadOnly LicenseServerUrl As New Lazy(Of String)(
         Function()
             Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             probe.Start()

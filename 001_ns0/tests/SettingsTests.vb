@@ -12,7 +12,7 @@ Imports _TelvaLinFolderIcon
 ''' (frmColorPalettes) and the folder backgrounds (ucChangeBackground), on db_Icons.db beside the
 ''' program. Run with MONO_IOMAP=all: the program builds its paths with "\".
 ''' </summary>
-Public Class Issue9Tests
+Public Class SettingsTests
 
     Private Shared ReadOnly DbFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Transactions).Assembly.Location), "db_Icons.db")
 
