@@ -48,7 +48,7 @@ Public Class ucLibrary
     ''' <summary>
     ''' Binds every installed pack and shows the icons of the first one.
     ''' </summary>
-    Public Sub LoadPacks()
+    Private Sub LoadPacks()
         gc00.DataSource = DataAccess.GetData(DataAccess.dtPacks)
         dgv00.FocusedRowHandle = 0
         LoadIcons()
@@ -58,7 +58,7 @@ Public Class ucLibrary
     ''' Fills tblIcons with the icons of the focused pack. A pack whose SVG cannot be read (a pack
     ''' registered to another machine) shows no icons.
     ''' </summary>
-    Public Sub LoadIcons()
+    Private Sub LoadIcons()
         tblIcons.Rows.Clear()
         Dim pack As DataRow = dgv00.GetFocusedDataRow()
         If pack Is Nothing Then Return
@@ -119,7 +119,7 @@ Public Class ucLibrary
     ''' its image made into an icon), or the SVG painted at full size in the row's colour. Nothing
     ''' when no icon is focused or it cannot be made.
     ''' </summary>
-    Public Function GetIconBytes() As Byte()
+    Private Function GetIconBytes() As Byte()
         Dim row As DataRow = dgv01.GetFocusedDataRow()
         If row Is Nothing Then Return Nothing
         If row("clmColor").ToString = "" Then

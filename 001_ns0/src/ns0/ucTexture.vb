@@ -70,7 +70,7 @@ Public Class ucTexture
     ''' <summary>
     ''' Shows the focused template with the texture, or plain white before a texture is opened.
     ''' </summary>
-    Public Sub PaintFolder()
+    Private Sub PaintFolder()
         ' The focused template is read again, so a pack changed meanwhile paints as it is now. A
         ' template whose SVG cannot be read (registered to another machine) paints nothing.
         mTemplate = Nothing
@@ -92,7 +92,7 @@ Public Class ucTexture
     ''' whole picture (cut to its middle when the sides differ) and takes the template's shape,
     ''' shading and transparency.
     ''' </summary>
-    Public Shared Function PaintTexture(_Template As GetSvgDetails, _Texture As Image) As Image
+    Private Shared Function PaintTexture(_Template As GetSvgDetails, _Texture As Image) As Image
         Dim painted As Image = _Template.Paint_NormalView_Image(Color.White)
         If painted Is Nothing Then Return Nothing
         Dim shape As New Bitmap(painted)

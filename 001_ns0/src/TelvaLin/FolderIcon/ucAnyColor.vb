@@ -58,7 +58,7 @@ Public Class ucAnyColor
     ''' Paints the focused template in the picked colour into the preview; with no template the
     ''' preview is empty.
     ''' </summary>
-    Public Sub PaintFolder()
+    Private Sub PaintFolder()
         ' The focused template is read again, so a pack changed meanwhile paints as it is now. A
         ' template whose SVG cannot be read (registered to another machine) paints nothing.
         mTemplate = Nothing
