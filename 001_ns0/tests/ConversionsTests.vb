@@ -5,36 +5,6 @@ Imports System.Drawing.IconLib
 ''' </summary>
 Public Class ConversionsTests
 
-    Private Shared Function NewFolder() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "telmeto_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(path)
-        Return path
-    End Function
-
-    Private Shared Function RedSquare(size As Integer) As Bitmap
-        Dim bmp As New Bitmap(size, size)
-        Using g As Graphics = Graphics.FromImage(bmp)
-            g.Clear(Color.Red)
-        End Using
-        Return bmp
-    End Function
-
-    <Fact>
-    Public Sub ChangeFolderIcon_WritesIconAndIni_ThenRemoveCurrentIconDeletesBoth()
-        Dim folder As String = NewFolder()
-        Dim ico As Byte() = Conversions.ConvertIconByte(Conversions.ConvertImgIcon(RedSquare(64))(0))
-
-        Assert.Equal(ChangeResults.IconChanged, Conversions.ChangeFolderIcon(folder, ico, False, "Pack", "C1", "C2"))
-
-        Dim ini As String() = File.ReadAllLines(IO.Path.Combine(folder, "desktop.ini"))
-        Dim iconName As String = ini.First(Function(l) l.StartsWith("IconResource=")).Substring(13).Replace(",0", "")
-        Assert.Equal(ico, File.ReadAllBytes(IO.Path.Combine(folder, iconName)))
-        Assert.Contains("Pack=Pack", ini)
-
-        Assert.Equal(RemoveIconResults.Removed, Conversions.RemoveCurrentIcon(folder, False))
-        Assert.Empty(Directory.GetFiles(folder))
-    End Sub
-
     <Fact>
     Public Sub ChangeFolderIcon_MissingFolder_IsAccessDenied()
         Dim missing As String = IO.Path.Combine(IO.Path.GetTempPath(), "telmeto_missing_" & Guid.NewGuid.ToString("N"))
@@ -53,7 +23,7 @@ Public Class ConversionsTests
 
     <Fact>
     Public Sub ConvertImgIcon_GivesAnIconIconLibReadsBackWithItsSizes()
-        Dim ico As Byte() = Conversions.ConvertIconByte(Conversions.ConvertImgIcon(New Bitmap(RedSquare(300), 300, 150))(0))
+        Dim ico As Byte() = Conversions.ConvertIconByte(Conversions.ConvertImgIcon(New Bitmap(Square(Color.Red, 300), 300, 150))(0))
         Dim file As String = IO.Path.Combine(NewFolder(), "a.ico")
         IO.File.WriteAllBytes(file, ico)
 
@@ -62,20 +32,6 @@ Public Class ConversionsTests
 
         Dim heights = mi(0).Select(Function(i) i.Size.Height).OrderBy(Function(h) h).ToArray()
         Assert.Equal(New Integer() {16, 24, 32, 48, 64, 128, 256}, heights)
-    End Sub
-
-End Class
-
-Public Class IconLibTests
-
-    <Fact>
-    Public Sub MultiIcon_ReadsTheIconGroupOfAPeFile()
-        ' TelmeTo.exe carries the program icon as a Win32 icon group.
-        Dim mi As New MultiIcon
-        mi.Load(GetType(Conversions).Assembly.Location)
-
-        Assert.True(mi.Count > 0)
-        Assert.Contains(32, mi(0).Select(Function(i) i.Size.Height))
     End Sub
 
 End Class

@@ -1,5 +1,4 @@
 Imports System.Windows.Forms
-Imports TelvaLin
 Imports TelvaLin.Folder_Icon
 Imports TelmeTo
 Imports ns0
@@ -12,12 +11,6 @@ Imports FolderIconMaker
 Public Class ExplorerMenuTests
 
     Private Shared ReadOnly CommandFile As String = AppSettings.SettingsPath & "Command.mst_cmd"
-
-    Private Shared Function NewFolder() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "telmeto_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(path)
-        Return path
-    End Function
 
     ''' <summary>
     ''' WelbeVan looks for a process named TelmeTo; a copy of sleep under that name is one.
@@ -87,22 +80,14 @@ Public Class ExplorerMenuTests
     <Fact>
     Public Sub RandomChange_GivesBothFoldersAnIconOfTheChosenPack()
         Dim packName As String = "Random " & Guid.NewGuid.ToString("N")
-        Dim blank As Byte() = Utilities.ToByte(New Bitmap(16, 16))
-        Transactions.tblPacks_Insert(-1, packName, blank, blank, True, "", False, "246;220;111")
-        Dim packID As Integer = Transactions.GetPackID(packName)
-        Transactions.tblIconDetails_Insert(-1, packID, blank, blank, Nothing, Nothing, "", Nothing, "", Nothing,
-            "<svg xmlns=""http://www.w3.org/2000/svg"" width=""64"" height=""64""><rect width=""64"" height=""64"" fill=""#111111""/></svg>",
-            "", "Square", Nothing, Nothing, Nothing, "", "", "246;220;111", "", "#111111", "", "246;220;111", "", "")
+        Dim packID As Integer = AddTemplatePack(packName)
         Dim a As String = NewFolder(), b As String = NewFolder()
         Try
             Using f As New frmRandomChange
                 f.Paths = New List(Of String) From {a, b}
                 f.Show()
-                Dim packs = CType(CType(f.Controls.Find("gc00", True).Single(), DevExpress.XtraGrid.GridControl).MainView, DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView)
-                For i = 0 To packs.RowCount - 1
-                    If CInt(packs.GetRowCellValue(i, "ID")) = packID Then packs.FocusedRowHandle = i
-                Next
-                CType(f.Controls.Find("btnOK", True).Single(), Button).PerformClick()
+                Focus(View(f, "gc00"), "ID", packID.ToString)
+                Click(f, "btnOK")
             End Using
 
             For Each folder In {a, b}
@@ -113,8 +98,7 @@ Public Class ExplorerMenuTests
                 Assert.Matches("^Code_1=#[0-9A-F]{6}$", ini.First(Function(l) l.StartsWith("Code_1=")))
             Next
         Finally
-            Transactions.tblIconDetails_DeleteBatch(packID)
-            Transactions.tblPacks_Delete(packID)
+            DeletePack(packID)
         End Try
     End Sub
 End Class

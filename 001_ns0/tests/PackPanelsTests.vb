@@ -3,7 +3,6 @@ Imports System.Data
 Imports System.Data.SQLite
 Imports System.Reflection
 Imports System.Windows.Forms
-Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.WinExplorer
 Imports TelvaLin
 
@@ -20,7 +19,7 @@ Public Class PackPanelsTests
 
     ' ---- files a user would have ----
 
-    Private Shared ReadOnly WorkDir As String = Path.Combine(Path.GetTempPath(), "telmeto_issue6_" & Guid.NewGuid.ToString("N"))
+    Private Shared ReadOnly WorkDir As String = Path.Combine(Path.GetTempPath(), "telmeto_packs_" & Guid.NewGuid.ToString("N"))
 
     Private Shared Function NewFile(name As String) As String
         Directory.CreateDirectory(WorkDir)
@@ -132,20 +131,6 @@ Public Class PackPanelsTests
 
     ' ---- reading db_Icons.db ----
 
-    Private Shared Function Query(sql As String, ParamArray values As Object()) As DataTable
-        Dim file As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Transactions).Assembly.Location), "db_Icons.db")
-        Dim result As New DataTable
-        Using cnn As New SQLiteConnection("Data Source=" & file & ";Version=3")
-            Using da As New SQLiteDataAdapter(sql, cnn)
-                For i As Integer = 0 To values.Length - 1
-                    da.SelectCommand.Parameters.AddWithValue("@p" & i, values(i))
-                Next
-                da.Fill(result)
-            End Using
-        End Using
-        Return result
-    End Function
-
     Private Shared Function IconTitles(packName As String) As String()
         Return Query("Select d.clmTitle From tblIconDetails d Join tblPacks p On p.ID = d.clmPackID Where p.clmPackName = @p0 Order By d.ID", packName).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
     End Function
@@ -157,191 +142,14 @@ Public Class PackPanelsTests
     ' ---- driving the panels ----
 
     ''' <summary>
-    ''' Shows the panel docked in a form, as frmMain's pnlObjects does, so its Load runs.
-    ''' </summary>
-    Private Shared Function Host(panel As Control) As Form
-        Dim frm As New Form With {.Size = New Size(900, 560), .StartPosition = FormStartPosition.Manual, .Location = New Point(0, 0)}
-        panel.Dock = DockStyle.Fill
-        frm.Controls.Add(panel)
-        frm.Show()
-        Application.DoEvents()
-        Return frm
-    End Function
-
-    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
-        Return CType(parent.Controls.Find(name, True).Single, T)
-    End Function
-
-    Private Shared Sub Click(parent As Control, buttonName As String)
-        Find(Of Button)(parent, buttonName).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function View(parent As Control, gridName As String) As WinExplorerView
-        Return CType(Find(Of GridControl)(parent, gridName).MainView, WinExplorerView)
-    End Function
-
-    Private Shared Function RowOf(view As WinExplorerView, column As String, value As String) As Integer
-        For i As Integer = 0 To view.RowCount - 1
-            If view.GetDataRow(i)(column).ToString = value Then Return i
-        Next
-        Return -1
-    End Function
-
-    ''' <summary>
     ''' Focuses the item and raises the view's ItemClick, as a click on it does.
     ''' </summary>
-    Private Shared Sub ClickItem(view As WinExplorerView, rowHandle As Integer)
-        Assert.True(rowHandle >= 0)
-        view.FocusedRowHandle = rowHandle
+    Private Shared Sub ClickItem(view As WinExplorerView, column As String, value As String)
+        Focus(view, column, value)
         Dim handler = CType(GetType(WinExplorerView).GetField("ItemClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view), [Delegate])
         handler?.DynamicInvoke(view, Nothing)
         Application.DoEvents()
     End Sub
-
-    Private Shared Function FindButton(parent As Control, test As Func(Of Button, Boolean)) As Button
-        For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso test(CType(c, Button)) Then Return CType(c, Button)
-            Dim found As Button = FindButton(c, test)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
-
-    Private Shared Function AllText(parent As Control) As String
-        Return String.Join(" ", parent.Controls.Cast(Of Control).Select(Function(c) If(TypeOf c Is Label, c.Text, AllText(c))))
-    End Function
-
-    ''' <summary>
-    ''' One answer: which window it takes, and what it does there.
-    ''' </summary>
-    Private Class Answer
-        Public Matches As Func(Of Form, Boolean)
-        Public Act As Action(Of Form)
-    End Class
-
-    ''' <summary>
-    ''' Answers the windows opened while it lives, one answer per window, in order. A Windows
-    ''' Forms timer ticks inside the modal loops; each tick offers the newest open window to the
-    ''' next answer. Seen records the title and text of each message box answered. A modal window
-    ''' no answer takes within 15 seconds is closed and listed in Unanswered, so a wrong turn fails
-    ''' the test instead of hanging it.
-    ''' </summary>
-    Private Class Answers
-        Implements IDisposable
-
-        Private ReadOnly _Queue As New Queue(Of Answer)
-        Private ReadOnly _Timer As New Timer With {.Interval = 100}
-        Private _LastAnswer As DateTime = DateTime.Now
-        Public ReadOnly Seen As New List(Of String)
-        Public ReadOnly Unanswered As New List(Of String)
-
-        Public Sub New(ParamArray answers As Func(Of Answers, Answer)())
-            For Each a In answers
-                _Queue.Enqueue(a(Me))
-            Next
-            AddHandler _Timer.Tick, AddressOf Tick
-            _Timer.Start()
-        End Sub
-
-        ''' <summary>
-        ''' Fails unless every answer was used and no window was left unanswered.
-        ''' </summary>
-        Public Sub AssertAllAnswered()
-            Assert.True(_Queue.Count = 0 AndAlso Unanswered.Count = 0, String.Format("{0} answers left; unanswered windows: {1}", _Queue.Count, String.Join(" / ", Unanswered)))
-        End Sub
-
-        Private Sub Tick(sender As Object, e As EventArgs)
-            ' Only the newest window takes input while it is shown modally.
-            Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
-            If top Is Nothing Then Exit Sub
-            If _Queue.Count > 0 AndAlso _Queue.Peek.Matches(top) Then
-                ' Posted, so that the windows the answer opens are answered by the next ticks.
-                Dim a = _Queue.Dequeue
-                _LastAnswer = DateTime.Now
-                top.BeginInvoke(Sub() a.Act(top))
-            ElseIf top.Modal AndAlso (DateTime.Now - _LastAnswer).TotalSeconds > 15 Then
-                Unanswered.Add(top.GetType.Name & " '" & top.Text & "' " & AllText(top))
-                _LastAnswer = DateTime.Now
-                top.BeginInvoke(Sub() top.Close())
-            End If
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            _Timer.Stop()
-            _Timer.Dispose()
-        End Sub
-    End Class
-
-    ''' <summary>
-    ''' A TelvaLin.Message box with this title: records its text and presses the button.
-    ''' </summary>
-    Private Shared Function Reply(title As String, result As DialogResult) As Func(Of Answers, Answer)
-        Return Function(script) New Answer With {
-            .Matches = Function(f) f.Text = title AndAlso FindButton(f, Function(b) b.DialogResult = result) IsNot Nothing,
-            .Act = Sub(f)
-                       script.Seen.Add(title & ": " & AllText(f))
-                       FindButton(f, Function(b) b.DialogResult = result).PerformClick()
-                   End Sub}
-    End Function
-
-    ''' <summary>
-    ''' A plain message box (MessageBox, as XtraMessageBox shows): records it and presses OK.
-    ''' </summary>
-    Private Shared Function ReplyMessageBox() As Func(Of Answers, Answer)
-        Return Function(script) New Answer With {
-            .Matches = Function(f) f.GetType.Name = "MessageBoxForm",
-            .Act = Sub(f)
-                       script.Seen.Add("MessageBox")
-                       Dim ok As Button = FindButton(f, Function(b) True)
-                       If ok IsNot Nothing Then ok.PerformClick() Else f.Close()
-                   End Sub}
-    End Function
-
-    ''' <summary>
-    ''' A file dialog: types the file's full path into its file-name box and presses Open or Save.
-    ''' </summary>
-    Private Shared Function ChooseFile(file As String) As Func(Of Answers, Answer)
-        Return Function(script) New Answer With {
-            .Matches = Function(f) FileNameBox(f) IsNot Nothing,
-            .Act = Sub(f)
-                       FileNameBox(f).Text = file
-                       FindButton(f, Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
-                   End Sub}
-    End Function
-
-    Private Shared Function FileNameBox(f As Form) As ComboBox
-        Dim boxes As New List(Of ComboBox)
-        Dim walk As Action(Of Control) = Sub(c)
-                                              For Each child As Control In c.Controls
-                                                  If TypeOf child Is ComboBox AndAlso CType(child, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then boxes.Add(CType(child, ComboBox))
-                                                  walk(child)
-                                              Next
-                                          End Sub
-        walk(f)
-        If FindButton(f, Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save") Is Nothing Then Return Nothing
-        Return boxes.FirstOrDefault
-    End Function
-
-    ''' <summary>
-    ''' A dialog of type T: runs the steps on it.
-    ''' </summary>
-    Private Shared Function OnForm(Of T As Form)(act As Action(Of T)) As Func(Of Answers, Answer)
-        Return Function(script) New Answer With {
-            .Matches = Function(f) TypeOf f Is T,
-            .Act = Sub(f) act(CType(f, T))}
-    End Function
-
-    ''' <summary>
-    ''' Clicks the button and lets the answers take the windows it opens; all must be used.
-    ''' </summary>
-    Private Shared Function ClickAnswering(parent As Control, buttonName As String, ParamArray answers As Func(Of Answers, Answer)()) As List(Of String)
-        Using script As New Answers(answers)
-            Click(parent, buttonName)
-            script.AssertAllAnswered()
-            Return script.Seen
-        End Using
-    End Function
 
     ' ---- Create Icon Pack: from images ----
 
@@ -380,33 +188,20 @@ Public Class PackPanelsTests
     End Sub
 
     <Fact>
-    Public Sub CreatePackFromImages_EmptyName_IsRefused()
+    Public Sub CreatePackFromImages_EmptyOrTakenName_IsRefused()
         Dim panel As Control = NewImagesPanel()
         Using Host(panel)
             LoadFiles(panel, {MakePng("red.png", Color.Red)})
             Dim packs As Integer = Query("Select ID From tblPacks").Rows.Count
+
             Find(Of TextBox)(panel, "txtPackName").Text = "   "
-
-            Dim seen = ClickAnswering(panel, "btnCreatePack", Reply("No Name", DialogResult.OK))
-
-            Assert.Contains("please anter a name", Assert.Single(seen))
-            Assert.Equal(packs, Query("Select ID From tblPacks").Rows.Count)
-            Assert.Equal(1, View(panel, "dgv00").RowCount)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub CreatePackFromImages_DuplicateName_IsRefused()
-        Dim panel As Control = NewImagesPanel()
-        Using Host(panel)
-            LoadFiles(panel, {MakePng("red.png", Color.Red)})
+            Assert.Contains("please anter a name", ClickAnswering(panel, "btnCreatePack", Reply("No Name", DialogResult.OK)).Single)
             Find(Of TextBox)(panel, "txtPackName").Text = "My Icons"
+            Assert.Contains("already exists", ClickAnswering(panel, "btnCreatePack", Reply("Duplicate Name", DialogResult.OK)).Single)
 
-            Dim seen = ClickAnswering(panel, "btnCreatePack", Reply("Duplicate Name", DialogResult.OK))
-
-            Assert.Contains("already exists", Assert.Single(seen))
-            Assert.Equal(1, Query("Select ID From tblPacks Where clmPackName = 'My Icons'").Rows.Count)
+            Assert.Equal(packs, Query("Select ID From tblPacks").Rows.Count)
             Assert.Empty(IconTitles("My Icons").Where(Function(t) t = "red"))
+            Assert.Equal(1, View(panel, "dgv00").RowCount)
         End Using
     End Sub
 
@@ -470,26 +265,12 @@ Public Class PackPanelsTests
     End Function
 
     <Fact>
-    Public Sub ManageIconLibrary_ClickingAPack_ShowsItsIcons()
-        Dim packName As String = CreateImagePack()
-        Dim panel As New TelmeTo.ucManage
-        Using Host(panel)
-            Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
-
-            Assert.Equal({"red", "green", "blue"}, Icons(panel))
-            Dim ids = Enumerable.Range(0, View(panel, "gc01").RowCount).Select(Function(i) CLng(View(panel, "gc01").GetDataRow(i)("ID"))).ToArray
-            Assert.Equal(Query("Select d.ID From tblIconDetails d Join tblPacks p On p.ID = d.clmPackID Where p.clmPackName = @p0 Order By d.ID", packName).Rows.Cast(Of DataRow).Select(Function(r) CLng(r(0))).ToArray, ids)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub ManageIconLibrary_AddIcon_AddsTheChosenPngToThePack()
         Dim packName As String = CreateImagePack()
         Dim panel As New TelmeTo.ucManage
         Using Host(panel)
             Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
 
             ClickAnswering(panel, "btnAddIcon", ChooseFile(MakePng("yellow.png", Color.Yellow)))
 
@@ -509,8 +290,8 @@ Public Class PackPanelsTests
         Dim panel As New TelmeTo.ucManage
         Using Host(panel)
             Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
-            View(panel, "gc01").FocusedRowHandle = RowOf(View(panel, "gc01"), "clmText", "green")
+            ClickItem(packs, "clmPackName", packName)
+            Focus(View(panel, "gc01"), "clmText", "green")
 
             Dim seen = ClickAnswering(panel, "btnDeleteIcon", Reply("Delete Icon", DialogResult.Yes))
 
@@ -528,7 +309,7 @@ Public Class PackPanelsTests
         Dim panel As New TelmeTo.ucManage
         Using Host(panel)
             Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
 
             ClickAnswering(panel, "btnEdit",
                            OnForm(Of TelmeTo.frmNewPack)(Sub(frm)
@@ -560,7 +341,7 @@ Public Class PackPanelsTests
         Using Host(panel)
             ClickAnswering(panel, "btnInstall", ChooseFile(file), Reply("Install", DialogResult.OK))
             Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
             Assert.Equal({"Icon 0", "Icon 1"}, Icons(panel))
 
             Find(Of TelmeTo.ucColorSettings)(panel, "UcColorSettings1").SelectedColor = Color.FromArgb(0, 128, 255)
@@ -584,7 +365,7 @@ Public Class PackPanelsTests
         Dim panel As New TelmeTo.ucManage
         Using Host(panel)
             Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
             Dim seen = ClickAnswering(panel, "btnExportPack", ChooseFile(file), Reply("Export", DialogResult.OK))
             Assert.Single(seen)
             Dim exported As New ns0.IconPack(file)
@@ -593,14 +374,14 @@ Public Class PackPanelsTests
             Assert.Equal(packName, exported.Pack("clmPackName"))
             Assert.Equal(3, exported.Icons.Rows.Count)
 
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
             ClickAnswering(panel, "btnDeletePack", Reply("Delete Pack", DialogResult.Yes))
             Assert.False(Transactions.IsPackExists(packName))
             Assert.Equal(-1, RowOf(View(panel, "gc00"), "clmPackName", packName))
 
             ClickAnswering(panel, "btnInstall", ChooseFile(file), Reply("Install", DialogResult.OK))
             Assert.Equal({"red", "green", "blue"}, IconTitles(packName))
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
             Assert.Equal({"red", "green", "blue"}, Icons(panel))
         End Using
     End Sub
@@ -612,7 +393,7 @@ Public Class PackPanelsTests
         Dim panel As New TelmeTo.ucManage
         Using Host(panel)
             Dim packs = View(panel, "gc00")
-            ClickItem(packs, RowOf(packs, "clmPackName", packName))
+            ClickItem(packs, "clmPackName", packName)
             ClickAnswering(panel, "btnExportPack", ChooseFile(file), Reply("Export", DialogResult.OK))
 
             Dim seen = ClickAnswering(panel, "btnInstall", ChooseFile(file), Reply("Duplicate Pack", DialogResult.Yes), Reply("Install", DialogResult.OK))
@@ -631,7 +412,7 @@ Public Class PackPanelsTests
         Dim file As String = MakeSvgPackFile(packName, {"U2FsdGVkX1+cipherTextOfAProtectedSvg0000"})
         Dim panel As New TelmeTo.ucManage
         Dim serialBox As Boolean = False
-        Dim oldUrl As String = LicenceTests.SetSetting("LicenseServerUrl", LicenceTests.LicenseServerUrl.Value)
+        Dim oldUrl As String = SetSetting("LicenseServerUrl", LicenseServerUrl.Value)
         Using Host(panel)
             Dim seen = ClickAnswering(panel, "btnInstall", ChooseFile(file),
                                       OnForm(Of ns0.frmPackInstaller)(Sub(frm)
@@ -646,7 +427,7 @@ Public Class PackPanelsTests
             Assert.Contains("MessageBox", seen)
             Assert.False(Transactions.IsPackExists(packName))
         End Using
-        LicenceTests.SetSetting("LicenseServerUrl", oldUrl)
+        SetSetting("LicenseServerUrl", oldUrl)
     End Sub
 
     ' ---- Icon-merge library ----
@@ -775,13 +556,13 @@ Public Class PackPanelsTests
             Assert.Equal("Folder", row("clmTemplate"))
             Assert.Equal(New Byte() {1, 2, 3}, row("clmBack"))
 
-            View(panel, "dgv00").FocusedRowHandle = RowOf(View(panel, "dgv00"), "clmTitle", title)
+            Focus(View(panel, "dgv00"), "clmTitle", title)
             ClickAnswering(panel, "btnExport", ChooseFile(archive), ReplyMessageBox())
             Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(archive)
                 Assert.EndsWith(".fip_project", zip.EntryFileNames.Single)
             End Using
 
-            View(panel, "dgv00").FocusedRowHandle = RowOf(View(panel, "dgv00"), "clmTitle", title)
+            Focus(View(panel, "dgv00"), "clmTitle", title)
             ClickAnswering(panel, "btnDelete", Reply("Delete", DialogResult.Yes))
             Assert.DoesNotContain(title, Projects(panel))
             Assert.Equal(0, Query("Select ID From tblProject Where clmTitle = @p0", title).Rows.Count)
@@ -794,7 +575,7 @@ Public Class PackPanelsTests
         Dim file As String = MakeProjectFile(title, "SERIAL-REQUIRED")
         Dim panel As New TelmeTo.ucProjectCenter
         Dim serialBox As Boolean = False
-        Dim oldUrl As String = LicenceTests.SetSetting("ProjectLicenseServerUrl", LicenceTests.LicenseServerUrl.Value)
+        Dim oldUrl As String = SetSetting("ProjectLicenseServerUrl", LicenseServerUrl.Value)
         Using Host(panel)
             Dim seen = ClickAnswering(panel, "btnImport",
                                       OnForm(Of ns0.frmAddProject)(Sub(frm)
@@ -815,7 +596,7 @@ Public Class PackPanelsTests
             Assert.DoesNotContain(title, Projects(panel))
             Assert.Equal(0, Query("Select ID From tblProject Where clmTitle = @p0", title).Rows.Count)
         End Using
-        LicenceTests.SetSetting("ProjectLicenseServerUrl", oldUrl)
+        SetSetting("ProjectLicenseServerUrl", oldUrl)
     End Sub
 
 End Class

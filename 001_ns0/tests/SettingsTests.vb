@@ -8,72 +8,11 @@ Imports TelvaLin.Folder_Icon
 Imports _TelvaLinFolderIcon
 
 ''' <summary>
-''' Issue 9: the shell-menu settings (ucShellSettings, frmIconList), the colour palettes
+''' The shell-menu settings (ucShellSettings, frmIconList), the colour palettes
 ''' (frmColorPalettes) and the folder backgrounds (ucChangeBackground), on db_Icons.db beside the
 ''' program. Run with MONO_IOMAP=all: the program builds its paths with "\".
 ''' </summary>
 Public Class SettingsTests
-
-    Private Shared ReadOnly DbFile As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Transactions).Assembly.Location), "db_Icons.db")
-
-    Private Shared Function NewFolder() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "telmeto_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(path)
-        Return path
-    End Function
-
-    Private Shared Function Square(c As Color, size As Integer) As Bitmap
-        Dim bmp As New Bitmap(size, size)
-        Using g As Graphics = Graphics.FromImage(bmp)
-            g.Clear(c)
-        End Using
-        Return bmp
-    End Function
-
-    Private Shared Function FindControl(Of T As Control)(parent As Control, name As String) As T
-        Return CType(parent.Controls.Find(name, True).Single(), T)
-    End Function
-
-    Private Shared Function FindButton(parent As Control, result As DialogResult) As Button
-        For Each c As Control In parent.Controls
-            If TypeOf c Is Button AndAlso CType(c, Button).DialogResult = result Then Return CType(c, Button)
-            Dim found As Button = FindButton(c, result)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
-
-    ''' <summary>
-    ''' While a modal window runs, a timer of the UI thread hands the first open form that matches
-    ''' to the action (once).
-    ''' </summary>
-    Private Shared Function WhenShown(match As Func(Of Form, Boolean), action As Action(Of Form)) As Timer
-        Dim tmr As New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) match(f))
-                                 If frm Is Nothing Then Exit Sub
-                                 tmr.Stop()
-                                 action(frm)
-                             End Sub
-        tmr.Start()
-        Return tmr
-    End Function
-
-    Private Shared Function Query(sql As String, value As Object) As List(Of Object)
-        Using cnn As New SQLiteConnection("Data Source=" & DbFile & ";Version=3")
-            cnn.Open()
-            Using cmd As New SQLiteCommand(sql, cnn)
-                cmd.Parameters.AddWithValue("@v", value)
-                Using rd = cmd.ExecuteReader()
-                    Dim values As New List(Of Object)
-                    While rd.Read()
-                        values.Add(rd(0))
-                    End While
-                    Return values
-                End Using
-            End Using
-        End Using
-    End Function
 
     ''' <summary>
     ''' A pack with one icon per title; returns the pack's ID.
@@ -90,7 +29,7 @@ Public Class SettingsTests
     End Function
 
     Private Shared Function IconIDs(packID As Integer) As String()
-        Return Query("Select ID From tblIconDetails Where clmPackID=@v Order By ID", packID).Select(Function(v) CStr(v)).ToArray
+        Return Query("Select ID From tblIconDetails Where clmPackID=@p0 Order By ID", packID).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray
     End Function
 
     ''' <summary>
@@ -123,22 +62,19 @@ Public Class SettingsTests
     ''' handler shows frmIconList; there the given icons are ticked and OK pressed.
     ''' </summary>
     Private Shared Sub TickPack(uc As TelmeTo.ucShellSettings, packID As Integer, icons As String())
-        Dim view As WinExplorerView = CType(FindControl(Of DevExpress.XtraGrid.GridControl)(uc, "dgv00").MainView, WinExplorerView)
-        Dim handle As Integer = Enumerable.Range(0, view.RowCount).Single(Function(i) CInt(view.GetDataRow(i)("ID")) = packID)
-        view.FocusedRowHandle = handle
-        view.SetRowCellValue(handle, "clmSel", True)
-        Using WhenShown(Function(f) TypeOf f Is frmIconList,
-                        Sub(f)
-                            Dim list As frmIconList = CType(f, frmIconList)
-                            For Each row As DataRow In list.IconDataTable.Rows
-                                row("clmSel") = icons.Contains(CStr(row("ID")))
-                            Next
-                            list.Check()
-                            FindControl(Of Button)(list, "btnOK").PerformClick()
-                        End Sub)
-            GetType(TelmeTo.ucShellSettings).GetMethod("dgv01_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-                Invoke(uc, {view, New WinExplorerViewItemClickEventArgs(New WinExplorerItemViewInfo(handle, False))})
-        End Using
+        Dim packs As WinExplorerView = View(uc, "dgv00")
+        Focus(packs, "ID", packID.ToString)
+        Dim handle As Integer = packs.FocusedRowHandle
+        packs.SetRowCellValue(handle, "clmSel", True)
+        Answering(Sub() GetType(TelmeTo.ucShellSettings).GetMethod("dgv01_ItemClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+                      Invoke(uc, {packs, New WinExplorerViewItemClickEventArgs(New WinExplorerItemViewInfo(handle, False))}),
+                  OnForm(Of frmIconList)(Sub(list)
+                                             For Each row As DataRow In list.IconDataTable.Rows
+                                                 row("clmSel") = icons.Contains(CStr(row("ID")))
+                                             Next
+                                             list.Check()
+                                             Click(list, "btnOK")
+                                         End Sub))
     End Sub
 
     <Fact>
@@ -149,18 +85,16 @@ Public Class SettingsTests
         Dim packB As Integer = NewPack("Shell B " & tag, {"b1", "b2"})
         Dim iconsA As String() = IconIDs(packA), iconsB As String() = IconIDs(packB)
         Try
-            Using frm As New Form With {.ShowInTaskbar = False, .Size = New Size(600, 400)}
-                Dim uc As New TelmeTo.ucShellSettings With {.Dock = DockStyle.Fill}
-                Dim saved As Integer = 0
-                AddHandler uc.Saved, Sub() saved += 1
-                frm.Controls.Add(uc)
-                ' Load finds no settings yet: it creates them, empty.
-                frm.Show()
+            Dim uc As New TelmeTo.ucShellSettings
+            Dim saved As Integer = 0
+            AddHandler uc.Saved, Sub() saved += 1
+            ' Load finds no settings yet: it creates them, empty.
+            Using Host(uc)
                 Assert.Equal("", File.ReadAllText(AppSettings.SettingsPath_Pack_05))
 
                 TickPack(uc, packA, {iconsA(0), iconsA(2)})
                 TickPack(uc, packB, {iconsB(1)})
-                FindControl(Of Button)(uc, "btnSave").PerformClick()
+                Click(uc, "btnSave")
                 Assert.Equal(1, saved)
             End Using
 
@@ -180,10 +114,8 @@ Public Class SettingsTests
                 Assert.Equal(16, CType(rows.Rows(0)("clmImage"), Byte()).ByteToImage().Width)
             End Using
         Finally
-            For Each packID As Integer In {packA, packB}
-                Transactions.tblIconDetails_DeleteBatch(packID)
-                Call New SingleItem_Pack(packID).Delete()
-            Next
+            DeletePack(packA)
+            DeletePack(packB)
             RestoreSettings(old)
         End Try
     End Sub
@@ -208,20 +140,18 @@ Public Class SettingsTests
         Dim icons As DataTable = IconTable()
         Using frm As New frmIconList With {.IconDataTable = icons, .Icons = {"255;0;0|Old", "12"}}
             Dim shown As String = Nothing
-            Using WhenShown(Function(f) f Is frm,
-                            Sub(f)
-                                Dim colour As TelmeTo.ucColorSettings = FindControl(Of TelmeTo.ucColorSettings)(frm, "cpeColor")
-                                Dim title As TextBox = FindControl(Of TextBox)(frm, "TextEdit1")
-                                shown = String.Format("{0}|{1}|{2}", colour.SelectedColor.ToArgb = Color.FromArgb(255, 0, 0).ToArgb, title.Text,
-                                                      String.Join(",", icons.Rows.Cast(Of DataRow).Select(Function(r) r("clmSel"))))
-                                icons.Rows(2)("clmSel") = True
-                                frm.Check()
-                                colour.SelectedColor = Color.FromArgb(10, 20, 30)
-                                title.Text = "Work"
-                                FindControl(Of Button)(frm, "btnOK").PerformClick()
-                            End Sub)
-                Assert.Equal(DialogResult.OK, frm.ShowDialog())
-            End Using
+            Answering(Sub() Assert.Equal(DialogResult.OK, frm.ShowDialog()),
+                      OnForm(Of frmIconList)(Sub(f)
+                                                 Dim colour As TelmeTo.ucColorSettings = Find(Of TelmeTo.ucColorSettings)(frm, "cpeColor")
+                                                 Dim title As TextBox = Find(Of TextBox)(frm, "TextEdit1")
+                                                 shown = String.Format("{0}|{1}|{2}", colour.SelectedColor.ToArgb = Color.FromArgb(255, 0, 0).ToArgb, title.Text,
+                                                                       String.Join(",", icons.Rows.Cast(Of DataRow).Select(Function(r) r("clmSel"))))
+                                                 icons.Rows(2)("clmSel") = True
+                                                 frm.Check()
+                                                 colour.SelectedColor = Color.FromArgb(10, 20, 30)
+                                                 title.Text = "Work"
+                                                 Click(frm, "btnOK")
+                                             End Sub))
             Assert.Equal("True|Old|False,True,False", shown)
             Assert.Equal({"10;20;30|Work", "12", "13"}, frm.Icons)
         End Using
@@ -230,9 +160,7 @@ Public Class SettingsTests
     <Fact>
     Public Sub IconList_Cancel_KeepsTheGivenIcons()
         Using frm As New frmIconList With {.IconDataTable = IconTable(), .Icons = {"12"}}
-            Using WhenShown(Function(f) f Is frm, Sub(f) FindControl(Of Button)(frm, "btnSave").PerformClick())
-                Assert.Equal(DialogResult.Cancel, frm.ShowDialog())
-            End Using
+            Answering(Sub() Assert.Equal(DialogResult.Cancel, frm.ShowDialog()), OnForm(Of frmIconList)(Sub(f) Click(f, "btnSave")))
             Assert.Equal({"12"}, frm.Icons)
         End Using
     End Sub
@@ -242,34 +170,32 @@ Public Class SettingsTests
         Dim title As String = "Palette " & Guid.NewGuid.ToString("N")
         Dim palette As New SingleItem_Colors With {.clmTitle = title, .clmColors = "10;20;30", .clmImage = New Bitmap(106, 16).ToByte}
         palette.Save()
-        Dim id As Integer = CInt(CLng(Query("Select ID From tblColors Where clmTitle=@v", title).Single()))
-        Dim stored As Func(Of String) = Function() CStr(Query("Select clmColors From tblColors Where ID=@v", id).Single())
+        Dim id As Integer = CInt(Query("Select ID From tblColors Where clmTitle=@p0", title).Rows(0)(0))
+        Dim stored As Func(Of String) = Function() CStr(Query("Select clmColors From tblColors Where ID=@p0", id).Rows(0)(0))
         Try
             Using frm As New TelmeTo.frmColorPalettes With {.ShowInTaskbar = False}
                 frm.Show()
-                Dim cb As DevExpress.XtraEditors.ImageComboBoxEdit = FindControl(Of DevExpress.XtraEditors.ImageComboBoxEdit)(frm, "cbPalettes")
+                Dim cb As DevExpress.XtraEditors.ImageComboBoxEdit = Find(Of DevExpress.XtraEditors.ImageComboBoxEdit)(frm, "cbPalettes")
                 cb.SelectedIndex = Enumerable.Range(0, cb.Properties.Items.Count).Single(Function(i) CInt(CType(cb.Properties.Items(i), DevExpress.XtraEditors.Controls.ImageComboBoxItem).Value) = id)
 
                 ' The list shows the stored palette.
-                Dim list As TelvaLin.ColorPicker.ColorListBox = FindControl(Of TelvaLin.ColorPicker.ColorListBox)(frm, "clbColors")
+                Dim list As TelvaLin.ColorPicker.ColorListBox = Find(Of TelvaLin.ColorPicker.ColorListBox)(frm, "clbColors")
                 Assert.Equal({Color.FromArgb(10, 20, 30).ToArgb}, list.Items.Cast(Of Color).Select(Function(c) c.ToArgb).ToArray)
 
-                FindControl(Of DevExpress.XtraEditors.ColorPickEdit)(frm, "cpeColor").Color = Color.FromArgb(200, 100, 50)
-                FindControl(Of Button)(frm, "btnAddColor").PerformClick()
+                Find(Of DevExpress.XtraEditors.ColorPickEdit)(frm, "cpeColor").Color = Color.FromArgb(200, 100, 50)
+                Find(Of Button)(frm, "btnAddColor").PerformClick()
                 Assert.Equal("10;20;30" & vbCrLf & "200;100;50", stored())
                 Assert.Equal(2, list.Items.Count)
 
                 ' Removing asks first.
                 list.SelectedIndex = 0
-                Using WhenShown(Function(f) f.Text = "Delete", Sub(f) FindButton(f, DialogResult.Yes).PerformClick())
-                    FindControl(Of Button)(frm, "btnRemoveIcon").PerformClick()
-                End Using
+                ClickAnswering(frm, "btnRemoveIcon", Reply("Delete", DialogResult.Yes))
                 Assert.Equal("200;100;50", stored())
 
                 ' A pick in the palette's table is the form's SelectedColor.
                 Dim picked As New List(Of Color)
                 AddHandler frm.SelectedColorChanged, Sub(c) picked.Add(c)
-                Dim table As TelvaLin.ColorPicker.ColorTable = FindControl(Of TelvaLin.ColorPicker.ColorPickerCtrl)(frm, "cpcColors").m_colorTable
+                Dim table As TelvaLin.ColorPicker.ColorTable = Find(Of TelvaLin.ColorPicker.ColorPickerCtrl)(frm, "cpcColors").m_colorTable
                 table.SelectedIndex = table.Colors.Length - 1
                 Assert.Equal(table.Colors.Last(), frm.SelectedColor)
                 Assert.Equal({table.Colors.Last()}, picked.ToArray)
@@ -277,7 +203,7 @@ Public Class SettingsTests
         Finally
             Call New SingleItem_Colors(id).Delete()
         End Try
-        Assert.Empty(Query("Select ID From tblColors Where ID=@v", id))
+        Assert.Equal(0, Query("Select ID From tblColors Where ID=@p0", id).Rows.Count)
     End Sub
 
     <Fact>
@@ -287,9 +213,9 @@ Public Class SettingsTests
             Dim changed As Integer = 0
             AddHandler uc.ChangeBackground, Sub() changed += 1
             uc.Paths = New List(Of String) From {folder}
-            FindControl(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbImage").Image = Square(Color.Red, 40)
-            FindControl(Of CheckBox)(uc, "chkShadowedText").Checked = True
-            FindControl(Of Button)(uc, "btnApply").PerformClick()
+            Find(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbImage").Image = Square(Color.Red, 40)
+            Find(Of CheckBox)(uc, "chkShadowedText").Checked = True
+            Find(Of Button)(uc, "btnApply").PerformClick()
             Assert.Equal(1, changed)
         End Using
 
@@ -311,16 +237,8 @@ Public Class SettingsTests
             Using uc As New TelvaLin.FolderIcon.ucChangeBackground
                 Dim changed As Integer = 0
                 AddHandler uc.ChangeBackground, Sub() changed += 1
-                FindControl(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbImage").Image = Square(Color.Red, 40)
-                Dim asked As Boolean = False
-                Using WhenShown(Function(f) f.Text = "Change Background",
-                                Sub(f)
-                                    asked = True
-                                    FindButton(f, DialogResult.OK).PerformClick()
-                                End Sub)
-                    FindControl(Of Button)(uc, "btnApply").PerformClick()
-                End Using
-                Assert.True(asked)
+                Find(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbImage").Image = Square(Color.Red, 40)
+                ClickAnswering(uc, "btnApply", Reply("Change Background", DialogResult.OK))
                 Assert.Equal(0, changed)
             End Using
             Assert.False(Directory.Exists(missing))

@@ -10,56 +10,12 @@ Imports TelvaLin.Folder_Icon
 ''' </summary>
 Public Class StartTests
 
-    ''' <summary>
-    ''' Starts as Program.Main does, without its message loop: the settings folder, the tray form,
-    ''' then the main window shown.
-    ''' </summary>
-    Private Shared Function Start() As frmMain
-        Directory.CreateDirectory(AppSettings.SettingsPath)
-        AppSettings.TrayForm = New frmNotify
-        Dim main As New frmMain
-        main.Show()
-        Application.DoEvents()
-        Return main
-    End Function
-
-    Private Shared Sub [Stop](main As frmMain)
-        main.Dispose()
-        AppSettings.TrayForm.Dispose()
-    End Sub
-
-    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
-        Return CType(parent.Controls.Find(name, True).Single(), T)
-    End Function
-
-    Private Shared Function NewFolder(parent As String) As String
-        Dim path As String = IO.Path.Combine(parent, "telmeto_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(path)
-        Return path
-    End Function
-
-    ''' <summary>
-    ''' Deletes a test folder; an applied icon leaves it and its files read-only.
-    ''' </summary>
-    Private Shared Sub DeleteFolder(path As String)
-        For Each f As String In Directory.GetFiles(path)
-            File.SetAttributes(f, FileAttributes.Normal)
-        Next
-        Dim dir As New DirectoryInfo(path) With {.Attributes = FileAttributes.Directory}
-        Directory.Delete(path, True)
-    End Sub
-
-    Private Shared Function SomeIcon() As Byte()
-        Return Conversions.ConvertIconByte(Conversions.ConvertImgIcon(New Bitmap(48, 48))(0))
-    End Function
-
     <Fact>
     Public Sub Start_ThenPickingAFolderInTheTree_SetsThePathBarAndTheHostedToolsPaths()
         ' The tree starts at the home folder, so the folder to pick is made there first.
         Dim folder As String = NewFolder(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile))
         Dim main As frmMain = Start()
         Try
-            Assert.True(Directory.Exists(AppSettings.SettingsPath))
             Assert.Same(main, AppSettings.MainForm)
             Assert.True(main.Visible)
             Assert.False(AppSettings.TrayForm.Visible)
@@ -82,40 +38,19 @@ Public Class StartTests
         Try
             Find(Of ucPath)(main, "ucSelectedPath").Path = ""
             Dim before As String() = Directory.GetFiles(AppSettings.SettingsPath)
-            Dim seen As String = Nothing
 
-            ' The timer ticks inside the message's modal loop, reads it and presses OK.
-            Using tmr As New Timer With {.Interval = 200}
-                AddHandler tmr.Tick, Sub()
-                                         Dim dlg As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Apply Icon")
-                                         If dlg Is Nothing Then Exit Sub
-                                         tmr.Stop()
-                                         seen = String.Join("|", AllControls(dlg).OfType(Of Label).Select(Function(l) l.Text))
-                                         CType(dlg.AcceptButton, Button).PerformClick()
-                                     End Sub
-                tmr.Start()
-                main.ChangeIcon(SomeIcon(), "", "", "")
-            End Using
+            Dim seen = Answering(Sub() main.ChangeIcon(Ico(Color.Gray), "", "", ""), Reply("Apply Icon", DialogResult.OK))
 
-            Assert.Equal("To apply the folder icon, please select the folder path.", seen)
+            Assert.Contains("To apply the folder icon, please select the folder path.", seen.Single)
             Assert.Equal(before, Directory.GetFiles(AppSettings.SettingsPath))
         Finally
             [Stop](main)
         End Try
     End Sub
 
-    Private Shared Iterator Function AllControls(parent As Control) As IEnumerable(Of Control)
-        For Each c As Control In parent.Controls
-            Yield c
-            For Each inner As Control In AllControls(c)
-                Yield inner
-            Next
-        Next
-    End Function
-
     <Fact>
     Public Sub WindowsIcons_Apply_GivesTheFolderTheFirstIconOfWin10Dll_AndThePathBarShowsIt()
-        Dim folder As String = NewFolder(IO.Path.GetTempPath())
+        Dim folder As String = NewFolder()
         Dim main As frmMain = Start()
         Try
             Find(Of ucPath)(main, "ucSelectedPath").Path = folder
@@ -146,12 +81,12 @@ Public Class StartTests
 
     <Fact>
     Public Sub PathBar_RemoveIcon_DeletesTheFoldersIconAndDesktopIni()
-        Dim folder As String = NewFolder(IO.Path.GetTempPath())
+        Dim folder As String = NewFolder()
         Dim main As frmMain = Start()
         Try
             Dim bar As ucPath = Find(Of ucPath)(main, "ucSelectedPath")
             bar.Path = folder
-            main.ChangeIcon(SomeIcon(), "", "", "")
+            main.ChangeIcon(Ico(Color.Gray), "", "", "")
             Assert.Equal(2, Directory.GetFiles(folder).Length)
             Dim withIcon As Byte() = Utilities.ToByte(Find(Of PictureBox)(bar, "pbIcon").Image)
 

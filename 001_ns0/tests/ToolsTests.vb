@@ -1,7 +1,6 @@
 Imports System.Drawing.IconLib
 Imports System.Reflection
 Imports System.Windows.Forms
-Imports DevExpress.XtraGrid
 Imports DevExpress.XtraGrid.Views.WinExplorer
 Imports ns0
 Imports TelmeTo
@@ -9,66 +8,10 @@ Imports TelvaLin
 Imports TelvaLin.Folder_Icon
 
 ''' <summary>
-''' The icon tools of issue 7 (Icon Library, Any Color, Texture, From Any Source), each made as the
-''' main window makes it, given a pack, colour or file made here, and applied.
+''' The icon tools Icon Library, Any Color, Texture and From Any Source, each made as the main
+''' window makes it, given a pack, colour or file made here, and applied.
 ''' </summary>
 Public Class ToolsTests
-
-    ''' <summary>
-    ''' A folder shape in the template yellow, #F6DC6F, which is the colour variable.
-    ''' </summary>
-    Private Const TemplateSvg As String = "<svg xmlns=""http://www.w3.org/2000/svg"" width=""64"" height=""64""><rect x=""4"" y=""10"" width=""56"" height=""46"" fill=""#F6DC6F""/></svg>"
-
-    Private Shared Function Find(Of T As Control)(parent As Control, name As String) As T
-        Return CType(parent.Controls.Find(name, True).Single(), T)
-    End Function
-
-    Private Shared Function View(parent As Control, gridName As String) As WinExplorerView
-        Return CType(Find(Of GridControl)(parent, gridName).MainView, WinExplorerView)
-    End Function
-
-    ''' <summary>
-    ''' Focuses the row whose column has the value, as a click on that item does.
-    ''' </summary>
-    Private Shared Sub Focus(v As WinExplorerView, column As String, value As Object)
-        For i = 0 To v.RowCount - 1
-            If v.GetRowCellValue(i, column).ToString = value.ToString Then
-                v.FocusedRowHandle = i
-                Return
-            End If
-        Next
-        Throw New Xunit.Sdk.XunitException("No row with " & column & "=" & value.ToString)
-    End Sub
-
-    Private Shared Function NewFolder() As String
-        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "telmeto_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(path)
-        Return path
-    End Function
-
-    ''' <summary>
-    ''' Deletes a test folder; an applied icon leaves it and its files read-only.
-    ''' </summary>
-    Private Shared Sub DeleteFolder(path As String)
-        For Each f As String In Directory.GetFiles(path)
-            File.SetAttributes(f, FileAttributes.Normal)
-        Next
-        Dim dir As New DirectoryInfo(path) With {.Attributes = FileAttributes.Directory}
-        Directory.Delete(path, True)
-    End Sub
-
-    Private Shared Function Png(c As Color, size As Integer) As Byte()
-        Using bmp As New Bitmap(size, size)
-            Using g As Graphics = Graphics.FromImage(bmp)
-                g.Clear(c)
-            End Using
-            Return bmp.ToByte()
-        End Using
-    End Function
-
-    Private Shared Function Ico(c As Color) As Byte()
-        Return Conversions.ConvertIconByte(Conversions.ConvertImgIcon(Png(c, 64).ByteToImage())(0))
-    End Function
 
     ''' <summary>
     ''' The icon as IconLib reads it back from a file; its 48x48 image.
@@ -87,39 +30,10 @@ Public Class ToolsTests
     End Function
 
     ''' <summary>
-    ''' A folder template: an SVG pack flagged as template, with one icon painted through its colour
-    ''' variable.
-    ''' </summary>
-    Private Shared Function AddTemplatePack(name As String) As Integer
-        Transactions.tblPacks_Insert(-1, name, Png(Color.Gray, 128), Png(Color.Gray, 16), True, "", True, "246;220;111")
-        Dim packID As Integer = Transactions.GetPackID(name)
-        Transactions.tblIconDetails_Insert(-1, packID, Nothing, Nothing, Nothing, Nothing, "", Nothing, "", Nothing,
-            TemplateSvg, "", "Folder", Nothing, Nothing, Nothing, "", "", "246;220;111", "", "#F6DC6F", "", "246;220;111", "", "")
-        Return packID
-    End Function
-
-    Private Shared Sub DeletePack(packID As Integer)
-        Transactions.tblIconDetails_DeleteBatch(packID)
-        Transactions.tblPacks_Delete(packID)
-    End Sub
-
-    ''' <summary>
-    ''' Shows a tool docked in a window, as the main window's panel holds it, so that it loads.
-    ''' </summary>
-    Private Shared Function Host(tool As Control) As Form
-        Dim f As New Form With {.Size = New Size(950, 560)}
-        f.Controls.Add(tool)
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    ''' <summary>
-    ''' What the main window does with a tool: Paths holds the picked folder, the switch button is
-    ''' hidden, and ChangeIcon is handled.
+    ''' What the main window does with a tool: Paths holds the picked folder and the switch button
+    ''' is hidden.
     ''' </summary>
     Private Shared Sub SetUpAsMainWindowDoes(tool As Object, folder As String)
-        tool.Dock = DockStyle.Fill
         tool.Paths = New List(Of String)(0)
         tool.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
         tool.Paths.Add(folder)
@@ -130,11 +44,11 @@ Public Class ToolsTests
         Directory.CreateDirectory(AppSettings.SettingsPath)
         If AppSettings.MainForm Is Nothing Then AppSettings.MainForm = New frmMain
         Dim packName As String = "Library " & Guid.NewGuid.ToString("N")
-        Transactions.tblPacks_Insert(-1, packName, Png(Color.Gray, 128), Png(Color.Gray, 16), False, "", False, "")
+        Transactions.tblPacks_Insert(-1, packName, Square(Color.Gray, 128).ToByte(), Square(Color.Gray, 16).ToByte(), False, "", False, "")
         Dim packID As Integer = Transactions.GetPackID(packName)
         Dim blue As Byte() = Ico(Color.Blue)
-        Transactions.tblIconDetails_Insert(-1, packID, Png(Color.Red, 128), Nothing, Ico(Color.Red), Nothing, "", Nothing, "", Nothing, "", "", "red", "", "", "", "", "", "", "", "", "", "", "", "")
-        Transactions.tblIconDetails_Insert(-1, packID, Png(Color.Blue, 128), Nothing, blue, Nothing, "", Nothing, "", Nothing, "", "", "blue", "", "", "", "", "", "", "", "", "", "", "", "")
+        Transactions.tblIconDetails_Insert(-1, packID, Square(Color.Red, 128).ToByte(), Nothing, Ico(Color.Red), Nothing, "", Nothing, "", Nothing, "", "", "red", "", "", "", "", "", "", "", "", "", "", "", "")
+        Transactions.tblIconDetails_Insert(-1, packID, Square(Color.Blue, 128).ToByte(), Nothing, blue, Nothing, "", Nothing, "", Nothing, "", "", "blue", "", "", "", "", "", "", "", "", "", "", "", "")
         Dim folder As String = NewFolder()
         Dim seen As Object() = Nothing
         Dim form As New frmIconLibrary
@@ -201,7 +115,7 @@ Public Class ToolsTests
         Dim packID As Integer = AddTemplatePack(packName)
         Dim folder As String = NewFolder()
         Dim texture As String = IO.Path.Combine(folder, "texture.png")
-        File.WriteAllBytes(texture, Png(Color.FromArgb(20, 160, 60), 300))
+        File.WriteAllBytes(texture, Square(Color.FromArgb(20, 160, 60), 300).ToByte())
         Dim tool As New ucTexture
         Dim seen As Object() = Nothing
         SetUpAsMainWindowDoes(tool, folder)

@@ -8,24 +8,15 @@ Namespace DevExpress.XtraEditors
 
     Public Enum FormBorderEffect
         [Default]
-        None
         Shadow
-        Glow
     End Enum
 
     Public Enum ImageLocation
-        [Default]
         MiddleCenter
-        MiddleLeft
-        MiddleRight
-        TopCenter
-        BottomCenter
     End Enum
 
     Public Enum LabelAutoSizeMode
         [Default]
-        None
-        Horizontal
         Vertical
     End Enum
 
@@ -40,12 +31,10 @@ Namespace DevExpress.XtraEditors
     End Class
 
     ''' <summary>
-    ''' A plain UserControl with the skin settings the designers set.
+    ''' A plain UserControl.
     ''' </summary>
     Public Class XtraUserControl
         Inherits UserControl
-
-        Public ReadOnly Property LookAndFeel As New UserLookAndFeel
     End Class
 
     ''' <summary>
@@ -94,8 +83,8 @@ Namespace DevExpress.XtraEditors
         Public Property LineVisible As Boolean
 
         ''' <summary>
-        ''' Default and Horizontal let the label grow with its text; None and Vertical keep the
-        ''' designed size (the text wraps).
+        ''' Default lets the label grow with its text; Vertical keeps the designed size (the text
+        ''' wraps).
         ''' </summary>
         Public Property AutoSizeMode As LabelAutoSizeMode
             Get
@@ -103,7 +92,7 @@ Namespace DevExpress.XtraEditors
             End Get
             Set(value As LabelAutoSizeMode)
                 _AutoSizeMode = value
-                AutoSize = (value = LabelAutoSizeMode.Default OrElse value = LabelAutoSizeMode.Horizontal)
+                AutoSize = (value = LabelAutoSizeMode.Default)
             End Set
         End Property
 
@@ -123,8 +112,6 @@ Namespace DevExpress.XtraEditors
         ''' </summary>
         Friend Shared Sub ApplyAppearance(ByVal target As Control, ByVal appearance As AppearanceObject)
             If appearance.Font IsNot Nothing Then target.Font = appearance.Font
-            If appearance.FontStyleDelta <> FontStyle.Regular Then target.Font = New Font(target.Font, target.Font.Style Or appearance.FontStyleDelta)
-            If Not appearance.ForeColor.IsEmpty Then target.ForeColor = appearance.ForeColor
             If Not appearance.BackColor.IsEmpty Then target.BackColor = appearance.BackColor
         End Sub
     End Class
@@ -144,7 +131,7 @@ Namespace DevExpress.XtraEditors
     End Class
 
     ''' <summary>
-    ''' A TextBox whose text is its edit value.
+    ''' A TextBox that raises <see cref="EditValueChanged"/> when its text changes.
     ''' </summary>
     Public Class TextEdit
         Inherits TextBox
@@ -168,24 +155,6 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Public Property StyleController As Object
-
-        Public Property EditValue As Object
-            Get
-                Return Text
-            End Get
-            Set(value As Object)
-                Text = If(value Is Nothing OrElse IsDBNull(value), "", value.ToString())
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' True while the user edits the control (it has the focus).
-        ''' </summary>
-        Public ReadOnly Property IsEditorActive As Boolean
-            Get
-                Return Focused
-            End Get
-        End Property
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
@@ -257,7 +226,7 @@ Namespace DevExpress.XtraEditors
             MyBase.OnButtonClick(button)
         End Sub
 
-        Friend Sub ApplyFilter()
+        Private Sub ApplyFilter()
             Dim grid = TryCast(Properties.Client, XtraGrid.GridControl)
             If grid IsNot Nothing Then grid.ApplyFindFilter(Text)
         End Sub
@@ -361,7 +330,7 @@ Namespace DevExpress.XtraEditors
                 Return Value
             End Get
             Set(value As Object)
-                Me.Value = Math.Max(Minimum, Math.Min(Maximum, CDec(value)))
+                Me.Value = CDec(value)
             End Set
         End Property
 
@@ -666,21 +635,16 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum CameraMenuItemVisibility
         Auto
-        Always
-        Never
     End Enum
 
     Public Enum PictureSizeMode
         Clip
-        Stretch
         Zoom
-        Squeeze
     End Enum
 
     Public Enum TextEditStyles
         Standard
         DisableTextEditor
-        HideTextEditor
     End Enum
 
     ''' <summary>
@@ -704,12 +668,7 @@ Namespace DevExpress.XtraEditors.Controls
             Me.Width = width
             Me.Enabled = enabled
             Me.Visible = visible
-            Me.IsLeft = isLeft
-            Me.ImageLocation = imageLocation
             Me.Image = image
-            Me.Shortcut = shortcut
-            Me.ToolTip = If(toolTip, "")
-            Me.Tag = tag
         End Sub
 
         Public Property Kind As ButtonPredefines
@@ -717,12 +676,7 @@ Namespace DevExpress.XtraEditors.Controls
         Public Property Width As Integer = -1
         Public Property Enabled As Boolean = True
         Public Property Visible As Boolean = True
-        Public Property IsLeft As Boolean
-        Public Property ImageLocation As XtraEditors.ImageLocation
         Public Property Image As Image
-        Public Property Shortcut As KeyShortcut
-        Public Property ToolTip As String = ""
-        Public Property Tag As Object
 
         Private _Index As Integer = -1
 
@@ -752,25 +706,6 @@ Namespace DevExpress.XtraEditors.Controls
 
         Protected Overrides Sub InsertItem(index As Integer, item As EditorButton)
             MyBase.InsertItem(index, item)
-            Renumber()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            Renumber()
-        End Sub
-
-        Protected Overrides Sub SetItem(index As Integer, item As EditorButton)
-            MyBase.SetItem(index, item)
-            Renumber()
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            Renumber()
-        End Sub
-
-        Private Sub Renumber()
             For i As Integer = 0 To Count - 1
                 Me(i).Index = i
             Next
@@ -794,9 +729,6 @@ Namespace DevExpress.XtraEditors.Controls
     ''' An entry of an image combo box: its text, its image index and the value it stands for.
     ''' </summary>
     Public Class ImageComboBoxItem
-        Public Sub New()
-        End Sub
-
         Public Property Description As String = ""
         Public Property ImageIndex As Integer = -1
         Public Property Value As Object
@@ -878,8 +810,6 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemSearchControl
         Inherits RepositoryItemButtonEdit
 
-        Private _Client As Object
-
         Public Sub New(ByVal owner As Control)
             MyBase.New(owner)
         End Sub
@@ -888,14 +818,6 @@ Namespace DevExpress.XtraEditors.Repository
         ''' The grid the search text filters.
         ''' </summary>
         Public Property Client As Object
-            Get
-                Return _Client
-            End Get
-            Set(value As Object)
-                _Client = value
-                CType(Owner, SearchControl).ApplyFilter()
-            End Set
-        End Property
     End Class
 
     Public Class RepositoryItemComboBox
@@ -1019,11 +941,7 @@ Namespace DevExpress.XtraEditors.Repository
             Set(value As PictureSizeMode)
                 _SizeMode = value
                 Dim box = CType(Owner, PictureBox)
-                Select Case value
-                    Case PictureSizeMode.Stretch : box.SizeMode = PictureBoxSizeMode.StretchImage
-                    Case PictureSizeMode.Zoom, PictureSizeMode.Squeeze : box.SizeMode = PictureBoxSizeMode.Zoom
-                    Case Else : box.SizeMode = PictureBoxSizeMode.Normal
-                End Select
+                box.SizeMode = If(value = PictureSizeMode.Zoom, PictureBoxSizeMode.Zoom, PictureBoxSizeMode.Normal)
             End Set
         End Property
     End Class
@@ -1056,12 +974,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public Sub New(ByVal width As Integer, ByVal imageLocation As XtraEditors.ImageLocation, ByVal image As Image, ByVal enabled As Boolean, ByVal visible As Boolean)
-            MyBase.New(ButtonPredefines.Clear)
-            Me.Width = width
-            Me.ImageLocation = imageLocation
-            Me.Image = image
-            Me.Enabled = enabled
-            Me.Visible = visible
+            MyBase.New(ButtonPredefines.Clear, "", width, enabled, visible, False, imageLocation, image, Nothing, Nothing, "", Nothing, Nothing, True)
         End Sub
     End Class
 
@@ -1076,12 +989,7 @@ Namespace DevExpress.XtraEditors.Repository
         End Sub
 
         Public Sub New(ByVal width As Integer, ByVal imageLocation As XtraEditors.ImageLocation, ByVal image As Image, ByVal enabled As Boolean, ByVal visible As Boolean)
-            MyBase.New(ButtonPredefines.Search)
-            Me.Width = width
-            Me.ImageLocation = imageLocation
-            Me.Image = image
-            Me.Enabled = enabled
-            Me.Visible = visible
+            MyBase.New(ButtonPredefines.Search, "", width, enabled, visible, False, imageLocation, image, Nothing, Nothing, "", Nothing, Nothing, True)
         End Sub
     End Class
 

@@ -8,8 +8,8 @@ Namespace DevExpress.XtraGrid
 
     ''' <summary>
     ''' The control that hosts a view (its <see cref="MainView"/>); the view paints the rows of
-    ''' <see cref="DataSource"/> (a DataTable, a DataView, or a DataSet with
-    ''' <see cref="DataMember"/>) and handles the mouse.
+    ''' <see cref="DataSource"/> (a DataTable, or a DataSet with <see cref="DataMember"/>) and
+    ''' handles the mouse.
     ''' </summary>
     Public Class GridControl
         Inherits Control
@@ -85,11 +85,6 @@ Namespace DevExpress.XtraGrid
             Rebind()
         End Sub
 
-        Protected Overrides Sub OnHandleCreated(e As EventArgs)
-            MyBase.OnHandleCreated(e)
-            Rebind()
-        End Sub
-
         ''' <summary>
         ''' Reads the data source again and repaints.
         ''' </summary>
@@ -98,8 +93,8 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         ''' <summary>
-        ''' The list the views show: the DataView of the data source (a DataTable's DefaultView,
-        ''' or the DataSet table named by DataMember).
+        ''' The list the views show: the DefaultView of the data source's table (the DataTable, or
+        ''' the DataSet table named by DataMember).
         ''' </summary>
         Friend Function GetDataView() As DataView
             Dim src As Object = _DataSource
@@ -114,10 +109,7 @@ Namespace DevExpress.XtraGrid
                     Return Nothing
                 End If
             End If
-            If TypeOf src Is DataView Then Return CType(src, DataView)
-            If TypeOf src Is DataTable Then Return CType(src, DataTable).DefaultView
-            If TypeOf src Is IListSource Then Return TryCast(CType(src, IListSource).GetList(), DataView)
-            Return Nothing
+            Return TryCast(src, DataTable)?.DefaultView
         End Function
 
         ''' <summary>
@@ -150,16 +142,6 @@ Namespace DevExpress.XtraGrid
             _MainView?.MouseUp(e)
         End Sub
 
-        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
-            MyBase.OnMouseMove(e)
-            _MainView?.MouseMove(e)
-        End Sub
-
-        Protected Overrides Sub OnMouseLeave(e As EventArgs)
-            MyBase.OnMouseLeave(e)
-            _MainView?.MouseMove(Nothing)
-        End Sub
-
         Protected Overrides Sub OnMouseWheel(e As MouseEventArgs)
             MyBase.OnMouseWheel(e)
             If ScrollBar.Visible Then
@@ -181,10 +163,6 @@ Namespace DevExpress.XtraGrid
     ''' </summary>
     Public Class ViewCollection
         Inherits List(Of BaseView)
-
-        Public Shadows Sub AddRange(ByVal views As BaseView())
-            MyBase.AddRange(views)
-        End Sub
     End Class
 
 End Namespace
@@ -211,10 +189,6 @@ Namespace DevExpress.XtraGrid.Columns
 
     Public Class GridColumnCollection
         Inherits List(Of GridColumn)
-
-        Public Shadows Sub AddRange(ByVal columns As GridColumn())
-            MyBase.AddRange(columns)
-        End Sub
     End Class
 
 End Namespace
@@ -252,9 +226,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Overridable Sub MouseUp(ByVal e As MouseEventArgs)
         End Sub
 
-        Friend Overridable Sub MouseMove(ByVal e As MouseEventArgs)
-        End Sub
-
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
@@ -279,12 +250,10 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
 
     Public Enum WinExplorerViewStyle
         [Default]
-        ExtraLarge
         Large
         Medium
         Small
         Tiles
-        List
         Content
     End Enum
 
@@ -381,7 +350,6 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
         Private _Rows As New List(Of DataRowView)
         Private _FocusedRowHandle As Integer = Global.DevExpress.XtraGrid.GridControl.InvalidRowHandle
         Private _FindFilterText As String = ""
-        Private _HotIndex As Integer = -1
         Private _PressedIndex As Integer = -1
         Private _PressedOnCheck As Boolean
         Private ReadOnly _Images As New Dictionary(Of DataRow, KeyValuePair(Of Object, Image))
@@ -494,7 +462,6 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
             ' The focused row keeps the focus while it is still shown; otherwise the first row gets it.
             Dim index As Integer = If(focused Is Nothing, -1, _Rows.FindIndex(Function(r) r.Row Is focused))
             _FocusedRowHandle = If(index >= 0, index, If(_Rows.Count > 0, 0, Global.DevExpress.XtraGrid.GridControl.InvalidRowHandle))
-            _HotIndex = -1
             _PressedIndex = -1
             UpdateScroll()
             GridControl?.Invalidate()
@@ -505,7 +472,6 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
             Dim table = drv.Row.Table
             Dim fields As IEnumerable(Of String) = Columns.Where(Function(c) c.Visible).Select(Function(c) c.FieldName)
             If ColumnSet.TextColumn IsNot Nothing Then fields = fields.Concat({ColumnSet.TextColumn.FieldName})
-            If Not fields.Any() Then fields = table.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName)
             For Each f In fields.Distinct()
                 If Not table.Columns.Contains(f) Then Continue For
                 Dim col = table.Columns(f)
@@ -536,7 +502,7 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
             Dim lineH As Integer = ItemFont.Height
             Dim check As Integer = If(ShowChecks, 18, 0)
             Select Case OptionsView.Style
-                Case WinExplorerViewStyle.Small, WinExplorerViewStyle.List
+                Case WinExplorerViewStyle.Small
                     imageSize = 16 : textBeside = True
                     itemSize = New Size(200, Math.Max(20, lineH + 6))
                 Case WinExplorerViewStyle.Content
@@ -549,9 +515,6 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
                 Case WinExplorerViewStyle.Large
                     imageSize = 96 : textBeside = False
                     itemSize = New Size(124, 96 + 12 + lineH * 2)
-                Case WinExplorerViewStyle.ExtraLarge
-                    imageSize = 256 : textBeside = False
-                    itemSize = New Size(272, 256 + 12 + lineH * 2)
                 Case Else
                     imageSize = 48 : textBeside = False
                     itemSize = New Size(96, 48 + 12 + lineH * 2)
@@ -644,25 +607,14 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
         Private Function IsChecked(ByVal index As Integer) As Boolean
             If ColumnSet.CheckBoxColumn Is Nothing Then Return False
             Dim v = GetRowCellValue(index, ColumnSet.CheckBoxColumn.FieldName)
-            If v Is Nothing OrElse IsDBNull(v) Then Return False
-            Try
-                Return CBool(v)
-            Catch
-                Return False
-            End Try
+            Return v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CBool(v)
         End Function
 
         Private Function ImageColumn() As GridColumn
-            Dim s = ColumnSet
             Select Case OptionsView.Style
-                Case WinExplorerViewStyle.Small, WinExplorerViewStyle.List
-                    Return If(s.SmallImageColumn, If(s.MediumImageColumn, If(s.LargeImageColumn, s.ExtraLargeImageColumn)))
-                Case WinExplorerViewStyle.Large
-                    Return If(s.LargeImageColumn, If(s.ExtraLargeImageColumn, If(s.MediumImageColumn, s.SmallImageColumn)))
-                Case WinExplorerViewStyle.ExtraLarge
-                    Return If(s.ExtraLargeImageColumn, If(s.LargeImageColumn, If(s.MediumImageColumn, s.SmallImageColumn)))
-                Case Else
-                    Return If(s.MediumImageColumn, If(s.LargeImageColumn, If(s.ExtraLargeImageColumn, s.SmallImageColumn)))
+                Case WinExplorerViewStyle.Small : Return ColumnSet.SmallImageColumn
+                Case WinExplorerViewStyle.Large : Return ColumnSet.LargeImageColumn
+                Case Else : Return ColumnSet.MediumImageColumn
             End Select
         End Function
 
@@ -715,10 +667,6 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
                     Using p As New Pen(Color.FromArgb(153, 209, 255))
                         g.DrawRectangle(p, r.X, r.Y, r.Width - 1, r.Height - 1)
                     End Using
-                ElseIf i = _HotIndex Then
-                    Using b As New SolidBrush(Color.FromArgb(229, 243, 255))
-                        g.FillRectangle(b, r)
-                    End Using
                 End If
                 Dim left As Integer = r.X + 4
                 If ShowChecks Then
@@ -761,14 +709,6 @@ Namespace DevExpress.XtraGrid.Views.WinExplorer
             Dim wasChecked = IsChecked(index)
             If _PressedOnCheck Then SetRowCellValue(index, ColumnSet.CheckBoxColumn.FieldName, Not wasChecked)
             RaiseEvent ItemClick(Me, New WinExplorerViewItemClickEventArgs(New WinExplorerItemViewInfo(index, wasChecked)))
-        End Sub
-
-        Friend Overrides Sub MouseMove(ByVal e As MouseEventArgs)
-            Dim hot = If(e Is Nothing, -1, HitTest(e.Location))
-            If hot <> _HotIndex Then
-                _HotIndex = hot
-                GridControl?.Invalidate()
-            End If
         End Sub
     End Class
 

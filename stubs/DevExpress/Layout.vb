@@ -1,4 +1,4 @@
-' Stands in for DevExpress (XtraLayout, XtraLayout.Utils): a layout panel whose controls stay where the designer put them.
+' Stands in for DevExpress (XtraLayout, XtraLayout.Utils): a layout panel whose controls stay where the designer put them and follow its edges when it grows.
 Imports DevExpress.Utils
 Imports DevExpress.XtraLayout.Utils
 
@@ -8,10 +8,6 @@ Namespace DevExpress.XtraLayout.Utils
     ''' Inner spacing of a layout item, in the order left, right, top, bottom.
     ''' </summary>
     Public Structure Padding
-        Public Sub New(ByVal all As Integer)
-            Me.New(all, all, all, all)
-        End Sub
-
         Public Sub New(ByVal left As Integer, ByVal right As Integer, ByVal top As Integer, ByVal bottom As Integer)
             Me.Left = left
             Me.Right = right
@@ -28,8 +24,6 @@ Namespace DevExpress.XtraLayout.Utils
     Public Enum LayoutVisibility
         Always
         Never
-        OnlyInCustomization
-        OnlyInRuntime
     End Enum
 
 End Namespace
@@ -38,7 +32,6 @@ Namespace DevExpress.XtraLayout
 
     Public Enum SizeConstraintsType
         [Default]
-        SupportHorzAlignment
         Custom
     End Enum
 
@@ -188,14 +181,6 @@ Namespace DevExpress.XtraLayout
 
     Public Class LayoutTabPageChangedEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal prevPage As LayoutControlGroup, ByVal page As LayoutControlGroup)
-            Me.PrevPage = prevPage
-            Me.Page = page
-        End Sub
-
-        Public ReadOnly Property PrevPage As LayoutControlGroup
-        Public ReadOnly Property Page As LayoutControlGroup
     End Class
 
     Public Delegate Sub LayoutTabPageChangedEventHandler(ByVal sender As Object, ByVal e As LayoutTabPageChangedEventArgs)
@@ -222,7 +207,7 @@ Namespace DevExpress.XtraLayout
                 _SelectedTabPage = value
                 If previous Is value OrElse Owner Is Nothing Then Return
                 Owner.UpdateItems()
-                RaiseEvent SelectedPageChanged(Me, New LayoutTabPageChangedEventArgs(previous, value))
+                RaiseEvent SelectedPageChanged(Me, New LayoutTabPageChangedEventArgs())
             End Set
         End Property
 
@@ -271,16 +256,6 @@ Namespace DevExpress.XtraLayout
         ''' the designed places (this control's size now is the designed size).
         ''' </summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            Resolve()
-        End Sub
-
-        Protected Overrides Sub OnHandleCreated(e As EventArgs)
-            MyBase.OnHandleCreated(e)
-            Resolve()
-        End Sub
-
-        Private Sub Resolve()
-            If _Resolved OrElse Root Is Nothing Then Return
             _Resolved = True
             For Each item In AllItems()
                 item.Owner = Me
@@ -315,7 +290,7 @@ Namespace DevExpress.XtraLayout
         End Sub
 
         Private Sub SetShown(ByVal item As BaseLayoutItem, ByVal parentShown As Boolean)
-            Dim shown As Boolean = parentShown AndAlso item.Visibility <> LayoutVisibility.Never AndAlso item.Visibility <> LayoutVisibility.OnlyInCustomization
+            Dim shown As Boolean = parentShown AndAlso item.Visibility <> LayoutVisibility.Never
             Dim ci = TryCast(item, LayoutControlItem)
             If ci IsNot Nothing AndAlso ci.Control IsNot Nothing Then ci.Control.Visible = shown AndAlso ci.ContentVisible
             Dim tabs = TryCast(item, TabbedControlGroup)
@@ -347,8 +322,6 @@ Namespace DevExpress.XtraLayout
             Select Case item.TextLocation
                 Case Locations.Top
                     Return New Rectangle(c.Left, Math.Max(0, c.Top - d - h + 2), Math.Max(w, c.Width), h)
-                Case Locations.Bottom
-                    Return New Rectangle(c.Left, c.Bottom + 2, Math.Max(w, c.Width), h)
                 Case Locations.Right
                     Return New Rectangle(c.Right + d, c.Top + (Math.Min(c.Height, 24) - h) \ 2, w, h)
                 Case Else

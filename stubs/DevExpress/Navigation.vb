@@ -15,9 +15,7 @@ Namespace DevExpress.XtraBars.Navigation
 
     Public Enum ScrollBarMode
         [Default]
-        Auto
         Touch
-        Hidden
     End Enum
 
     ''' <summary>
@@ -140,7 +138,6 @@ Namespace DevExpress.XtraBars.Navigation
         Private Const GroupHeight As Integer = 30
         Private Const ItemHeight As Integer = 28
         Private ReadOnly _Lines As New List(Of KeyValuePair(Of Rectangle, AccordionControlElement))
-        Private _Hot As AccordionControlElement
         Private _Selected As AccordionControlElement
 
         Public Sub New()
@@ -170,7 +167,7 @@ Namespace DevExpress.XtraBars.Navigation
             Dim y As Integer = 0
             Dim width As Integer = ClientSize.Width
             For Each e In Elements
-                y = AddLines(e, 0, y, width)
+                y = AddLines(e, y, width)
             Next
             ' Containers of hidden or folded elements are hidden.
             For Each c In Controls.OfType(Of AccordionContentContainer)()
@@ -181,7 +178,7 @@ Namespace DevExpress.XtraBars.Navigation
             Invalidate()
         End Sub
 
-        Private Function AddLines(ByVal e As AccordionControlElement, ByVal level As Integer, ByVal y As Integer, ByVal width As Integer) As Integer
+        Private Function AddLines(ByVal e As AccordionControlElement, ByVal y As Integer, ByVal width As Integer) As Integer
             If Not e.Visible Then Return y
             Dim h As Integer = If(e.Style = ElementStyle.Group, GroupHeight, ItemHeight)
             _Lines.Add(New KeyValuePair(Of Rectangle, AccordionControlElement)(New Rectangle(0, y, width, h), e))
@@ -194,7 +191,7 @@ Namespace DevExpress.XtraBars.Navigation
             End If
             If e.Style = ElementStyle.Group AndAlso e.Expanded Then
                 For Each child In e.Elements
-                    y = AddLines(child, level + 1, y, width)
+                    y = AddLines(child, y, width)
                 Next
             End If
             Return y
@@ -239,10 +236,6 @@ Namespace DevExpress.XtraBars.Navigation
                     Using b As New SolidBrush(Color.FromArgb(204, 232, 255))
                         g.FillRectangle(b, r)
                     End Using
-                ElseIf el Is _Hot Then
-                    Using b As New SolidBrush(Color.FromArgb(229, 243, 255))
-                        g.FillRectangle(b, r)
-                    End Using
                 End If
                 Dim x As Integer = 8 + Level(el) * 16
                 If el.Image IsNot Nothing Then g.DrawImage(el.Image, New Rectangle(x, r.Top + (r.Height - 16) \ 2, 16, 16))
@@ -263,21 +256,6 @@ Namespace DevExpress.XtraBars.Navigation
             Next
             Return Nothing
         End Function
-
-        Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
-            MyBase.OnMouseMove(e)
-            Dim hot = HitTest(e.Location)
-            If hot IsNot _Hot Then
-                _Hot = hot
-                Invalidate()
-            End If
-        End Sub
-
-        Protected Overrides Sub OnMouseLeave(e As EventArgs)
-            MyBase.OnMouseLeave(e)
-            _Hot = Nothing
-            Invalidate()
-        End Sub
 
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             MyBase.OnMouseClick(e)

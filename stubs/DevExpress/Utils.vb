@@ -18,18 +18,14 @@ Namespace DevExpress.Utils
         Left
         Top
         Right
-        Bottom
     End Enum
 
     ''' <summary>
-    ''' A keyboard shortcut of an editor button; it is only held.
+    ''' A keyboard shortcut the designers hand to editor buttons; it is not used.
     ''' </summary>
     Public Class KeyShortcut
         Public Sub New(ByVal key As Keys)
-            Me.Key = key
         End Sub
-
-        Public ReadOnly Property Key As Keys
     End Class
 
     ''' <summary>
@@ -38,7 +34,6 @@ Namespace DevExpress.Utils
     Public Class AppearanceOptions
         Public Property UseFont As Boolean
         Public Property UseBackColor As Boolean
-        Public Property UseForeColor As Boolean
         Public Property UseImage As Boolean
     End Class
 
@@ -48,8 +43,6 @@ Namespace DevExpress.Utils
     Public Class AppearanceObject
         Private _Font As Font
         Private _BackColor As Color = Color.Empty
-        Private _ForeColor As Color = Color.Empty
-        Private _FontStyleDelta As FontStyle = FontStyle.Regular
 
         ''' <summary>
         ''' Raised when the font or a colour changes, so the owner can apply it.
@@ -78,25 +71,7 @@ Namespace DevExpress.Utils
             End Set
         End Property
 
-        Public Property ForeColor As Color
-            Get
-                Return _ForeColor
-            End Get
-            Set(value As Color)
-                _ForeColor = value
-                RaiseEvent Changed(Me, EventArgs.Empty)
-            End Set
-        End Property
-
         Public Property FontStyleDelta As FontStyle
-            Get
-                Return _FontStyleDelta
-            End Get
-            Set(value As FontStyle)
-                _FontStyleDelta = value
-                RaiseEvent Changed(Me, EventArgs.Empty)
-            End Set
-        End Property
 
         Public Property Image As Image
     End Class
@@ -114,11 +89,8 @@ Namespace DevExpress.Utils
     Public Class ImageCollection
         Inherits Component
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal container As IContainer)
-            container?.Add(Me)
+            container.Add(Me)
         End Sub
 
         ''' <summary>
@@ -166,7 +138,6 @@ Namespace DevExpress.LookAndFeel
     ''' </summary>
     Public Class UserLookAndFeel
         Public Property SkinName As String = ""
-        Public Property UseDefaultLookAndFeel As Boolean = True
     End Class
 
     ''' <summary>
@@ -175,11 +146,8 @@ Namespace DevExpress.LookAndFeel
     Public Class DefaultLookAndFeel
         Inherits Component
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal container As IContainer)
-            container?.Add(Me)
+            container.Add(Me)
         End Sub
 
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
@@ -221,23 +189,14 @@ Namespace DevExpress.XtraSplashScreen
         Public Property ClosingDelay As Integer
 
         ''' <summary>
-        ''' Shows the wait form (the given form type when it is a Form, else a plain "Please wait"
-        ''' form) centred on the parent, and paints it at once because the caller then works on
-        ''' the UI thread.
+        ''' Shows the wait form (a new form of the given type) centred on the parent, and paints it
+        ''' at once because the caller then works on the UI thread.
         ''' </summary>
         Public Sub ShowWaitForm()
-            If _WaitForm IsNot Nothing AndAlso Not _WaitForm.IsDisposed Then Return
-            If _WaitFormType IsNot Nothing AndAlso GetType(Form).IsAssignableFrom(_WaitFormType) Then
-                _WaitForm = CType(Activator.CreateInstance(_WaitFormType), Form)
-            Else
-                _WaitForm = New Form With {.FormBorderStyle = FormBorderStyle.FixedSingle, .ControlBox = False, .Text = "",
-                                           .ClientSize = New Size(240, 70)}
-                _WaitForm.Controls.Add(New Label With {.Text = "Please wait...", .Dock = DockStyle.Fill,
-                                                       .TextAlign = ContentAlignment.MiddleCenter})
-            End If
+            _WaitForm = CType(Activator.CreateInstance(_WaitFormType), Form)
             _WaitForm.ShowInTaskbar = False
             _WaitForm.TopMost = True
-            Dim owner As Form = _Parent?.FindForm()
+            Dim owner As Form = _Parent.FindForm()
             If owner IsNot Nothing AndAlso owner.Visible Then
                 _WaitForm.StartPosition = FormStartPosition.Manual
                 Dim center As Point = owner.PointToScreen(New Point(owner.ClientSize.Width \ 2, owner.ClientSize.Height \ 2))
@@ -254,7 +213,6 @@ Namespace DevExpress.XtraSplashScreen
         ''' Closes the wait form shown by <see cref="ShowWaitForm"/>.
         ''' </summary>
         Public Sub CloseWaitForm()
-            If _WaitForm Is Nothing Then Return
             _WaitForm.Close()
             _WaitForm.Dispose()
             _WaitForm = Nothing

@@ -75,11 +75,6 @@ Namespace ExpTreeLib
             End Get
         End Property
 
-        Protected Overrides Sub OnLoad(e As EventArgs)
-            MyBase.OnLoad(e)
-            If mRoot Is Nothing Then ShowRoot()
-        End Sub
-
         Private Sub ShowRoot()
             mRoot = New CShItem(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), Nothing, Me)
             tvFolders.Nodes.Clear()

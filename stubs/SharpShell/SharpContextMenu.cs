@@ -12,16 +12,10 @@ namespace SharpShell.SharpContextMenu
     /// </summary>
     public abstract class SharpContextMenu
     {
-        private IEnumerable<string> _selectedItemPaths = Enumerable.Empty<string>();
-
         /// <summary>
         /// The paths of the items the user selected; set by the host before it asks for the menu.
         /// </summary>
-        public IEnumerable<string> SelectedItemPaths
-        {
-            get => _selectedItemPaths;
-            set => _selectedItemPaths = value ?? Enumerable.Empty<string>();
-        }
+        public IEnumerable<string> SelectedItemPaths { get; set; } = Enumerable.Empty<string>();
 
         /// <summary>
         /// Whether the extension has a menu for the current selection.

@@ -212,8 +212,8 @@ Partial Public Class frmColorPalettes
         cpeColor.Color = ecpColor.SelectedColor
     End Sub
     Private Sub ctCustomTable_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ctCustomTable.SelectedIndexChanged
-        ' Goes through cpcColors, which shows it and makes it SelectedColor.
-        cpcColors.SelectedColor = ctCustomTable.SelectedItem
+        ' Only the backing field is set, and SelectedColorChanged is not raised.
+        mColor = ctCustomTable.SelectedItem
     End Sub
 End Class
 End Namespace

@@ -242,7 +242,7 @@ Public Module Transactions
     End Function
     Public Function tblIconDetails_DeleteBatch(PackID As Integer) As String
         ' Removes every icon row of the pack in one statement, not row by row through the
-        ' IconDetails table.
+        ' dtIconDetails table.
         Dim sqliteCommand As New SQLiteCommand("Delete From tblIconDetails Where clmPackID=" & PackID, Connection)
         OpenConnection()
         sqliteCommand.ExecuteNonQuery()

@@ -696,9 +696,6 @@ Public Class SingleItem_IconMerge
             Transactions.tblIconMerge_Update(ID, clmPack, clmImage, clmTitle, clmSvg, clmSerial, clmData)
         End If
     End Sub
-    Public Sub Delete()
-        Transactions.tblIconMerge_Delete(ID)
-    End Sub
 End Class
 
 ''' <summary>

@@ -80,5 +80,12 @@ Public Class frmSwitchTo
     Private Sub btnBackground_Click(sender As Object, e As EventArgs) Handles btnBackground.Click
         OpenTool(New frmChangeBackground)
     End Sub
+
+    ''' <summary>
+    ''' The chooser is shown modeless, where a DialogResult button does not close the form.
+    ''' </summary>
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
 End Class
 End Namespace

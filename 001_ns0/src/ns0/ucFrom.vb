@@ -32,17 +32,14 @@ Public Class ucFrom
     End Property
 
     ''' <summary>
-    ''' True when the panel picks a custom thumbnail, which is a picture: only image files are
-    ''' offered then. False (the hosts' setting) offers images, icons, programs and libraries.
+    ''' Held for the host's designer, which sets it False: the panel offers images, icons, programs
+    ''' and libraries.
     ''' </summary>
     Public Property IsCustomThumbnail As Boolean
 
-    Private Const ImageFilter As String = "Images (*.png;*.jpg;*.jpeg;*.bmp;*.gif)|*.png;*.jpg;*.jpeg;*.bmp;*.gif"
-
     Private Sub txtFile_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtFile.ButtonClick
-        ofdFile.Filter = If(IsCustomThumbnail, ImageFilter, "Supported Files (*.ico;*.exe;*.dll;*.png;*.jpg;*.jpeg;*.bmp;*.gif)|*.ico;*.exe;*.dll;*.png;*.jpg;*.jpeg;*.bmp;*.gif|Icon Files (*.ico)|*.ico|Programs and Libraries (*.exe;*.dll)|*.exe;*.dll|" & ImageFilter)
-        ' The dialog opens in the first target folder; choosing a file sets Text, which lists it.
-        If Paths IsNot Nothing AndAlso Paths.Count > 0 AndAlso FileIO.FileSystem.DirectoryExists(Paths(0)) Then ofdFile.InitialDirectory = Paths(0)
+        ofdFile.Filter = "Supported Files (*.ico;*.exe;*.dll;*.png;*.jpg;*.jpeg;*.bmp;*.gif)|*.ico;*.exe;*.dll;*.png;*.jpg;*.jpeg;*.bmp;*.gif|Icon Files (*.ico)|*.ico|Programs and Libraries (*.exe;*.dll)|*.exe;*.dll|Images (*.png;*.jpg;*.jpeg;*.bmp;*.gif)|*.png;*.jpg;*.jpeg;*.bmp;*.gif"
+        ' Choosing a file sets Text, which lists it.
         If ofdFile.ShowDialog() = Windows.Forms.DialogResult.OK Then txtFile.Text = ofdFile.FileName
     End Sub
 
@@ -61,7 +58,6 @@ Public Class ucFrom
         Dim extension As String = IO.Path.GetExtension(file).ToLower
         Try
             If extension = ".ico" OrElse extension = ".exe" OrElse extension = ".dll" Then
-                If IsCustomThumbnail Then Return
                 Dim icons As New IconLib.MultiIcon
                 icons.Load(file)
                 For i As Integer = 0 To icons.Count - 1

@@ -135,7 +135,6 @@ Public Class ucIconFactory
     End Sub
 
     Private Sub btnAddImage_Click(sender As Object, e As EventArgs) Handles btnAddImage.Click
-        If Paths.Count > 0 AndAlso IO.Directory.Exists(Paths.First) Then ofdImage.InitialDirectory = Paths.First
         If ofdImage.ShowDialog() <> DialogResult.OK Then Return
         Dim img As Image = Utilities.ByteToImage(IO.File.ReadAllBytes(ofdImage.FileName))
         If img Is Nothing Then Return

@@ -34,14 +34,6 @@ Public Class ucLibrary
     End Property
 
     Private Sub ucLibrary_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' IconSize 0 is small and 1 is medium; any other value gives large, as in ucManage.
-        If My.Settings.IconSize = 0 Then
-            dgv01.OptionsView.Style = DevExpress.XtraGrid.Views.WinExplorer.WinExplorerViewStyle.Small
-        ElseIf My.Settings.IconSize = 1 Then
-            dgv01.OptionsView.Style = DevExpress.XtraGrid.Views.WinExplorer.WinExplorerViewStyle.Medium
-        Else
-            dgv01.OptionsView.Style = DevExpress.XtraGrid.Views.WinExplorer.WinExplorerViewStyle.Large
-        End If
         LoadPacks()
     End Sub
 

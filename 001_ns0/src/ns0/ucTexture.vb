@@ -52,8 +52,7 @@ Public Class ucTexture
     End Sub
 
     Private Sub txtTexture_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtTexture.ButtonClick
-        ' The dialog opens in the first target folder; choosing a file sets Text, which loads it.
-        If Paths IsNot Nothing AndAlso Paths.Count > 0 AndAlso FileIO.FileSystem.DirectoryExists(Paths(0)) Then ofdTexture.InitialDirectory = Paths(0)
+        ' Choosing a file sets Text, which loads it.
         If ofdTexture.ShowDialog() = Windows.Forms.DialogResult.OK Then txtTexture.Text = ofdTexture.FileName
     End Sub
 
@@ -71,13 +70,7 @@ Public Class ucTexture
     ''' Shows the focused template with the texture, or plain white before a texture is opened.
     ''' </summary>
     Private Sub PaintFolder()
-        ' The focused template is read again, so a pack changed meanwhile paints as it is now. A
-        ' template whose SVG cannot be read (registered to another machine) paints nothing.
-        mTemplate = Nothing
-        If dgv00.GetFocusedDataRow() IsNot Nothing Then
-            mTemplate = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1)
-            If mTemplate.NormalSvg.Trim = "" Then mTemplate = Nothing
-        End If
+        mTemplate = ucAnyColor.FocusedTemplate(dgv00)
         If mTemplate Is Nothing Then
             pbPreview.Image = Nothing
         ElseIf mTexture Is Nothing Then

@@ -22,7 +22,6 @@ Partial Class ucAnyColor
     Private Sub InitializeComponent()
         Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
         Me.btnSwitchTo = New DevExpress.XtraEditors.SimpleButton()
-        Me.btnColorPicker = New DevExpress.XtraEditors.SimpleButton()
         Me.btnApply = New DevExpress.XtraEditors.SimpleButton()
         Me.btnClose = New DevExpress.XtraEditors.SimpleButton()
         Me.gc00 = New DevExpress.XtraGrid.GridControl()
@@ -35,7 +34,6 @@ Partial Class ucAnyColor
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.LayoutControlItem5 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.LayoutControlItem6 = New DevExpress.XtraLayout.LayoutControlItem()
-        Me.LayoutControlItem7 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.EmptySpaceItem1 = New DevExpress.XtraLayout.EmptySpaceItem()
         Me.EmptySpaceItem2 = New DevExpress.XtraLayout.EmptySpaceItem()
         Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
@@ -50,7 +48,6 @@ Partial Class ucAnyColor
         CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.LayoutControlItem7, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.EmptySpaceItem2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -62,7 +59,6 @@ Partial Class ucAnyColor
         '
         Me.LayoutControl1.AllowCustomization = False
         Me.LayoutControl1.Controls.Add(Me.btnSwitchTo)
-        Me.LayoutControl1.Controls.Add(Me.btnColorPicker)
         Me.LayoutControl1.Controls.Add(Me.btnApply)
         Me.LayoutControl1.Controls.Add(Me.btnClose)
         Me.LayoutControl1.Controls.Add(Me.gc00)
@@ -86,17 +82,6 @@ Partial Class ucAnyColor
         Me.btnSwitchTo.StyleController = Me.LayoutControl1
         Me.btnSwitchTo.TabIndex = 6
         Me.btnSwitchTo.Text = "Switch to..."
-        '
-        'btnColorPicker
-        '
-        Me.btnColorPicker.Image = Global.My.Resources.Resources.color_dropper_16px
-        Me.btnColorPicker.Location = New System.Drawing.Point(481, 437)
-        Me.btnColorPicker.MinimumSize = New System.Drawing.Size(90, 25)
-        Me.btnColorPicker.Name = "btnColorPicker"
-        Me.btnColorPicker.Size = New System.Drawing.Size(99, 25)
-        Me.btnColorPicker.StyleController = Me.LayoutControl1
-        Me.btnColorPicker.TabIndex = 3
-        Me.btnColorPicker.Text = "Color Picker"
         '
         'btnApply
         '
@@ -177,7 +162,7 @@ Partial Class ucAnyColor
         '
         Me.LayoutControlGroup1.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
         Me.LayoutControlGroup1.GroupBordersVisible = False
-        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.LayoutControlItem5, Me.LayoutControlItem6, Me.EmptySpaceItem2, Me.LayoutControlItem7, Me.EmptySpaceItem1, Me.LayoutControlItem2, Me.LayoutControlItem3, Me.LayoutControlItem4})
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.LayoutControlItem5, Me.LayoutControlItem6, Me.EmptySpaceItem2, Me.EmptySpaceItem1, Me.LayoutControlItem2, Me.LayoutControlItem3, Me.LayoutControlItem4})
         Me.LayoutControlGroup1.Location = New System.Drawing.Point(0, 0)
         Me.LayoutControlGroup1.Name = "LayoutControlGroup1"
         Me.LayoutControlGroup1.Padding = New DevExpress.XtraLayout.Utils.Padding(0, 0, 0, 0)
@@ -226,24 +211,12 @@ Partial Class ucAnyColor
         Me.EmptySpaceItem2.Size = New System.Drawing.Size(254, 262)
         Me.EmptySpaceItem2.TextSize = New System.Drawing.Size(0, 0)
         '
-        'LayoutControlItem7
-        '
-        Me.LayoutControlItem7.Control = Me.btnColorPicker
-        Me.LayoutControlItem7.Location = New System.Drawing.Point(479, 435)
-        Me.LayoutControlItem7.MaxSize = New System.Drawing.Size(103, 29)
-        Me.LayoutControlItem7.MinSize = New System.Drawing.Size(103, 29)
-        Me.LayoutControlItem7.Name = "LayoutControlItem7"
-        Me.LayoutControlItem7.Size = New System.Drawing.Size(103, 29)
-        Me.LayoutControlItem7.SizeConstraintsType = DevExpress.XtraLayout.SizeConstraintsType.Custom
-        Me.LayoutControlItem7.TextSize = New System.Drawing.Size(0, 0)
-        Me.LayoutControlItem7.TextVisible = False
-        '
         'EmptySpaceItem1
         '
         Me.EmptySpaceItem1.AllowHotTrack = False
         Me.EmptySpaceItem1.Location = New System.Drawing.Point(94, 435)
         Me.EmptySpaceItem1.Name = "EmptySpaceItem1"
-        Me.EmptySpaceItem1.Size = New System.Drawing.Size(385, 29)
+        Me.EmptySpaceItem1.Size = New System.Drawing.Size(488, 29)
         Me.EmptySpaceItem1.TextSize = New System.Drawing.Size(0, 0)
         '
         'LayoutControlItem2
@@ -298,7 +271,6 @@ Partial Class ucAnyColor
         CType(Me.LayoutControlItem1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem5, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem6, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.LayoutControlItem7, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.EmptySpaceItem2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
@@ -318,10 +290,8 @@ Partial Class ucAnyColor
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem5 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem6 As DevExpress.XtraLayout.LayoutControlItem
-    Friend WithEvents LayoutControlItem7 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents EmptySpaceItem2 As DevExpress.XtraLayout.EmptySpaceItem
-    Friend WithEvents btnColorPicker As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents btnApply As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents btnClose As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem

@@ -59,13 +59,7 @@ Public Class ucAnyColor
     ''' preview is empty.
     ''' </summary>
     Private Sub PaintFolder()
-        ' The focused template is read again, so a pack changed meanwhile paints as it is now. A
-        ' template whose SVG cannot be read (registered to another machine) paints nothing.
-        mTemplate = Nothing
-        If dgv00.GetFocusedDataRow() IsNot Nothing Then
-            mTemplate = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1)
-            If mTemplate.NormalSvg.Trim = "" Then mTemplate = Nothing
-        End If
+        mTemplate = FocusedTemplate(dgv00)
         If mTemplate Is Nothing Then
             pbPreview.Image = Nothing
             Return
@@ -78,23 +72,16 @@ Public Class ucAnyColor
         PaintFolder()
     End Sub
 
-    Private Sub btnColorPicker_Click(sender As Object, e As EventArgs) Handles btnColorPicker.Click
-        frmPicker = New frmColorPicker()
-        frmPicker.ColorPickerCtrlMini1.SetColor(cpcColor.SelectedColor)
-        frmPicker.Refer = Me.ParentForm
-        AddHandler frmPicker.FormClosed, Sub() GetColor()
-        frmPicker.Show()
-        ' The host form stays hidden while the picker is open, as in ucIconMerge; GetColor shows it
-        ' again whatever the result.
-        Me.ParentForm.Hide()
-    End Sub
-
-    Dim frmPicker As frmColorPicker
-    Private Sub GetColor()
-        ' Setting SelectedColor raises SelectedColorChanged, which repaints the preview.
-        If frmPicker.DialogResult = Windows.Forms.DialogResult.OK Then cpcColor.SelectedColor = frmPicker.SelectedColor
-        Me.ParentForm.Show()
-    End Sub
+    ''' <summary>
+    ''' The template of _View's focused row (ucTexture reads its template here too). It is read
+    ''' again, so a pack changed meanwhile paints as it is now; Nothing when no row is focused or
+    ''' its SVG cannot be read (registered to another machine).
+    ''' </summary>
+    Friend Shared Function FocusedTemplate(_View As DevExpress.XtraGrid.Views.WinExplorer.WinExplorerView) As GetSvgDetails
+        If _View.GetFocusedDataRow() Is Nothing Then Return Nothing
+        Dim template As New GetSvgDetails(CInt(_View.GetFocusedDataRow()("ID")), -1)
+        Return If(template.NormalSvg.Trim = "", Nothing, template)
+    End Function
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         RaiseEvent Close()

@@ -7,7 +7,7 @@ Public Module AppSettings
     Public MyHardWareID As String = SystemID(True, False, False, True, False, False)
 
     ''' <summary>
-    ''' The hardware fingerprint of this machine (also called as Common.CheckHDID). Each switch adds
+    ''' The hardware fingerprint of this machine. Each switch adds
     ''' one part the machine offers: machine name, processor count, operating system, network (MAC)
     ''' address, size of the program's drive, processor architecture. The parts are hashed with
     ''' SHA-256 into a stable string of five groups of four hex digits, e.g. "1A2B-3C4D-5E6F-7A8B-9C0D".

@@ -6,8 +6,7 @@ Namespace TelvaLin.Paint
 ''' The drawing surface of the icon tools: a background Image with layers (gAnnotates) over it,
 ''' in a 512 x 512 space shown scaled to fit the control. The first layer of the list is drawn
 ''' first, so it lies at the back. With the mouse the user picks an unlocked layer, drags it to
-''' move it and drags a corner handle to resize it; the arrow keys move it by one pixel and Delete
-''' removes it (when AllowDelete).
+''' move it and drags a corner handle to resize it; the Delete key removes it (when AllowDelete).
 ''' </summary>
 Public Class Canvas
     Inherits Control
@@ -346,31 +345,9 @@ Public Class Canvas
         RaiseEvent CheckProperties(_CurrgAnnotater)
     End Sub
 
-    Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
-        Select Case keyData And Keys.KeyCode
-            Case Keys.Left, Keys.Right, Keys.Up, Keys.Down
-                Return True
-        End Select
-        Return MyBase.IsInputKey(keyData)
-    End Function
-
     Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
         MyBase.OnKeyDown(e)
-        Dim a As Annotater = _CurrgAnnotater
-        If a Is Nothing OrElse a.Locked Then Return
-        Select Case e.KeyCode
-            Case Keys.Left : a.Object_X -= 1
-            Case Keys.Right : a.Object_X += 1
-            Case Keys.Up : a.Object_Y -= 1
-            Case Keys.Down : a.Object_Y += 1
-            Case Keys.Delete
-                If AllowDelete Then DeleteAnnotation()
-                Return
-            Case Else
-                Return
-        End Select
-        AssembleBitmap()
-        RaiseEvent CheckProperties(a)
+        If e.KeyCode = Keys.Delete AndAlso AllowDelete Then DeleteAnnotation()
     End Sub
 
 #End Region
