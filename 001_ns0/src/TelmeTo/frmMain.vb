@@ -225,7 +225,7 @@ Public Class frmMain
                 Dim ucLib As New ucFrom
                 ucLib.Dock = DockStyle.Fill
                 ucLib.Paths = New List(Of String)(0)
-                ucLib.ShowSwitch = True
+                ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
                 AddHandler ucLib.Close, AddressOf CloseWindow
@@ -237,7 +237,7 @@ Public Class frmMain
             Dim ucLib As New ucFrom
             ucLib.Dock = DockStyle.Fill
             ucLib.Paths = New List(Of String)(0)
-            ucLib.ShowSwitch = True
+            ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
             AddHandler ucLib.Close, AddressOf CloseWindow

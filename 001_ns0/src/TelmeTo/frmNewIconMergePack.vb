@@ -40,7 +40,7 @@ Public Class frmNewIconMergePack
                 If (lstFiles.Items(i).ToString().EndsWith(".svg")) Then
                     Try
                         Dim Image As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48))
-                        ' The SVG text itself is stored, while the hash comes from a 48x48 render.
+                        ' The SVG text itself is stored, while the image comes from a 48x48 render.
                         Transactions.tblIconMerge_Insert(-1, txtPackName.Text, Utilities.ToByte(Utilities.ResizeImage(Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
                         ' Worked example: the second of four files gives (2 / 4) * 100 = 50.
                         prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
