@@ -64,9 +64,7 @@ Public Class IconFactoryTests
 
     <Fact>
     Public Sub IconMerge_TemplateAndOverlay_ApplyGivesIcoBytes()
-        Dim template As String = "Merge Template " & Guid.NewGuid.ToString("N")
         Dim packName As String = "Merge Shapes " & Guid.NewGuid.ToString("N")
-        AddTemplatePack(template)
         Dim star As New TelvaLin.SingleItem_IconMerge With {.clmPack = packName, .clmTitle = "Star", .clmSvg = StarSvg, .clmSerial = "", .clmData = "",
                                                            .clmAllowMerge = True, .clmImage = Square(Color.Red, 64).ToByte()}
         star.Save()
@@ -75,7 +73,7 @@ Public Class IconFactoryTests
         Using Host(uc)
 
             ' Pick the template, then the pack and its icon.
-            Focus(View(uc, "gc00"), "clmPackName", template)
+            Focus(View(uc, "gc00"), "clmPackName", ShippedTemplates)
             Raise(uc, "dgv00_ItemClick")
             Dim packs = Find(Of DevExpress.XtraEditors.ComboBoxEdit)(uc, "cbIconPacks")
             packs.SelectedIndex = packs.Properties.Items.IndexOf(packName)
@@ -105,8 +103,6 @@ Public Class IconFactoryTests
 
     <Fact>
     Public Sub Project_SavedFromIconFactory_IsListedAndOpensAgain()
-        Dim template As String = "Project Template " & Guid.NewGuid.ToString("N")
-        Dim templateID As Integer = AddTemplatePack(template)
         Dim title As String = "Project " & Guid.NewGuid.ToString("N")
 
         Dim uc As New ns0.ucIconFactory
@@ -114,7 +110,7 @@ Public Class IconFactoryTests
             Dim canvas As TelvaLin.Paint.Canvas = uc.Canvas1.BaseCanvas
 
             ' The template, a red square moved to the corner, and a text.
-            Focus(View(uc, "gc00"), "clmPackName", template)
+            Focus(View(uc, "gc00"), "clmPackName", ShippedTemplates)
             Raise(uc, "dgv00_ItemClick")
             canvas.AddAnotation(Square(Color.Red, 64))
             canvas.CurrgAnnotater.Object_X = 10
@@ -141,7 +137,7 @@ Public Class IconFactoryTests
                                                                                    Click(dlg, "btnOK")
                                                                                End Sub))
 
-            Assert.Equal(templateID.ToString, canvas.Template)
+            Assert.Equal(TelvaLin.Transactions.GetPackID(ShippedTemplates).ToString, canvas.Template)
             Assert.NotNull(canvas.Image)
             Assert.Equal(3, canvas.gAnnotates.Count)
             Assert.True(canvas.gAnnotates(0).IsCover AndAlso canvas.gAnnotates(0).Locked)

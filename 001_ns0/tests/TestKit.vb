@@ -169,6 +169,12 @@ Friend Module TestKit
         Return result
     End Function
 
+    ''' <summary>
+    ''' The folder template pack that ships in db_Icons.sql; its first template is drawn where the
+    ''' tests look, in the template colour.
+    ''' </summary>
+    Friend Const ShippedTemplates As String = "Folder Templates"
+
     Friend Const BackSvg As String = "<svg xmlns=""http://www.w3.org/2000/svg"" width=""512"" height=""512"" viewBox=""0 0 512 512""><path d=""M32 88 H200 L236 124 H480 V440 H32 Z"" fill=""#F6DC6F""/></svg>"
     Friend Const FrontSvg As String = "<svg xmlns=""http://www.w3.org/2000/svg"" width=""512"" height=""512"" viewBox=""0 0 512 512""><rect x=""32"" y=""176"" width=""448"" height=""272"" fill=""#F6DC6F""/></svg>"
 

@@ -84,8 +84,6 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub AnyColor_Apply_GivesTheTemplatePaintedInThePickedColour()
-        Dim packName As String = "Template " & Guid.NewGuid.ToString("N")
-        Dim packID As Integer = AddTemplatePack(packName)
         Dim folder As String = NewFolder()
         Dim tool As New TelvaLin.FolderIcon.ucAnyColor
         Dim seen As Object() = Nothing
@@ -93,26 +91,23 @@ Public Class ToolsTests
         AddHandler tool.ChangeIcon, Sub(b, p, c1, c2) seen = {b, p, c1, c2}
         Dim f As Form = Host(tool)
         Try
-            Focus(View(tool, "gc00"), "clmPackName", packName)
+            Focus(View(tool, "gc00"), "clmPackName", ShippedTemplates)
             Find(Of ucColorSettings)(tool, "cpcColor").SelectedColor = Color.FromArgb(200, 30, 40)
             Find(Of Button)(tool, "btnApply").PerformClick()
 
             Assert.NotNull(seen)
             Assert.Equal(Color.FromArgb(200, 30, 40).ToArgb, ReadBack(CType(seen(0), Byte())).GetPixel(24, 24).ToArgb)
-            Assert.Equal(packName, seen(1))
+            Assert.Equal(ShippedTemplates, seen(1))
             Assert.Equal("#C81E28", seen(3))
             Assert.Equal(New List(Of String) From {folder}, AppSettings.SelectedFolders)
         Finally
             f.Dispose()
-            DeletePack(packID)
             DeleteFolder(folder)
         End Try
     End Sub
 
     <Fact>
     Public Sub Texture_Apply_GivesTheTemplateFilledWithTheOpenedImage()
-        Dim packName As String = "Template " & Guid.NewGuid.ToString("N")
-        Dim packID As Integer = AddTemplatePack(packName)
         Dim folder As String = NewFolder()
         Dim texture As String = IO.Path.Combine(folder, "texture.png")
         File.WriteAllBytes(texture, Square(Color.FromArgb(20, 160, 60), 300).ToByte())
@@ -122,7 +117,7 @@ Public Class ToolsTests
         AddHandler tool.ChangeIcon, Sub(b, p, c1, c2) seen = {b, p, c1, c2}
         Dim f As Form = Host(tool)
         Try
-            Focus(View(tool, "gc00"), "clmPackName", packName)
+            Focus(View(tool, "gc00"), "clmPackName", ShippedTemplates)
             Find(Of Control)(tool, "txtTexture").Text = texture
             Find(Of Button)(tool, "btnApply").PerformClick()
 
@@ -131,11 +126,10 @@ Public Class ToolsTests
             ' Inside the template the texture shows; outside it the icon stays transparent.
             Assert.Equal(Color.FromArgb(20, 160, 60).ToArgb, icon.GetPixel(24, 24).ToArgb)
             Assert.Equal(0, icon.GetPixel(24, 1).A)
-            Assert.Equal(packName, seen(1))
+            Assert.Equal(ShippedTemplates, seen(1))
             Assert.Equal("texture.png", seen(3))
         Finally
             f.Dispose()
-            DeletePack(packID)
             DeleteFolder(folder)
         End Try
     End Sub
