@@ -196,7 +196,8 @@ Public Class PackPanelsTests
 
             Find(Of TextBox)(panel, "txtPackName").Text = "   "
             Assert.Contains("please anter a name", ClickAnswering(panel, "btnCreatePack", Reply("No Name", DialogResult.OK)).Single)
-            Find(Of TextBox)(panel, "txtPackName").Text = "My Icons"
+            ' The name is taken as it is saved, trimmed.
+            Find(Of TextBox)(panel, "txtPackName").Text = "My Icons "
             Assert.Contains("already exists", ClickAnswering(panel, "btnCreatePack", Reply("Duplicate Name", DialogResult.OK)).Single)
 
             Assert.Equal(packs, Query("Select ID From tblPacks").Rows.Count)

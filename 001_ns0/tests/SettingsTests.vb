@@ -3,6 +3,7 @@ Imports System.Data.SQLite
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.WinExplorer
+Imports TelmeTo
 Imports TelvaLin
 Imports TelvaLin.Folder_Icon
 Imports _TelvaLinFolderIcon
@@ -207,17 +208,25 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub ChangeBackground_WritesTheAveFolderSection_IntoTheFoldersDesktopIni()
+    Public Sub ChangeBackground_InTheMainWindow_WritesTheAveFolderSection_IntoThePathBarsFolder()
         Dim folder As String = NewFolder()
-        Using uc As New TelvaLin.FolderIcon.ucChangeBackground
+        Dim main As frmMain = Start()
+        Try
+            Find(Of ucPath)(main, "ucSelectedPath").Path = folder
+            ' What a click on "From ..." of the main window's background menu runs.
+            GetType(frmMain).GetMethod("btnBackgroundFromFile_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {Nothing, EventArgs.Empty})
+            Application.DoEvents()
+            Dim uc = CType(Find(Of Control)(main, "pnlObjects").Controls(0), TelvaLin.FolderIcon.ucChangeBackground)
             Dim changed As Integer = 0
             AddHandler uc.ChangeBackground, Sub() changed += 1
-            uc.Paths = New List(Of String) From {folder}
             Find(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbImage").Image = Square(Color.Red, 40)
             Find(Of CheckBox)(uc, "chkShadowedText").Checked = True
-            Find(Of Button)(uc, "btnApply").PerformClick()
+            ' No window opens: a "Select a folder first." fails the test.
+            ClickAnswering(uc, "btnApply")
             Assert.Equal(1, changed)
-        End Using
+        Finally
+            [Stop](main)
+        End Try
 
         Dim ini As String() = File.ReadAllLines(IO.Path.Combine(folder, "desktop.ini"))
         Assert.Contains("[AveFolder]", ini)

@@ -41,7 +41,7 @@ Public Class ucCreateIconPackFromOtherSources
         ' This counts all rows, not checked ones, so a pack can be saved with no icons.
         If dgv01.RowCount > 0 Then
             If txtPackName.Text.Trim <> "" Then
-                If Not Transactions.IsPackExists(txtPackName.Text) Then
+                If Not Transactions.IsPackExists(txtPackName.Text.Trim) Then
 
                     With New SingleItem_Pack
                         .clmIsSvg = False

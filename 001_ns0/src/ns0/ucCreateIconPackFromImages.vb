@@ -37,7 +37,7 @@ Partial Class ucCreateIconPackFromImages
     Private Sub btnCreatePack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreatePack.Click
         If dgv01.RowCount > 0 Then
             If txtPackName.Text.Trim <> "" Then
-                If Transactions.IsPackExists(txtPackName.Text) = False Then
+                If Transactions.IsPackExists(txtPackName.Text.Trim) = False Then
                     With New SingleItem_Pack
                         .clmIsSvg = False
                         ' The logo and shell come from the first table row, whatever its check box

@@ -122,8 +122,8 @@ Public Class ucIconFactory
             With Canvas1.BaseCanvas.CurrgAnnotater
                 .Title = IO.Path.GetFileNameWithoutExtension(frm.ImagePath)
                 .KeepRatio = True
-                ' A library SVG stays a drawn layer, so Edit Shape can recolour it and a project
-                ' keeps its markup.
+                ' A library SVG stays a drawn layer with its markup and colours (SvgImage,
+                ' SvgColor), so a saved project keeps it as SVG.
                 If frm.SvgContent <> "" Then
                     .AnnotaterType = Annotater.ObjectModes.ModeReactDrawRotate
                     .SvgImage = frm.SvgContent

@@ -469,7 +469,7 @@ Public Class ucIconMerge
         If e.Button.Index = 0 Then
             ' The file dialog opens in the first selected folder when one is set. Choosing a file
             ' sets Text, which loads it through EditValueChanged.
-            If AppSettings.SelectedFolders IsNot Nothing AndAlso AppSettings.SelectedFolders.First.Trim() <> "" Then ofdImage.InitialDirectory = AppSettings.SelectedFolders.First
+            If AppSettings.SelectedFolders IsNot Nothing AndAlso AppSettings.SelectedFolders.Count > 0 AndAlso AppSettings.SelectedFolders.First.Trim() <> "" Then ofdImage.InitialDirectory = AppSettings.SelectedFolders.First
             If ofdImage.ShowDialog() = Windows.Forms.DialogResult.OK Then txtImage.Text = ofdImage.FileName
         ElseIf e.Button.Index = 1 Then
             If pbIconMerge.Image IsNot Nothing Then

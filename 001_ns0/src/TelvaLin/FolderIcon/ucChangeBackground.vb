@@ -14,10 +14,15 @@ Public Class ucChangeBackground
     Public Event ChangeBackground()
 
     ''' <summary>
-    ''' The folders to change, as frmMain hands them over. frmChangeBackground leaves it empty and
-    ''' gives the folders in AppSettings.SelectedFolders.
+    ''' The folders to change: in the main window, the folder its path bar shows (from the opening
+    ''' on, as the path bar changes). frmChangeBackground leaves it empty and gives the folders in
+    ''' AppSettings.SelectedFolders.
     ''' </summary>
     Public Property Paths As New List(Of String) With {.Capacity = 0}
+
+    Private Sub ucChangeBackground_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        If TypeOf ParentForm Is frmMain Then Paths = New List(Of String) From {CType(ParentForm, frmMain).ucSelectedPath.Path}
+    End Sub
 
     Private Sub btnOpen_Click(sender As Object, e As EventArgs) Handles btnOpen.Click
         pbImage.LoadImage()
