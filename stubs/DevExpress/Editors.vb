@@ -572,19 +572,23 @@ Namespace DevExpress.XtraEditors
             _Shown.Clear()
             For Each eb In _Buttons
                 If eb.Kind = ButtonPredefines.Combo OrElse Not eb.Visible Then Continue For
+                ' A framed button in the control colour, so that it shows even with a blank image.
                 Dim b As New Button With {.Cursor = Cursors.Default, .Enabled = eb.Enabled, .TabStop = False, .Tag = eb,
-                                          .FlatStyle = FlatStyle.Flat, .Padding = Padding.Empty, .Margin = Padding.Empty}
-                b.FlatAppearance.BorderSize = 0
+                                          .BackColor = SystemColors.Control, .Padding = Padding.Empty, .Margin = Padding.Empty}
+                Dim label As String = ""
                 If eb.Image IsNot Nothing Then
                     b.Image = eb.Image
                     If eb.Caption <> "" Then b.Text = eb.Caption : b.TextImageRelation = TextImageRelation.ImageBeforeText
                 ElseIf eb.Kind = ButtonPredefines.Clear Then
-                    b.Text = "×"
+                    label = "×"
                 ElseIf eb.Kind = ButtonPredefines.Search Then
                     b.Image = SearchGlyph()
                 Else
-                    b.Text = If(eb.Caption <> "", eb.Caption, "…")
+                    label = If(eb.Caption <> "", eb.Caption, "…")
                 End If
+                ' Mono leaves out the text of a button as low as the editor: a caption or glyph
+                ' without an image is drawn here, centred.
+                If label <> "" Then AddHandler b.Paint, Sub(s, e) TextRenderer.DrawText(e.Graphics, label, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
                 Dim target As EditorButton = eb
                 AddHandler b.Click, Sub() _Click(target)
                 _Shown.Add(b)

@@ -319,7 +319,10 @@ Namespace DevExpress.XtraLayout
             Dim w As Integer = If(asDesigned AndAlso item.TextSize.Width > 0, item.TextSize.Width, Math.Max(item.TextSize.Width, measured.Width))
             Dim h As Integer = If(asDesigned AndAlso item.TextSize.Height > 0, item.TextSize.Height, measured.Height)
             Dim d As Integer = item.TextToControlDistance
-            Select Case item.TextLocation
+            ' A caption the designer left no room for left of the control (the editor starts where
+            ' the caption would) goes above it.
+            Dim location As Locations = If(item.TextLocation <> Locations.Right AndAlso c.Left - d < If(item.TextSize.Width > 0, item.TextSize.Width, measured.Width), Locations.Top, item.TextLocation)
+            Select Case location
                 Case Locations.Top
                     Return New Rectangle(c.Left, Math.Max(0, c.Top - d - h + 2), Math.Max(w, c.Width), h)
                 Case Locations.Right
