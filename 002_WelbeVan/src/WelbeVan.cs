@@ -169,7 +169,7 @@ namespace WelbeVan
             if (MessageBox.Show(Message, "TelvaLin Folder Icon Pro", MessageBoxButtons.YesNo) != DialogResult.Yes) return;
             Process process = new Process();
             var startInfo = process.StartInfo;
-            startInfo.FileName = My.MyProject.Application.Info.DirectoryPath + @"\TelmeTo.exe";
+            startInfo.FileName = System.IO.Path.Combine(My.MyProject.Application.Info.DirectoryPath, "TelmeTo.exe");
             startInfo.WorkingDirectory = My.MyProject.Application.Info.DirectoryPath;
             // Asks Windows for elevation. This relies on the start going through the shell, which
             // is the default for Process on .NET Framework.

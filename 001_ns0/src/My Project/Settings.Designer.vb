@@ -87,6 +87,14 @@ Namespace My
                 Return CType(Me("OffersUrl"), String)
             End Get
         End Property
+
+        ''' <summary>The address frmUpdates opens to see that the machine is online before a download.</summary>
+        <Global.System.Configuration.ApplicationScopedSetting(), Global.System.Configuration.DefaultSettingValue("http://www.google.com")>
+        Public ReadOnly Property ConnectionCheckUrl As String
+            Get
+                Return CType(Me("ConnectionCheckUrl"), String)
+            End Get
+        End Property
     End Class
 
     ''' <summary>My.Settings.</summary>

@@ -24,12 +24,14 @@ Partial Class frmActivate
         Me.LayoutControl1 = New DevExpress.XtraLayout.LayoutControl()
         Me.btnActivate = New DevExpress.XtraEditors.SimpleButton()
         Me.btnCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnTrial = New DevExpress.XtraEditors.SimpleButton()
         Me.txtKey = New DevExpress.XtraEditors.ButtonEdit()
         Me.LayoutControlGroup1 = New DevExpress.XtraLayout.LayoutControlGroup()
         Me.LayoutControlItem1 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.EmptySpaceItem1 = New DevExpress.XtraLayout.EmptySpaceItem()
         Me.LayoutControlItem2 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.LayoutControlItem3 = New DevExpress.XtraLayout.LayoutControlItem()
+        Me.LayoutControlItem4 = New DevExpress.XtraLayout.LayoutControlItem()
         Me.msgEmpty = New TelvaLin.Message.Message()
         Me.msgRefused = New TelvaLin.Message.Message()
         CType(Me.LayoutControl1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -40,6 +42,7 @@ Partial Class frmActivate
         CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'LayoutControl1
@@ -47,6 +50,7 @@ Partial Class frmActivate
         Me.LayoutControl1.AllowCustomization = False
         Me.LayoutControl1.Controls.Add(Me.btnActivate)
         Me.LayoutControl1.Controls.Add(Me.btnCancel)
+        Me.LayoutControl1.Controls.Add(Me.btnTrial)
         Me.LayoutControl1.Controls.Add(Me.txtKey)
         Me.LayoutControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.LayoutControl1.Location = New System.Drawing.Point(0, 0)
@@ -78,6 +82,17 @@ Partial Class frmActivate
         Me.btnCancel.TabIndex = 2
         Me.btnCancel.Text = "Cancel"
         '
+        'btnTrial
+        '
+        Me.btnTrial.Image = Global.My.Resources.Resources.diploma_1_16px
+        Me.btnTrial.Location = New System.Drawing.Point(12, 47)
+        Me.btnTrial.MinimumSize = New System.Drawing.Size(90, 25)
+        Me.btnTrial.Name = "btnTrial"
+        Me.btnTrial.Size = New System.Drawing.Size(94, 25)
+        Me.btnTrial.StyleController = Me.LayoutControl1
+        Me.btnTrial.TabIndex = 3
+        Me.btnTrial.Text = "Trial"
+        '
         'txtKey
         '
         Me.txtKey.Location = New System.Drawing.Point(79, 12)
@@ -91,7 +106,7 @@ Partial Class frmActivate
         '
         Me.LayoutControlGroup1.EnableIndentsWithoutBorders = DevExpress.Utils.DefaultBoolean.[True]
         Me.LayoutControlGroup1.GroupBordersVisible = False
-        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.EmptySpaceItem1, Me.LayoutControlItem2, Me.LayoutControlItem3})
+        Me.LayoutControlGroup1.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {Me.LayoutControlItem1, Me.EmptySpaceItem1, Me.LayoutControlItem2, Me.LayoutControlItem3, Me.LayoutControlItem4})
         Me.LayoutControlGroup1.Location = New System.Drawing.Point(0, 0)
         Me.LayoutControlGroup1.Name = "LayoutControlGroup1"
         Me.LayoutControlGroup1.Size = New System.Drawing.Size(407, 84)
@@ -109,9 +124,9 @@ Partial Class frmActivate
         'EmptySpaceItem1
         '
         Me.EmptySpaceItem1.AllowHotTrack = False
-        Me.EmptySpaceItem1.Location = New System.Drawing.Point(0, 35)
+        Me.EmptySpaceItem1.Location = New System.Drawing.Point(98, 35)
         Me.EmptySpaceItem1.Name = "EmptySpaceItem1"
-        Me.EmptySpaceItem1.Size = New System.Drawing.Size(190, 29)
+        Me.EmptySpaceItem1.Size = New System.Drawing.Size(92, 29)
         Me.EmptySpaceItem1.TextSize = New System.Drawing.Size(0, 0)
         '
         'LayoutControlItem2
@@ -131,6 +146,15 @@ Partial Class frmActivate
         Me.LayoutControlItem3.Size = New System.Drawing.Size(99, 29)
         Me.LayoutControlItem3.TextSize = New System.Drawing.Size(0, 0)
         Me.LayoutControlItem3.TextVisible = False
+        '
+        'LayoutControlItem4
+        '
+        Me.LayoutControlItem4.Control = Me.btnTrial
+        Me.LayoutControlItem4.Location = New System.Drawing.Point(0, 35)
+        Me.LayoutControlItem4.Name = "LayoutControlItem4"
+        Me.LayoutControlItem4.Size = New System.Drawing.Size(98, 29)
+        Me.LayoutControlItem4.TextSize = New System.Drawing.Size(0, 0)
+        Me.LayoutControlItem4.TextVisible = False
         '
         'msgEmpty
         '
@@ -174,6 +198,7 @@ Partial Class frmActivate
         CType(Me.EmptySpaceItem1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.LayoutControlItem3, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LayoutControlItem4, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub
@@ -183,10 +208,12 @@ Partial Class frmActivate
     Friend WithEvents txtKey As DevExpress.XtraEditors.ButtonEdit
     Friend WithEvents btnActivate As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents btnCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnTrial As DevExpress.XtraEditors.SimpleButton
     Friend WithEvents LayoutControlItem1 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents EmptySpaceItem1 As DevExpress.XtraLayout.EmptySpaceItem
     Friend WithEvents LayoutControlItem2 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents LayoutControlItem3 As DevExpress.XtraLayout.LayoutControlItem
+    Friend WithEvents LayoutControlItem4 As DevExpress.XtraLayout.LayoutControlItem
     Friend WithEvents msgEmpty As TelvaLin.Message.Message
     Friend WithEvents msgRefused As TelvaLin.Message.Message
 End Class

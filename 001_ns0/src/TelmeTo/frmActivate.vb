@@ -1,7 +1,8 @@
 Namespace TelmeTo
 ''' <summary>
 ''' The activation dialog (LicenseFront.ShowMessage): asks for a licence key and hands it to the
-''' licence library, which accepts or refuses it. An accepted key closes the form with OK.
+''' licence library, which accepts or refuses it. An accepted key closes the form with OK. Trial
+''' opens the trial entry (frmTrial).
 ''' </summary>
 Public Class frmActivate
 
@@ -25,6 +26,12 @@ Public Class frmActivate
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
+    End Sub
+
+    Private Sub btnTrial_Click(sender As Object, e As EventArgs) Handles btnTrial.Click
+        Using frm As New frmTrial
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub txtKey_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles txtKey.ButtonClick

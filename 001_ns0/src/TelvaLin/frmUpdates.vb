@@ -32,7 +32,7 @@ Public Class frmUpdates
     Public Function CheckForInternetConnection() As Boolean
         Try
             Using client = New System.Net.WebClient()
-                Using stream = client.OpenRead("http://www.google.com")
+                Using stream = client.OpenRead(My.Settings.ConnectionCheckUrl)
                     Return True
                 End Using
             End Using
