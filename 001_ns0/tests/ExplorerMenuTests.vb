@@ -79,26 +79,24 @@ Public Class ExplorerMenuTests
 
     <Fact>
     Public Sub RandomChange_GivesBothFoldersAnIconOfTheChosenPack()
-        Dim packName As String = "Random " & Guid.NewGuid.ToString("N")
-        Dim packID As Integer = AddTemplatePack(packName)
         Dim a As String = NewFolder(), b As String = NewFolder()
-        Try
-            Using f As New frmRandomChange
-                f.Paths = New List(Of String) From {a, b}
-                f.Show()
-                Focus(View(f, "gc00"), "ID", packID.ToString)
-                Click(f, "btnOK")
-            End Using
+        Using f As New frmRandomChange
+            f.Paths = New List(Of String) From {a, b}
+            f.Show()
+            Focus(View(f, "gc00"), "clmPackName", ShippedTemplates)
+            Click(f, "btnOK")
+        End Using
 
-            For Each folder In {a, b}
-                Dim ini As String() = File.ReadAllLines(IO.Path.Combine(folder, "desktop.ini"))
-                Dim iconName As String = ini.First(Function(l) l.StartsWith("IconResource=")).Substring(13).Replace(",0", "")
-                Assert.True(File.Exists(IO.Path.Combine(folder, iconName)))
-                Assert.Contains("Pack=" & packName, ini)
-                Assert.Matches("^Code_1=#[0-9A-F]{6}$", ini.First(Function(l) l.StartsWith("Code_1=")))
-            Next
-        Finally
-            DeletePack(packID)
-        End Try
+        Dim colours As New List(Of String)
+        For Each folder In {a, b}
+            Dim ini As String() = File.ReadAllLines(IO.Path.Combine(folder, "desktop.ini"))
+            Dim iconName As String = ini.First(Function(l) l.StartsWith("IconResource=")).Substring(13).Replace(",0", "")
+            Assert.True(File.Exists(IO.Path.Combine(folder, iconName)))
+            Assert.Contains("Pack=" & ShippedTemplates, ini)
+            colours.Add(ini.First(Function(l) l.StartsWith("Code_1=")))
+            Assert.Matches("^Code_1=#[0-9A-F]{6}$", colours.Last)
+        Next
+        ' Each folder gets its own random colour.
+        Assert.NotEqual(colours(0), colours(1))
     End Sub
 End Class

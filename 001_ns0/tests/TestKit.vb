@@ -170,30 +170,10 @@ Friend Module TestKit
     End Function
 
     ''' <summary>
-    ''' The folder template pack that ships in db_Icons.sql; its first template is drawn where the
+    ''' A folder template pack that ships in db_Icons.sql; its one template is drawn where the
     ''' tests look, in the template colour.
     ''' </summary>
-    Friend Const ShippedTemplates As String = "Folder Templates"
-
-    Friend Const BackSvg As String = "<svg xmlns=""http://www.w3.org/2000/svg"" width=""512"" height=""512"" viewBox=""0 0 512 512""><path d=""M32 88 H200 L236 124 H480 V440 H32 Z"" fill=""#F6DC6F""/></svg>"
-    Friend Const FrontSvg As String = "<svg xmlns=""http://www.w3.org/2000/svg"" width=""512"" height=""512"" viewBox=""0 0 512 512""><rect x=""32"" y=""176"" width=""448"" height=""272"" fill=""#F6DC6F""/></svg>"
-
-    ''' <summary>
-    ''' A folder template: an SVG pack flagged as template with one icon, its back (clmNormal and
-    ''' Layer_1) and front (Layer_3) in the template yellow #F6DC6F, which is the colour variable.
-    ''' Returns the pack's ID.
-    ''' </summary>
-    Friend Function AddTemplatePack(name As String) As Integer
-        Dim pack As New SingleItem_Pack With {.clmPackName = name, .clmIsSvg = True, .clmTemplate = True, .clmSerial = "", .clmColor = "246;220;111",
-                                              .clmLogo = Square(Color.Gray, 128).ToByte(), .clmShell = Square(Color.Gray, 16).ToByte()}
-        pack.Save()
-        Dim id As Integer = Transactions.GetPackID(name)
-        Dim icon As New SingleItem_IconDetails With {.clmPackID = id, .clmTitle = "Folder", .clmLayer_1 = BackSvg, .clmLayer_3 = FrontSvg,
-                                                     .clmNormal = BackSvg, .clmNormalVariables = "#F6DC6F", .clmColor = "246;220;111",
-                                                     .clmDefaultBackColor = "246;220;111"}
-        icon.Save()
-        Return id
-    End Function
+    Friend Const ShippedTemplates As String = "Classic"
 
     Friend Sub DeletePack(packID As Integer)
         Transactions.tblIconDetails_DeleteBatch(packID)

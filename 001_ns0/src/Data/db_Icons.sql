@@ -131,13 +131,17 @@ VALUES (1, 'Default',
     '52;152;219' || char(13, 10) || '155;89;182' || char(13, 10) || '149;165;166',
     X'89504E470D0A1A0A0000000D494844520000006A000000100806000000FE98EA300000006F4944415478DAEDD1310D80401044D155444589040CA082208684841A24A00207477F0EAE1D1A56C154247F92DF4EF3A23DB39CE25B1D0739E54F772F72CA9F7E2B72CA9F7DBAE4943FEB71CA2980020A28A080020A28A080020A28A080020A28A080020A28A080020A28A0FE09F502A21346F195FABEC80000000049454E44AE426082');
 
--- Pack 2 is the folder template pack the template tools (Any Color, Texture, Merge Icon, Icon
--- Factory) list: an SVG pack flagged as template, with a blank logo. Its templates are drawn in the
--- template yellow #F6DC6F, the colour variable a tool replaces: the back (Layer_1, shaded darker)
--- behind the front (Layer_3), and both together as the normal view. clmImage stays NULL, which
--- Merge Icon takes for a template.
+-- Packs 2 and 3 are the folder templates the template tools (Any Color, Texture, Merge Icon, Icon
+-- Factory) and Random Color list: SVG packs flagged as template, with a blank logo, one template
+-- each, since the tools paint a pack's first template and Random Color offers only packs of one.
+-- A template is drawn in the template yellow #F6DC6F, the colour variable a tool replaces: the
+-- back (Layer_1, shaded darker) behind the front (Layer_3), and both together as the normal view.
+-- clmImage stays NULL, which Merge Icon takes for a template.
 INSERT INTO tblPacks (ID, clmPackName, clmLogo, clmShell, clmIsSvg, clmSerial, clmTemplate, clmColor)
-SELECT 2, 'Folder Templates', clmLogo, clmShell, 1, '', 1, '246;220;111' FROM tblPacks WHERE ID = 1;
+SELECT 2, 'Classic', clmLogo, clmShell, 1, '', 1, '246;220;111' FROM tblPacks WHERE ID = 1;
+
+INSERT INTO tblPacks (ID, clmPackName, clmLogo, clmShell, clmIsSvg, clmSerial, clmTemplate, clmColor)
+SELECT 3, 'Rounded', clmLogo, clmShell, 1, '', 1, '246;220;111' FROM tblPacks WHERE ID = 1;
 
 INSERT INTO tblIconDetails (clmPackID, clmTitle, clmLayer_1, clmLayer_3, clmNormal, clmNormalVariables, clmColor, clmDefaultBackColor)
 VALUES (2, 'Classic',
@@ -147,7 +151,7 @@ VALUES (2, 'Classic',
     '#F6DC6F', '246;220;111', '246;220;111');
 
 INSERT INTO tblIconDetails (clmPackID, clmTitle, clmLayer_1, clmLayer_3, clmNormal, clmNormalVariables, clmColor, clmDefaultBackColor)
-VALUES (2, 'Rounded',
+VALUES (3, 'Rounded',
     '<svg xmlns="http://www.w3.org/2000/svg" width="512" height="512" viewBox="0 0 512 512"><path d="M56 96 H192 Q204 96 212 104 L236 128 H456 Q480 128 480 152 V416 Q480 440 456 440 H56 Q32 440 32 416 V120 Q32 96 56 96 Z" fill="#F6DC6F"/><path d="M56 96 H192 Q204 96 212 104 L236 128 H456 Q480 128 480 152 V416 Q480 440 456 440 H56 Q32 440 32 416 V120 Q32 96 56 96 Z" fill="#000000" fill-opacity="0.2"/></svg>',
     '<svg xmlns="http://www.w3.org/2000/svg" width="512" height="512" viewBox="0 0 512 512"><path d="M56 184 H456 Q480 184 480 208 V416 Q480 440 456 440 H56 Q32 440 32 416 V208 Q32 184 56 184 Z" fill="#F6DC6F"/></svg>',
     '<svg xmlns="http://www.w3.org/2000/svg" width="512" height="512" viewBox="0 0 512 512"><path d="M56 96 H192 Q204 96 212 104 L236 128 H456 Q480 128 480 152 V416 Q480 440 456 440 H56 Q32 440 32 416 V120 Q32 96 56 96 Z" fill="#F6DC6F"/><path d="M56 96 H192 Q204 96 212 104 L236 128 H456 Q480 128 480 152 V416 Q480 440 456 440 H56 Q32 440 32 416 V120 Q32 96 56 96 Z" fill="#000000" fill-opacity="0.2"/><path d="M56 184 H456 Q480 184 480 208 V416 Q480 440 456 440 H56 Q32 440 32 416 V208 Q32 184 56 184 Z" fill="#F6DC6F"/></svg>',
