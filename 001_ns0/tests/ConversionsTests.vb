@@ -34,4 +34,11 @@ Public Class ConversionsTests
         Assert.Equal(New Integer() {16, 24, 32, 48, 64, 128, 256}, heights)
     End Sub
 
+    <Fact>
+    Public Sub AlignImageForIcon_WithASize_GivesThatSize_ForWideAndTallImages()
+        For Each img In {New Bitmap(300, 150), New Bitmap(150, 300)}
+            Assert.Equal(New Size(32, 32), Conversions.AlignImageForIcon(img, New Size(32, 32)).Size)
+        Next
+    End Sub
+
 End Class

@@ -26,7 +26,14 @@ Public Class ExplorerMenuTests
     ''' The example's steps: hand the paths in, ask CanShowMenu, get the menu and click its item.
     ''' </summary>
     Private Shared Function ClickMenu(ParamArray paths As String()) As Boolean
-        Dim extension As New WelbeVan.WelbeVan With {.SelectedItemPaths = paths}
+        Return ClickMenu(New WelbeVan.WelbeVan, paths)
+    End Function
+
+    ''' <summary>
+    ''' The same steps on an extension Explorer keeps from an earlier right-click.
+    ''' </summary>
+    Private Shared Function ClickMenu(extension As WelbeVan.WelbeVan, paths As String()) As Boolean
+        extension.SelectedItemPaths = paths
         If Not extension.QueryCanShowMenu() Then Return False
         CType(extension.QueryCreateMenu().Items(0), ToolStripMenuItem).PerformClick()
         Return True
@@ -39,7 +46,10 @@ Public Class ExplorerMenuTests
         File.Delete(CommandFile)
         Using running As Process = StartProcessNamedTelmeTo()
             Try
-                Assert.True(ClickMenu(a, b))
+                ' A right-click on another folder first: the file names only this selection.
+                Dim extension As New WelbeVan.WelbeVan
+                Assert.True(ClickMenu(extension, {NewFolder()}))
+                Assert.True(ClickMenu(extension, {a, b}))
             Finally
                 running.Kill()
             End Try

@@ -169,18 +169,20 @@ Public Class PackPanelsTests
     End Sub
 
     <Fact>
-    Public Sub CreatePackFromImages_ThreePngs_AddsThePackWithThreeIcons()
+    Public Sub CreatePackFromImages_ThreePngs_AddsThePackWithTheTickedIcons()
         Dim packName As String = UniqueName("Circles")
         Dim panel As Control = NewImagesPanel()
         Using Host(panel)
             LoadFiles(panel, {MakePng("red.png", Color.Red), MakePng("green.png", Color.Green), MakePng("blue.png", Color.Blue)})
             Assert.Equal(3, View(panel, "dgv00").RowCount)
+            Click(panel, "btnSelectAll")
+            View(panel, "dgv00").SetRowCellValue(1, "clmState", False)
 
             Find(Of TextBox)(panel, "txtPackName").Text = packName
             Dim seen = ClickAnswering(panel, "btnCreatePack", Reply("Operation Done", DialogResult.OK))
 
             Assert.Single(seen)
-            Assert.Equal({"red", "green", "blue"}, IconTitles(packName))
+            Assert.Equal({"red", "blue"}, IconTitles(packName))
             Dim icon As Byte() = Query("Select d.clmIcon From tblIconDetails d Join tblPacks p On p.ID = d.clmPackID Where p.clmPackName = @p0", packName).Rows(0)(0)
             Assert.Equal(New Byte() {0, 0, 1, 0}, icon.Take(4).ToArray)
             Assert.Equal(0, View(panel, "dgv00").RowCount)
@@ -194,6 +196,9 @@ Public Class PackPanelsTests
             LoadFiles(panel, {MakePng("red.png", Color.Red)})
             Dim packs As Integer = Query("Select ID From tblPacks").Rows.Count
 
+            Find(Of TextBox)(panel, "txtPackName").Text = UniqueName("Nothing Ticked")
+            Assert.Contains("no icon", ClickAnswering(panel, "btnCreatePack", Reply("No Icon Found", DialogResult.OK)).Single)
+            Click(panel, "btnSelectAll")
             Find(Of TextBox)(panel, "txtPackName").Text = "   "
             Assert.Contains("please anter a name", ClickAnswering(panel, "btnCreatePack", Reply("No Name", DialogResult.OK)).Single)
             ' The name is taken as it is saved, trimmed.
@@ -214,6 +219,7 @@ Public Class PackPanelsTests
             LoadFiles(panel, {MakeIco("tool.ico", Color.Orange), MakeDll("purple.dll", MakeIco("purple.ico", Color.Purple))})
             Assert.Equal(2, View(panel, "dgv00").RowCount)
 
+            Click(panel, "btnSelectAll")
             Find(Of TextBox)(panel, "txtPackName").Text = packName
             ClickAnswering(panel, "btnCreatePack", Reply("Operation Done", DialogResult.OK))
 
@@ -241,6 +247,13 @@ Public Class PackPanelsTests
                 Assert.Equal(16, img.Width)
                 Assert.Equal(Color.Purple.ToArgb, CType(img, Bitmap).GetPixel(8, 8).ToArgb)
             End Using
+
+            ' The name is taken as it is saved, trimmed.
+            LoadFiles(panel, {MakeIco("tool.ico", Color.Orange)})
+            Click(panel, "btnSelectAll")
+            Find(Of TextBox)(panel, "txtPackName").Text = packName & " "
+            ClickAnswering(panel, "btnCreatePack", Reply("Duplicate Name", DialogResult.OK))
+            Assert.Equal(1, Query("Select ID From tblPacks Where clmPackName = @p0", packName).Rows.Count)
         End Using
     End Sub
 
@@ -254,6 +267,7 @@ Public Class PackPanelsTests
         Dim panel As Control = NewImagesPanel()
         Using Host(panel)
             LoadFiles(panel, {MakePng("red.png", Color.Red), MakePng("green.png", Color.Green), MakePng("blue.png", Color.Blue)})
+            Click(panel, "btnSelectAll")
             Find(Of TextBox)(panel, "txtPackName").Text = packName
             ClickAnswering(panel, "btnCreatePack", Reply("Operation Done", DialogResult.OK))
         End Using
@@ -292,6 +306,9 @@ Public Class PackPanelsTests
         Using Host(panel)
             Dim packs = View(panel, "gc00")
             ClickItem(packs, "clmPackName", packName)
+            ' With no icon focused, nothing is asked and nothing goes.
+            View(panel, "gc01").FocusedRowHandle = -1
+            Assert.Empty(ClickAnswering(panel, "btnDeleteIcon"))
             Focus(View(panel, "gc01"), "clmText", "green")
 
             Dim seen = ClickAnswering(panel, "btnDeleteIcon", Reply("Delete Icon", DialogResult.Yes))
@@ -465,26 +482,35 @@ Public Class PackPanelsTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub IconMergeLibrary_AddPlainFimPack_InstallsItsIcons()
-        Dim packName As String = UniqueName("Overlays")
+    ''' <summary>
+    ''' A plain .fim_pack with an icon per colour; allowMerge holds each icon's clmAllowMerge.
+    ''' </summary>
+    Private Shared Function MakeFimPack(packName As String, colors As Color(), allowMerge As Object()) As String
         Dim file As String = NewFile(packName & ".fim_pack")
         Using cnn As New SQLiteConnection("Data Source=" & file & ";Version=3")
             cnn.Open()
             Using cmd As New SQLiteCommand("CREATE TABLE tblIconMerge (ID INTEGER PRIMARY KEY AUTOINCREMENT, clmPack TEXT, clmImage BLOB, clmTitle TEXT, clmSvg TEXT, clmSerial TEXT, clmData TEXT, clmAllowMerge BOOLEAN)", cnn)
                 cmd.ExecuteNonQuery()
             End Using
-            For Each c In {Color.Green, Color.Blue}
-                Dim png As Byte() = IO.File.ReadAllBytes(MakePng(c.Name & ".png", c))
-                Using cmd As New SQLiteCommand("INSERT INTO tblIconMerge (clmPack, clmImage, clmTitle, clmSvg, clmSerial, clmData, clmAllowMerge) VALUES (@pack, @image, @title, @svg, '', '', 1)", cnn)
+            For i As Integer = 0 To colors.Length - 1
+                Dim png As Byte() = IO.File.ReadAllBytes(MakePng(colors(i).Name & ".png", colors(i)))
+                Using cmd As New SQLiteCommand("INSERT INTO tblIconMerge (clmPack, clmImage, clmTitle, clmSvg, clmSerial, clmData, clmAllowMerge) VALUES (@pack, @image, @title, @svg, '', '', @allow)", cnn)
                     cmd.Parameters.AddWithValue("@pack", packName)
                     cmd.Parameters.AddWithValue("@image", png)
-                    cmd.Parameters.AddWithValue("@title", c.Name)
+                    cmd.Parameters.AddWithValue("@title", colors(i).Name)
                     cmd.Parameters.AddWithValue("@svg", Convert.ToBase64String(png))
+                    cmd.Parameters.AddWithValue("@allow", allowMerge(i))
                     cmd.ExecuteNonQuery()
                 End Using
             Next
         End Using
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub IconMergeLibrary_AddPlainFimPack_InstallsItsIcons()
+        Dim packName As String = UniqueName("Overlays")
+        Dim file As String = MakeFimPack(packName, {Color.Green, Color.Blue}, {1, 1})
         Dim panel As New TelvaLinFolderIcon.ucIconMergeLibrary
         Using Host(panel)
             ClickAnswering(panel, "btnAdd", ChooseFile(file), Reply("Icon Merge", DialogResult.OK))
@@ -494,6 +520,23 @@ Public Class PackPanelsTests
             Assert.Equal({"Green", "Blue"}, rows.Cast(Of DataRow).Select(Function(r) r("clmTitle").ToString).ToArray)
             Assert.True(CBool(rows(0)("clmAllowMerge")))
             Transactions.tblIconMerge_BatchDelete(packName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub IconMergeLibrary_APackFileFailingHalfway_AddsNothing_AndTheNextPackIsSaved()
+        Dim broken As String = UniqueName("Broken")
+        Dim good As String = UniqueName("Good")
+        Dim panel As New TelvaLinFolderIcon.ucIconMergeLibrary
+        Using Host(panel)
+            ' The second icon has no clmAllowMerge, so its save fails after the first was saved.
+            Assert.Equal({"MessageBox"}, ClickAnswering(panel, "btnAdd", ChooseFile(MakeFimPack(broken, {Color.Green, Color.Blue}, {1, DBNull.Value})), ReplyMessageBox()))
+            Assert.Equal(0, Query("Select ID From tblIconMerge Where clmPack = @p0", broken).Rows.Count)
+
+            ' No transaction is left open on the shared connection: the next pack is committed.
+            ClickAnswering(panel, "btnAdd", ChooseFile(MakeFimPack(good, {Color.Red}, {1})), Reply("Icon Merge", DialogResult.OK))
+            Assert.Equal(1, Query("Select ID From tblIconMerge Where clmPack = @p0", good).Rows.Count)
+            Transactions.tblIconMerge_BatchDelete(good)
         End Using
     End Sub
 
@@ -548,6 +591,8 @@ Public Class PackPanelsTests
         Using Host(panel)
             ClickAnswering(panel, "btnImport",
                            OnForm(Of ns0.frmAddProject)(Sub(frm)
+                                                            ' OK before a file is chosen does nothing.
+                                                            Click(frm, "btnOK")
                                                             Find(Of DevExpress.XtraEditors.ButtonEdit)(frm, "txtPath").Controls.OfType(Of Button).First.PerformClick()
                                                             Click(frm, "btnOK")
                                                         End Sub),
@@ -559,6 +604,11 @@ Public Class PackPanelsTests
 
             Focus(View(panel, "dgv00"), "clmTitle", title)
             ClickAnswering(panel, "btnExport", ChooseFile(archive), ReplyMessageBox())
+            Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(archive)
+                Assert.EndsWith(".fip_project", zip.EntryFileNames.Single)
+            End Using
+            ' Exporting again over that file replaces the archive.
+            ClickAnswering(panel, "btnExport", ChooseFile(archive), ReplyMessageBox(), ReplyMessageBox())
             Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(archive)
                 Assert.EndsWith(".fip_project", zip.EntryFileNames.Single)
             End Using

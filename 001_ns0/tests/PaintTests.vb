@@ -1,3 +1,4 @@
+Imports System.Data
 Imports System.Reflection
 Imports System.Windows.Forms
 
@@ -98,6 +99,42 @@ Public Class IconFactoryTests
             ' is 246;220;111 there).
             Dim c As Color = img.GetPixel(24, 24)
             Assert.True(c.R > 200 AndAlso c.G < 190, "no overlay: " & c.ToString)
+
+            ' On the browse tab, another colour keeps the browsed image on the overlay.
+            Dim tabs = CType(GetType(ns0.ucIconMerge).GetProperty("tpMergeSource", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(uc), DevExpress.XtraLayout.TabbedControlGroup)
+            tabs.SelectedTabPageIndex = 1
+            Dim browsed As Bitmap = Square(Color.Blue, 64)
+            Find(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbIconMerge").Image = browsed
+            Find(Of TelmeTo.ucColorSettings)(uc, "cpcColor").SelectedColor = Color.Green
+            Assert.Same(browsed, canvas.gAnnotates.Single(Function(a) Not a.Locked).BackgroundImage)
+        End Using
+    End Sub
+
+    ''' <summary>Calls one of frmCrop's mouse handlers, as a press, move or release on pbImage does.</summary>
+    Private Shared Sub Mouse(frm As Form, handler As String, x As Integer, y As Integer)
+        GetType(TelvaLin.GridView.Win.UI.frmCrop).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {Nothing, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub Crop_AShortClickEndsTheDrag_AndCropTakesTheDraggedPixelsOnce()
+        ' Twice the picture box (810 x 535), so it is shown at half size.
+        Using frm As New TelvaLin.GridView.Win.UI.frmCrop With {.BaseImage = New Bitmap(Square(Color.Red, 1620), 1620, 1070)}
+            frm.Show()
+            Mouse(frm, "pbImage_MouseDown", 100, 100)
+            Mouse(frm, "pbImage_MouseMove", 110, 110)
+            Mouse(frm, "pbImage_MouseUp", 110, 110)
+            Assert.False(frm._MouseDown)
+
+            Mouse(frm, "pbImage_MouseDown", 100, 100)
+            Mouse(frm, "pbImage_MouseMove", 300, 300)
+            Mouse(frm, "pbImage_MouseUp", 300, 300)
+            Click(frm, "btnCrop")
+            Dim cropped As Image = frm.CroppedImaged
+            Assert.Equal(New Size(400, 400), cropped.Size)
+
+            ' Without a new selection, a second crop crops nothing.
+            ClickAnswering(frm, "btnCrop", Reply("Crop Area", DialogResult.OK))
+            Assert.Same(cropped, frm.CroppedImaged)
         End Using
     End Sub
 
@@ -126,6 +163,11 @@ Public Class IconFactoryTests
                                                                                                    Find(Of TextBox)(dlg, "txtProjectName").Text = title
                                                                                                    Click(dlg, "btnApply")
                                                                                                End Sub))
+            ' The stored project reads back with its layers and colour.
+            Dim row As DataRow = Query("Select ID, clmColor From tblProject Where clmTitle = @p0", title).Rows(0)
+            Dim stored As New TelvaLin.SingleItem_Project(CInt(row("ID")))
+            Assert.Equal(3, stored.Annotates.Count)
+            Assert.Equal(row("clmColor").ToString, stored.clmColor)
 
             ' Another design in between.
             canvas.gAnnotates = New List(Of TelvaLin.Paint.Annotater)

@@ -201,6 +201,12 @@ Public Class SettingsTests
                 Assert.Equal(table.Colors.Last(), frm.SelectedColor)
                 Assert.Equal({table.Colors.Last()}, picked.ToArray)
             End Using
+            ' The next opening restores the palette picked last.
+            Using frm As New TelmeTo.frmColorPalettes With {.ShowInTaskbar = False}
+                frm.Show()
+                Dim item = Find(Of DevExpress.XtraEditors.ImageComboBoxEdit)(frm, "cbPalettes").SelectedItem
+                Assert.Equal(id, CInt(CType(item, DevExpress.XtraEditors.Controls.ImageComboBoxItem).Value))
+            End Using
         Finally
             Call New SingleItem_Colors(id).Delete()
         End Try
@@ -210,6 +216,9 @@ Public Class SettingsTests
     <Fact>
     Public Sub ChangeBackground_InTheMainWindow_WritesTheAveFolderSection_IntoThePathBarsFolder()
         Dim folder As String = NewFolder()
+        ' A desktop.ini that is there already keeps its attributes.
+        File.WriteAllText(IO.Path.Combine(folder, "desktop.ini"), "[.ShellClassInfo]" & vbCrLf)
+        File.SetAttributes(IO.Path.Combine(folder, "desktop.ini"), FileAttributes.ReadOnly)
         Dim main As frmMain = Start()
         Try
             Find(Of ucPath)(main, "ucSelectedPath").Path = folder
@@ -228,6 +237,7 @@ Public Class SettingsTests
             [Stop](main)
         End Try
 
+        Assert.True(File.GetAttributes(IO.Path.Combine(folder, "desktop.ini")).HasFlag(FileAttributes.ReadOnly))
         Dim ini As String() = File.ReadAllLines(IO.Path.Combine(folder, "desktop.ini"))
         Assert.Contains("[AveFolder]", ini)
         Assert.Contains("Recursive=0", ini)

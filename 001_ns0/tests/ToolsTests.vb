@@ -106,6 +106,33 @@ Public Class ToolsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The preview of a folder holding files (GetSvgDetails.Paint_AutomaticThumbnail, as Any Color
+    ''' shows it) of a template with foreground art (Layer_2) and no preview corners (clmThumb_*).
+    ''' </summary>
+    <Fact>
+    Public Sub FolderPreview_OfAFolderWithFiles_DrawsTheTemplatesForegroundArt()
+        Dim blank As String = "<svg xmlns=""http://www.w3.org/2000/svg"" width=""512"" height=""512""/>"
+        Dim name As String = "Art " & Guid.NewGuid.ToString("N")
+        Call New SingleItem_Pack With {.clmPackName = name, .clmLogo = Square(Color.Red, 16).ToByte, .clmShell = Square(Color.Red, 16).ToByte, .clmIsSvg = True, .clmSerial = "", .clmTemplate = True, .clmColor = "246;220;111"}.Save()
+        Dim packID As Integer = Transactions.GetPackID(name)
+        Call New SingleItem_IconDetails With {.clmPackID = packID, .clmTitle = name, .clmLayer_1 = blank, .clmLayer_3 = blank, .clmNormal = blank, .clmLayer_2 = Square(Color.Red, 512).ToByte}.Save()
+        Dim one As String = NewFolder(), two As String = NewFolder()
+        For Each file In {IO.Path.Combine(one, "a.txt"), IO.Path.Combine(two, "a.txt"), IO.Path.Combine(two, "b.txt")}
+            IO.File.WriteAllText(file, "a")
+        Next
+        Try
+            Dim template As New GetSvgDetails(packID)
+            For Each preview In {template.Paint_AutomaticThumbnail(one, Color.Blue), template.Paint_AutomaticThumbnail(two, Color.Blue),
+                                 template.Paint_AutomaticThumbnail(one, Color.Blue, Color.Green), template.Paint_AutomaticThumbnail(two, Color.Blue, Color.Green),
+                                 template.Paint_Thumbnail(one, one, one, Color.Blue)}
+                Assert.Equal(Color.Red.ToArgb, CType(preview, Bitmap).GetPixel(256, 256).ToArgb)
+            Next
+        Finally
+            DeletePack(packID)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Texture_Apply_GivesTheTemplateFilledWithTheOpenedImage()
         Dim folder As String = NewFolder()

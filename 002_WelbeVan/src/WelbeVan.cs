@@ -87,7 +87,8 @@ namespace WelbeVan
             // stored value.
             MousePos = Control.MousePosition;
             int Count1 = base.SelectedItemPaths.Count() - 1;
-            // Paths already in the list are not added a second time.
+            // The list is rebuilt from this selection; a path is not added a second time.
+            _List.Clear();
             for (int i = 0; i <= Count1; ++i)
             {
                 if (!_List.Contains(base.SelectedItemPaths.ElementAtOrDefault(i)))
@@ -177,6 +178,7 @@ namespace WelbeVan
             // Clears only the local alias; process.StartInfo keeps the settings above.
             startInfo = null;
             process.Start();
+            process.Dispose();
         }
 
         public void _OpenMenu(object sender, EventArgs e)

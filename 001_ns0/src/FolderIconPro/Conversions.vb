@@ -87,8 +87,7 @@ Public Module Conversions
         ' Draws at exactly _size regardless of the artwork's ratio. Exceptions propagate, unlike
         ' in the Integer overload.
         Dim svgDocument As Svg.SvgDocument = Svg.SvgDocument.FromSvg(Of Svg.SvgDocument)(_Svg)
-        Dim bitAux As New Bitmap(_size.Width, _size.Height)
-        bitAux = svgDocument.Draw(_size.Width, _size.Height)
+        Dim bitAux As Bitmap = svgDocument.Draw(_size.Width, _size.Height)
 
         Return bitAux
 
@@ -155,6 +154,7 @@ Public Module Conversions
 
             'draw our picture on the square
             svgGA.DrawImage(_SvgFile, New RectangleF(width_result, 0, _SvgFile.Width, _SvgFile.Height), New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height), GraphicsUnit.Pixel)
+            svgGA.Dispose()
 
             'overwriting our original _SvgFile Image with our aux Image.
             _SvgFile = aux
@@ -171,6 +171,7 @@ Public Module Conversions
 
             'draw our picture on the square
             svgGA.DrawImage(_SvgFile, New RectangleF(0, height_result, _SvgFile.Width, _SvgFile.Height), New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height), GraphicsUnit.Pixel)
+            svgGA.Dispose()
 
             'overwriting our original _SvgFile Image with our aux Image.
             _SvgFile = aux
@@ -198,6 +199,9 @@ Public Module Conversions
             _SvgFile = aux
             aux = New Bitmap(_size.Width, _size.Height)
             svgGA = Graphics.FromImage(aux)
+            svgGA.DrawImage(_SvgFile, 0, 0, _size.Width, _size.Height)
+            _SvgFile.Dispose()
+            _SvgFile = aux
 
         ElseIf _SvgFile.Width > _SvgFile.Height Then
 
@@ -209,6 +213,11 @@ Public Module Conversions
             'draw our picture on the square
             svgGA.DrawImage(_SvgFile, New RectangleF(0, height_result, _SvgFile.Width, _SvgFile.Height), New RectangleF(0, 0, _SvgFile.Width, _SvgFile.Height), GraphicsUnit.Pixel)
             'overwriting our original _SvgFile Image with our aux Image.
+            _SvgFile = aux
+            aux = New Bitmap(_size.Width, _size.Height)
+            svgGA = Graphics.FromImage(aux)
+            svgGA.DrawImage(_SvgFile, 0, 0, _size.Width, _size.Height)
+            _SvgFile.Dispose()
             _SvgFile = aux
 
         End If
@@ -234,13 +243,13 @@ Public Module Conversions
         Dim png256 As Image = ConvertSvgPng(_SvgFile, New Size(256, 256))
 
         If _Align Then
-            AlignImageForIcon(png16)
-            AlignImageForIcon(png24)
-            AlignImageForIcon(png32)
-            AlignImageForIcon(png48)
-            AlignImageForIcon(png64)
-            AlignImageForIcon(png128)
-            AlignImageForIcon(png256)
+            png16 = AlignImageForIcon(png16)
+            png24 = AlignImageForIcon(png24)
+            png32 = AlignImageForIcon(png32)
+            png48 = AlignImageForIcon(png48)
+            png64 = AlignImageForIcon(png64)
+            png128 = AlignImageForIcon(png128)
+            png256 = AlignImageForIcon(png256)
         End If
 
         'Icon
@@ -321,6 +330,7 @@ Public Module Conversions
             Dim width_result = (imgIcon.Height - imgIcon.Width) / 2
             'draw our picture on the square
             svgGA.DrawImage(imgIcon, New RectangleF(width_result, 0, imgIcon.Width, imgIcon.Height), New RectangleF(0, 0, imgIcon.Width, imgIcon.Height), GraphicsUnit.Pixel)
+            svgGA.Dispose()
             'overwriting our original _SvgFile Image with our aux Image.
             imgIcon = aux
         ElseIf (imgIcon.Width > imgIcon.Height) Then
@@ -331,6 +341,7 @@ Public Module Conversions
             Dim height_result = (imgIcon.Width - imgIcon.Height) / 2
             'draw our picture on the square
             svgGA.DrawImage(imgIcon, New RectangleF(0, height_result, imgIcon.Width, imgIcon.Height), New RectangleF(0, 0, imgIcon.Width, imgIcon.Height), GraphicsUnit.Pixel)
+            svgGA.Dispose()
             'overwriting our original _SvgFile Image with our aux Image.
             imgIcon = aux
         End If
@@ -342,6 +353,8 @@ Public Module Conversions
         Dim png64 As Image = Utilities.ResizeImage(imgIcon, New Size(64, 64), True)
         Dim png128 As Image = Utilities.ResizeImage(imgIcon, New Size(128, 128), True)
         Dim png256 As Image = Utilities.ResizeImage(imgIcon, New Size(256, 256), True)
+        ' The padded square made above is this function's own.
+        If imgIcon IsNot img Then imgIcon.Dispose()
 
         'Icon
         Dim MultiFile As New IconLib.MultiIcon
@@ -679,12 +692,12 @@ Public Module Conversions
 
                         If (iconName.ToLower.EndsWith(".ico")) Then
 
-                            'If icon name contains a drive (:), the complete path is present
+                            'If icon name contains a drive (:), the complete path is present; only an icon inside the folder is deleted
                             If (iconName.Contains(":" & Chr(92))) Then
 
                                 Try
 
-                                    If Microsoft.VisualBasic.FileIO.FileSystem.FileExists(iconName) Then
+                                    If Microsoft.VisualBasic.FileIO.FileSystem.FileExists(iconName) AndAlso IO.Path.GetFullPath(iconName).StartsWith(IO.Path.GetFullPath(_Path).ToLower.TrimEnd(Chr(92)) & Chr(92)) Then
 
                                         Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(
                                         iconName,
@@ -840,12 +853,12 @@ Public Module Conversions
                 Dim ShellWindowType As Type = ShellWindow.GetType
 
                 ' Test for the windows explorer application instance
-                Dim appName As String = DirectCast(ShellWindowType.InvokeMember("Name", Reflection.BindingFlags.GetProperty,
+                Dim appName As String = DirectCast(ShellWindowType.InvokeMember("FullName", Reflection.BindingFlags.GetProperty,
                                                                      Nothing, ShellWindow, Nothing), String)
 
-                ' The match is exact and case-sensitive; windows reporting any other Name are not
-                ' refreshed.
-                If (appName = "Windows Explorer") Then
+                ' Matched on the program file, which is the same on every Windows version and
+                ' language; windows of other programs (Internet Explorer) are not refreshed.
+                If (IO.Path.GetFileName(appName).ToLower = "explorer.exe") Then
 
                     ' Refresh the explorer content
                     ShellWindowType.InvokeMember("Refresh", Reflection.BindingFlags.InvokeMethod,

@@ -5,6 +5,7 @@ Imports System.Drawing.IconLib
 Namespace TelmeTo
 Public Module IconTools
 
+    Public Declare Auto Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
     Public Declare Auto Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
     Public ico16 As IntPtr
     Public shinfo As New SHFILEINFO
@@ -29,8 +30,12 @@ Public Module IconTools
         ' SHGetFileInfo fills the shared shinfo, so each call replaces the last hIcon.
         ' SHGFI_LARGEICON is zero, so leaving out SHGFI_SMALLICON gives the large icon.
         ico16 = SHGetFileInfo(_Path, 0, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON)
-        Dim icon1 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
-        Return icon1.ToBitmap
+        ' The bitmap is a copy, so the icon and the shell's icon handle are released.
+        Using icon1 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
+            Dim result As System.Drawing.Image = icon1.ToBitmap
+            DestroyIcon(shinfo.hIcon)
+            Return result
+        End Using
     End Function
 
     Public Function _GetIconSmall(ByVal _Path As String) As System.Drawing.Image
@@ -38,8 +43,12 @@ Public Module IconTools
         shinfo.szDisplayName = New String(vbNullChar, 260)
         shinfo.szTypeName = New String(vbNullChar, 80)
         ico16 = SHGetFileInfo(_Path, 0, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON Or SHGFI_SMALLICON)
-        Dim icon1 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
-        Return icon1.ToBitmap
+        ' The bitmap is a copy, so the icon and the shell's icon handle are released.
+        Using icon1 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
+            Dim result As System.Drawing.Image = icon1.ToBitmap
+            DestroyIcon(shinfo.hIcon)
+            Return result
+        End Using
     End Function
 
     Dim myObject As Object = 0
@@ -62,7 +71,7 @@ Public Module IconTools
                     ((currentImage.PixelFormat = Imaging.PixelFormat.Format32bppArgb) Or
                      (currentImage.PixelFormat = Imaging.PixelFormat.Format32bppPArgb) Or
                      (currentImage.PixelFormat = Imaging.PixelFormat.Format32bppRgb))) Then
-                    Dim fileStream As FileStream = New FileStream(outputPath, FileMode.OpenOrCreate)
+                    Dim fileStream As FileStream = New FileStream(outputPath, FileMode.Create)
                     currentImage.Icon.Save(fileStream)
                     fileStream.Close()
                 End If

@@ -56,8 +56,9 @@ Partial Public Class frmColorPalettes
 
     Private Sub cbPalettes_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles cbPalettes.ButtonClick
         If e.Button.Index = 1 Then ' tạo mới
-            Dim frmTmp As New frmNewPalette()
-            frmTmp.ShowDialog()
+            Using frmTmp As New frmNewPalette()
+                frmTmp.ShowDialog()
+            End Using
             ' Reloads after the dialog closes whether or not a palette was saved.
             ReloadPalette()
         ElseIf e.Button.Index = 2 Then ' xóa 
@@ -88,7 +89,10 @@ Partial Public Class frmColorPalettes
     Private Sub frmTmpClosed(sender As Object, e As FormClosedEventArgs)
         If sender.DialogResult = Windows.Forms.DialogResult.OK Then
             ReloadPalette()
-            cbPalettes.SelectedIndex = cbPalettes.Properties.Items.Count - 1
+            ' The edited palette is selected again.
+            For i = 0 To cbPalettes.Properties.Items.Count - 1
+                If cbPalettes.Properties.Items(i).Value = sender.mID Then cbPalettes.SelectedIndex = i
+            Next
         End If
     End Sub
     Private Sub cbPalettes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbPalettes.SelectedIndexChanged

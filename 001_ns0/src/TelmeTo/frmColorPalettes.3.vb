@@ -57,8 +57,11 @@ Partial Public Class frmColorPalettes
             If i > 5 Then Exit For
 
             Dim color As Drawing.Color = clbColors.Items(i)
-            graphic.FillRectangle(New Drawing.SolidBrush(color), i * 18, 0, 16, 16)
+            Using brush As New Drawing.SolidBrush(color)
+                graphic.FillRectangle(brush, i * 18, 0, 16, 16)
+            End Using
         Next
+        graphic.Dispose()
 
         Return img
     End Function

@@ -121,6 +121,13 @@ Public Class frmMain
         End If
     End Sub
 
+    ''' <summary>
+    ''' A tool taken out of pnlObjects (each button clears it) is not used again, so it is disposed.
+    ''' </summary>
+    Private Sub pnlObjects_ControlRemoved(sender As Object, e As ControlEventArgs) Handles pnlObjects.ControlRemoved
+        e.Control.Dispose()
+    End Sub
+
     Private Sub btnIconLibrary_Click(sender As Object, e As EventArgs) Handles btnIconLibrary.Click
         If Not CanChangeThePanel() Then Return
         ' Icon-changing tools need a target folder, so the path bar is shown.
@@ -426,7 +433,9 @@ Public Class frmMain
     Public Sub ChangeIcon(_Byte As Byte(), _Pack As String, _Code_1 As String, _Code_2 As String)
         Try
             If ucSelectedPath.txtSelectedPath.Text <> "" Then
-                Conversions.ChangeFolderIcon(ucSelectedPath.txtSelectedPath.Text, _Byte, False, _Pack, _Code_1, _Code_2)
+                If Conversions.ChangeFolderIcon(ucSelectedPath.txtSelectedPath.Text, _Byte, False, _Pack, _Code_1, _Code_2) = Conversions.ChangeResults.AccessDenied Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show("The icon could not be written to " & ucSelectedPath.txtSelectedPath.Text)
+                End If
                 Conversions.ChangeFolderIcon(AppSettings.SettingsPath, _Byte, True, _Pack, _Code_1, _Code_2)
                 ' The path control and then the tree are refreshed so the new icon shows without
                 ' reselecting the folder.

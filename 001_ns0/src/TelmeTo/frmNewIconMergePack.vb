@@ -35,25 +35,29 @@ Public Class frmNewIconMergePack
 
             Dim trans As SQLiteTransaction = DataAccess.Connection.BeginTransaction()
             For i As Integer = 0 To lstFiles.Items.Count - 1
-                ' Only a lowercase ".svg" ending takes this branch; every other path is read as
+                ' A ".svg" ending in any case takes this branch; every other path is read as
                 ' image bytes.
-                If (lstFiles.Items(i).ToString().EndsWith(".svg")) Then
+                If (lstFiles.Items(i).ToString().ToLower.EndsWith(".svg")) Then
                     Try
-                        Dim Image As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48))
                         ' The SVG text itself is stored, while the image comes from a 48x48 render.
-                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, Utilities.ToByte(Utilities.ResizeImage(Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
+                        Using Image As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48)), Small As Image = Utilities.ResizeImage(Image, New Size(48, 48), True)
+                            Transactions.tblIconMerge_Insert(-1, txtPackName.Text.Trim, Utilities.ToByte(Small), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
+                        End Using
                         ' Worked example: the second of four files gives (2 / 4) * 100 = 50.
                         prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
                         Application.DoEvents()
                     Catch
+                        XtraMessageBox.Show("Could not add " & lstFiles.Items(i).ToString)
                     End Try
                 Else
                     Try
-                        Dim _Image As Image = Utilities.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i)))
-                        Transactions.tblIconMerge_Insert(-1, txtPackName.Text, Utilities.ToByte(Utilities.ResizeImage(_Image, New Size(48, 48), True)), GetName(lstFiles.Items(i)), Convert.ToBase64String(Utilities.ToByte(_Image)), "", "", True)
+                        Using _Image As Image = Utilities.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i))), Small As Image = Utilities.ResizeImage(_Image, New Size(48, 48), True)
+                            Transactions.tblIconMerge_Insert(-1, txtPackName.Text.Trim, Utilities.ToByte(Small), GetName(lstFiles.Items(i)), Convert.ToBase64String(Utilities.ToByte(_Image)), "", "", True)
+                        End Using
                         prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
                         Application.DoEvents()
                     Catch
+                        XtraMessageBox.Show("Could not add " & lstFiles.Items(i).ToString)
                     End Try
                 End If
             Next

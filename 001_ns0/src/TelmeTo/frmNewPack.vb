@@ -61,6 +61,8 @@ Public Class frmNewPack
                     .clmIsSvg = False
                     .clmLogo = large.ToByte
                     .clmShell = small.ToByte
+                    large.Dispose()
+                    small.Dispose()
                     .clmPackName = TextEdit1.Text
                     .clmSerial = ""
                     .clmTemplate = False
@@ -80,6 +82,8 @@ Public Class frmNewPack
                         .clmIsSvg = False
                         .clmLogo = large.ToByte
                         .clmShell = small.ToByte
+                        large.Dispose()
+                        small.Dispose()
                         .clmPackName = TextEdit1.Text
                         .clmSerial = ""
                         .clmTemplate = False

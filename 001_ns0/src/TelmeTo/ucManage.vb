@@ -219,6 +219,7 @@ Public Class ucManage
     End Sub
 
     Private Sub btnDeleteIcon_Click(sender As Object, e As EventArgs) Handles btnDeleteIcon.Click
+        If dgv00.FocusedRowHandle < 0 OrElse dgv01.FocusedRowHandle < 0 Then Exit Sub
         ' Premium (SVG) packs refuse icon deletion.
         If dgv00.GetFocusedDataRow()("clmIsSvg") = True Then
             msgError.Show()
@@ -505,7 +506,9 @@ Public Class ucManage
 
                     ' Stored as "R;G;B". The designer default colour gives "246;220;111".
                     newIcon.clmColor = String.Format("{0};{1};{2}", UcColorSettings1.SelectedColor.R, UcColorSettings1.SelectedColor.G, UcColorSettings1.SelectedColor.B)
-                    newIcon.clmImage = Utilities.ToByte(Conversions.ConvertSvgPng(tblDetail.Paint_NormalView_Svg(UcColorSettings1.SelectedColor), 128))
+                    Using img As Image = Conversions.ConvertSvgPng(tblDetail.Paint_NormalView_Svg(UcColorSettings1.SelectedColor), 128)
+                        newIcon.clmImage = Utilities.ToByte(img)
+                    End Using
                     newIcon.Save()
                 Next
                 ' An exception stops the loop, but icons saved before it keep the new colour.

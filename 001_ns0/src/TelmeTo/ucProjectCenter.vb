@@ -70,12 +70,13 @@ Public Class ucProjectCenter
 
                         Dim _9 As String = _0
 
-                        Dim _10 As New ZipFile(.FileName)
+                        ' A new archive, which Save writes over any file of that name.
+                        Dim _10 As New ZipFile()
                         _10.Password = "YOUR_PROJECT_ARCHIVE_PASSWORD"
                         _10.Encryption = EncryptionAlgorithm.WinZipAes256
                         ' An empty directory path puts the database at the archive root.
                         _10.AddFile(_9, "")
-                        _10.Save()
+                        _10.Save(.FileName)
                         _10.Dispose()
 
                         ' Removed only after the archive is saved.

@@ -71,8 +71,10 @@ Public Class ucWindowsIcons
                         ' the row count before the add, so numbering runs on across both
                         ' libraries: if the first library yields 3 rows, the second starts at
                         ' "Icon Code 3".
-                        tblFolders.Rows.Add(Utilities.ToByte(icon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
+                        Using ico As Icon = icon.Icon, bmp As Bitmap = ico.ToBitmap
+                            tblFolders.Rows.Add(Utilities.ToByte(bmp), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
                                     icons(i)))
+                        End Using
                         Application.DoEvents()
                     End If
 
@@ -94,8 +96,10 @@ Public Class ucWindowsIcons
                     If icon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format24bppRgb Or
                     icon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppRgb Or
                     icon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppArgb Then
-                        tblFolders.Rows.Add(Utilities.ToByte(icon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
+                        Using ico As Icon = icon.Icon, bmp As Bitmap = ico.ToBitmap
+                            tblFolders.Rows.Add(Utilities.ToByte(bmp), "Icon Code " & tblFolders.Rows.Count, ToByteArray(
                                     icons(i)))
+                        End Using
                         Application.DoEvents()
                     End If
 

@@ -296,10 +296,8 @@ Public Module Transactions
         SaveData(dtIconMerge, Adapter3)
     End Function
     Public Function tblIconMerge_BatchDelete(Pack As String) As String
-        ' Pack is bound as a parameter but matched with LIKE, so % and _ inside it act as
-        ' wildcards. SQLite also compares ASCII letters without case here, so one call can remove
-        ' rows of more than one pack name.
-        Dim sqliteCommand As New SQLiteCommand("Delete from tblIconMerge Where clmPack Like @Pack", Connection)
+        ' Pack is bound as a parameter and matched exactly, so only rows of that pack name go.
+        Dim sqliteCommand As New SQLiteCommand("Delete from tblIconMerge Where clmPack = @Pack", Connection)
         sqliteCommand.Parameters.AddWithValue("@Pack", Pack)
         OpenConnection()
         sqliteCommand.ExecuteNonQuery()
@@ -439,8 +437,8 @@ Public Module Transactions
             ' name.
             _ID = GetPackID(_Pack.Pack("clmPackName"))
             ' The transaction covers the icon rows and previews. It is committed only after the
-            ' pack object has been disposed.
-            Dim _Transation = Connection.BeginTransaction
+            ' pack object has been disposed, and rolled back when a save or render throws.
+            Using _Transation = Connection.BeginTransaction
             For index As Integer = 0 To _Pack.Icons.Rows.Count - 1
                 Dim _Icon As New SingleItem_IconDetails
                 With _Icon
@@ -523,6 +521,7 @@ Public Module Transactions
             _Pack.Icons.Dispose()
             _Pack.Dispose()
             _Transation.Commit()
+            End Using
         Else
             'Not Pass
             Dim _ID As Integer = -1
@@ -540,7 +539,7 @@ Public Module Transactions
                 End With
             End If
             _ID = GetPackID(_Pack.Pack("clmPackName"))
-            Dim _Transation = Connection.BeginTransaction
+            Using _Transation = Connection.BeginTransaction
             For index As Integer = 0 To _Pack.Icons.Rows.Count - 1
                 Dim _Icon As New SingleItem_IconDetails
                 With _Icon
@@ -604,6 +603,7 @@ Public Module Transactions
             _Pack.Icons.Dispose()
             _Pack.Dispose()
             _Transation.Commit()
+            End Using
         End If
 
     End Sub

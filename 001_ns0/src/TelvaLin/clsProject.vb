@@ -223,11 +223,15 @@ Public Class SingleItem_Project
             clmBack = IIf(IsDBNull(dtr("clmBack")), Nothing, dtr("clmBack"))
 
             Dim dtPr As DataTable = DataAccess.GetData(DataAccess.dtProjectDetails, "ProjectID=" & _mID)
+            For Each layer As DataRow In dtPr.Rows
+                Annotates.Add(New SingleItem_ProjectDetails(layer("ID")))
+            Next
 
             ' These text columns are assigned straight from the row, so a DBNull in any of them
             ' fails the implicit conversion to String. The columns must hold a value, even if it
             ' is an empty string.
             clmTemplate = dtr("clmTemplate")
+            clmColor = IIf(IsDBNull(dtr("clmColor")), Nothing, dtr("clmColor"))
             clmBackColor = dtr("clmBackColor")
             clmPassword = dtr("clmPassword")
         Else

@@ -46,9 +46,9 @@ Public Class frmAddShape
 
     Private Sub lstGroups_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstGroups.SelectedIndexChanged
         Try
-            ' Without wildcards, Like compares the whole pack name; any error leaves the grid
+            ' The whole pack name is compared, its apostrophes doubled; any error leaves the grid
             ' empty.
-            gc01.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "clmPack Like '" & lstGroups.SelectedItem & "'")
+            gc01.DataSource = DataAccess.GetData(DataAccess.dtIconMerge, "clmPack = '" & Replace(CStr(lstGroups.SelectedItem), "'", "''") & "'")
         Catch : gc01.DataSource = Nothing : End Try
     End Sub
 

@@ -38,19 +38,19 @@ Public Class ucCreateIconPackFromOtherSources
     Private Sub btnCreatePack_Click(sender As Object, e As EventArgs) Handles btnCreatePack.Click
         Dim _PackID As Integer
 
-        ' This counts all rows, not checked ones, so a pack can be saved with no icons.
-        If dgv01.RowCount > 0 Then
+        ' Only the checked rows go into the pack.
+        Dim _Checked As DataRow() = tblFolders.Select("clmState = True")
+        If _Checked.Length > 0 Then
             If txtPackName.Text.Trim <> "" Then
                 If Not Transactions.IsPackExists(txtPackName.Text.Trim) Then
 
                     With New SingleItem_Pack
                         .clmIsSvg = False
-                        ' The pack logo and shell always come from the first row, whether or not
-                        ' it is checked.
-                        .clmLogo = CType(tblFolders.Rows(0).Item("clmImage"), Byte())
+                        ' The pack logo and shell come from the first checked row.
+                        .clmLogo = CType(_Checked(0).Item("clmImage"), Byte())
                         .clmPackName = txtPackName.Text.Trim()
                         .clmSerial = ""
-                        .clmShell = CType(tblFolders.Rows(0).Item("clmShell"), Byte())
+                        .clmShell = CType(_Checked(0).Item("clmShell"), Byte())
                         .ID = -1
                         .clmTemplate = False
                         .Save()
@@ -124,8 +124,8 @@ Public Class ucCreateIconPackFromOtherSources
 
     Private Sub txtFilePath_EditValueChanged(sender As Object, e As EventArgs) Handles txtFilePath.EditValueChanged
         Try
-            ' Before the first browse, Tag is Nothing and this lookup throws. The empty Catch
-            ' turns that, and any read or convert failure, into a silent no-op.
+            ' Before the first browse, Tag is Nothing and this lookup throws, which the Catch
+            ' passes over; a file that cannot be read or converted is reported there.
             If txtFilePath.Tag(0) IsNot Nothing AndAlso FileIO.FileSystem.FileExists(txtFilePath.Tag(0)) Then
                 Dim _Path() As String = CType(txtFilePath.Tag, String())
                 Dim _FileExtension As String = FileIO.FileSystem.GetFileInfo(_Path(0)).Extension.ToLower
@@ -152,6 +152,10 @@ Public Class ucCreateIconPackFromOtherSources
                             ' Column order is image (48 px), name, icon bytes, state, shell (16
                             ' px). A state of 0 stores False, so new rows start unchecked.
                             tblFolders.Rows.Add(Utilities.ToByte(_ImageAsSmall), "Icon Code " & _Counter, Conversions.ConvertIconByte(_ImageAsMultiIcon(0)), 0, Utilities.ToByte(_ImageAsTiny))
+                            _ImageAsImage.Dispose()
+                            _ImageAsMedium.Dispose()
+                            _ImageAsSmall.Dispose()
+                            _ImageAsTiny.Dispose()
                         End If
                     Next
                 ElseIf _FileExtension = ".ico" Or _FileExtension = ".icl" Then
@@ -171,6 +175,7 @@ Public Class ucCreateIconPackFromOtherSources
                 End If
             End If
         Catch
+            If txtFilePath.Tag IsNot Nothing Then XtraMessageBox.Show("A selected file could not be read; the list holds what was loaded before it.")
         End Try
     End Sub
 
@@ -179,27 +184,30 @@ Public Class ucCreateIconPackFromOtherSources
         Dim _Icon As New IconLib.MultiIcon
         _Icon.Load(_TempPath)
         ' Takes the file name without its extension, e.g. "tools.ico" gives "tools".
-        Dim _IconName As String = FileIO.FileSystem.GetName(_Path).Replace(FileIO.FileSystem.GetFileInfo(_Path).Extension, "").Trim
+        Dim _IconName As String = IO.Path.GetFileNameWithoutExtension(_Path).Trim
         For _Counter = 0 To _Icon.Count - 1
             For Each _SubIcon As IconLib.IconImage In _Icon(_Counter)
-                ' Only 48×48 images at 24 or 32 bits are listed. Each match adds a row holding the
-                ' whole icon group's bytes, so a group with several matching images adds duplicate
-                ' rows.
+                ' Only 48×48 images at 24 or 32 bits are listed. The first match adds a row holding
+                ' the whole icon group's bytes; the group's other images are passed over.
                 If _SubIcon.Size = New Size(48, 48) AndAlso _
                     (_SubIcon.PixelFormat = Drawing.Imaging.PixelFormat.Format24bppRgb Or
                     _SubIcon.PixelFormat = Drawing.Imaging.PixelFormat.Format32bppRgb Or
                     _SubIcon.PixelFormat = Drawing.Imaging.PixelFormat.Format32bppArgb) Then
-                    Dim _TinyIcon As Image = Utilities.ResizeImage(_SubIcon.Icon.ToBitmap, New Size(16, 16), True)
+                    Dim _Bitmap As Bitmap = _SubIcon.Icon.ToBitmap
+                    Dim _TinyIcon As Image = Utilities.ResizeImage(_Bitmap, New Size(16, 16), True)
                     If _Path.ToLower.EndsWith(".ico") Then
-                        tblFolders.Rows.Add(Utilities.ToByte(_SubIcon.Icon.ToBitmap), _IconName, Conversions.ConvertIconByte(_Icon(_Counter)), 0, Utilities.ToByte(_TinyIcon))
+                        tblFolders.Rows.Add(Utilities.ToByte(_Bitmap), _IconName, Conversions.ConvertIconByte(_Icon(_Counter)), 0, Utilities.ToByte(_TinyIcon))
                     Else
                         ' Numbers follow the running row count, so names keep counting across
                         ' several files, e.g. the third row gets "Icon Code 2".
-                        tblFolders.Rows.Add(Utilities.ToByte(_SubIcon.Icon.ToBitmap), "Icon Code " & tblFolders.Rows.Count, Conversions.ConvertIconByte(_Icon(_Counter)), 0, Utilities.ToByte(_TinyIcon))
+                        tblFolders.Rows.Add(Utilities.ToByte(_Bitmap), "Icon Code " & tblFolders.Rows.Count, Conversions.ConvertIconByte(_Icon(_Counter)), 0, Utilities.ToByte(_TinyIcon))
                     End If
+                    _Bitmap.Dispose()
+                    _TinyIcon.Dispose()
                     ' Keeps the panel painting during long loads. Button clicks can also run
                     ' inside this loop.
                     Windows.Forms.Application.DoEvents()
+                    Exit For
                 End If
             Next
         Next

@@ -60,16 +60,14 @@ Public Class ucIconMergeLibrary
                 Try
                     ' The pack file is opened as an SQLite database and must contain a
                     ' tblIconMerge table.
-                    Dim conn As New SQLite.SQLiteConnection("Data Source=" & .FileName & ";Version=3")
-                    Dim adp As New SQLite.SQLiteDataAdapter("Select * From tblIconMerge", conn)
                     Dim Icons As New DataTable
-                    adp.Fill(Icons)
-                    conn.Dispose()
-                    adp.Dispose()
+                    Using conn As New SQLite.SQLiteConnection("Data Source=" & .FileName & ";Version=3"), adp As New SQLite.SQLiteDataAdapter("Select * From tblIconMerge", conn)
+                        adp.Fill(Icons)
+                    End Using
 
                     ' The first row's clmSvg decides whether the whole pack goes to the installer
-                    ' dialog; a pack file with no rows throws here, and the empty Catch makes the
-                    ' import do nothing.
+                    ' dialog; a pack file with no rows throws here, and the Catch reports that the
+                    ' pack was not added.
                     If Transactions.GetIconMergeOutsideDbPass(Icons.Rows(0)("clmSvg")) Then
                         'SECURED
                         Dim installer As New frmIconMergeInstaller
@@ -78,13 +76,13 @@ Public Class ucIconMergeLibrary
                         installer.HasPass = True
                         If installer.ShowDialog = Windows.Forms.DialogResult.OK Then
                             LoadPacks()
-                            ' lstPacks sorts ascending, so this selects the alphabetically last
-                            ' pack name.
-                            lstPacks.SelectedIndex = lstPacks.ItemCount - 1
+                            ' The installed pack is selected by its name, wherever it sorts.
+                            lstPacks.SelectedIndex = lstPacks.Items.IndexOf(installer.PackName)
                         End If
                     Else
                         'UNSECURED
-                        Dim tr As SQLite.SQLiteTransaction = DataAccess.Connection.BeginTransaction()
+                        ' Disposed uncommitted when a row fails, which rolls the import back.
+                        Using tr As SQLite.SQLiteTransaction = DataAccess.Connection.BeginTransaction()
 
                         For i As Integer = 0 To Icons.Rows.Count - 1
 
@@ -112,13 +110,15 @@ Public Class ucIconMergeLibrary
 
                         Next
                         tr.Commit()
+                        End Using
 
                         msgInstalled.Show()
 
                         LoadPacks()
-                        lstPacks.SelectedIndex = lstPacks.ItemCount - 1
+                        lstPacks.SelectedIndex = lstPacks.Items.IndexOf(Icons.Rows(0)("clmPack"))
                     End If
                 Catch
+                    DevExpress.XtraEditors.XtraMessageBox.Show("The pack could not be added from " & .FileName)
                 End Try
             End If
         End With

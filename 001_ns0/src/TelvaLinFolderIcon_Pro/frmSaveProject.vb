@@ -101,8 +101,8 @@ Public Class frmSaveProject
 
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
         If rbNew.Checked Then
-            ' Only an exactly empty name is rejected here; the title stored is the trimmed text.
-            If txtProjectName.Text = "" Then
+            ' A name of only spaces is rejected too; the title stored is the trimmed text.
+            If txtProjectName.Text.Trim = "" Then
                 msgProjectName.Show()
             Else
 

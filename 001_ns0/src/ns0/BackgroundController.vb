@@ -52,6 +52,8 @@ Public Module BackgroundController
         _Content.AppendLine("ShadowedText=" & ShadowedText)
         'The file is rewritten
         File.WriteAllText(p, _Content.ToString, System.Text.Encoding.Default)
+        'The attributes of a desktop.ini that was there are put back (-1 when there was none)
+        If _Attributes <> -1 Then FileIO.FileSystem.GetFileInfo(p).Attributes = _Attributes
     End Sub
 End Module
 End Namespace

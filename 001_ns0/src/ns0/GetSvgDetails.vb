@@ -124,11 +124,11 @@ Public Class GetSvgDetails
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), GetSvg(_IconDetails.clmLayer_3, _IconPack.clmSerial), "")
                     Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = GetSvg(_IconDetails.clmNormal, _IconPack.clmSerial)
-                    ' A DBNull thumbnail column gives Nothing rather than an empty list. The paint
+                    ' An empty thumbnail column gives Nothing rather than an empty list. The paint
                     ' methods test for Nothing to skip that preview slot.
-                    Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
-                    Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)
-                    Me.Thumbnail_3 = IIf(Not IsDBNull(_IconDetails.clmThumb_2), BackString(_IconDetails.clmThumb_2), Nothing)
+                    Me.Thumbnail_1 = IIf(_IconDetails.clmThumb_0 <> "", BackString(_IconDetails.clmThumb_0), Nothing)
+                    Me.Thumbnail_2 = IIf(_IconDetails.clmThumb_1 <> "", BackString(_IconDetails.clmThumb_1), Nothing)
+                    Me.Thumbnail_3 = IIf(_IconDetails.clmThumb_2 <> "", BackString(_IconDetails.clmThumb_2), Nothing)
                     Me.Variables = GetVariables(_IconDetails.clmNormalVariables)
                     Me.VariablesBack = GetVariables(_IconDetails.clmDoubleVariables)
                     Me.Title = _IconDetails.clmTitle
@@ -148,9 +148,9 @@ Public Class GetSvgDetails
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), _IconDetails.clmLayer_3, "")
                     Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = _IconDetails.clmNormal
-                    Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
-                    Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)
-                    Me.Thumbnail_3 = IIf(Not IsDBNull(_IconDetails.clmThumb_2), BackString(_IconDetails.clmThumb_2), Nothing)
+                    Me.Thumbnail_1 = IIf(_IconDetails.clmThumb_0 <> "", BackString(_IconDetails.clmThumb_0), Nothing)
+                    Me.Thumbnail_2 = IIf(_IconDetails.clmThumb_1 <> "", BackString(_IconDetails.clmThumb_1), Nothing)
+                    Me.Thumbnail_3 = IIf(_IconDetails.clmThumb_2 <> "", BackString(_IconDetails.clmThumb_2), Nothing)
                     Me.Variables = GetVariables(_IconDetails.clmNormalVariables)
                     Me.VariablesBack = GetVariables(_IconDetails.clmDoubleVariables)
                     Me.Title = _IconDetails.clmTitle
@@ -176,9 +176,9 @@ Public Class GetSvgDetails
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), GetSvg(_IconDetails.clmLayer_3, _IconPack.clmSerial), "")
                     Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = IIf(Not IsDBNull(_IconDetails.clmNormal), GetSvg(_IconDetails.clmNormal, _IconPack.clmSerial), "")
-                    Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
-                    Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)
-                    Me.Thumbnail_3 = IIf(Not IsDBNull(_IconDetails.clmThumb_2), BackString(_IconDetails.clmThumb_2), Nothing)
+                    Me.Thumbnail_1 = IIf(_IconDetails.clmThumb_0 <> "", BackString(_IconDetails.clmThumb_0), Nothing)
+                    Me.Thumbnail_2 = IIf(_IconDetails.clmThumb_1 <> "", BackString(_IconDetails.clmThumb_1), Nothing)
+                    Me.Thumbnail_3 = IIf(_IconDetails.clmThumb_2 <> "", BackString(_IconDetails.clmThumb_2), Nothing)
                     Me.Variables = GetVariables(_IconDetails.clmNormalVariables)
                     Me.VariablesBack = GetVariables(_IconDetails.clmDoubleVariables)
                     Me.Title = _IconDetails.clmTitle
@@ -198,9 +198,9 @@ Public Class GetSvgDetails
                     Me.Layer_3 = IIf(Not IsDBNull(_IconDetails.clmLayer_3), _IconDetails.clmLayer_3, "")
                     Me.Layer_4 = IIf(Not IsDBNull(_IconDetails.clmLayer_4), Utilities.ByteToImage(_IconDetails.clmLayer_4), Nothing)
                     Me.NormalSvg = IIf(Not IsDBNull(_IconDetails.clmNormal), _IconDetails.clmNormal, "")
-                    Me.Thumbnail_1 = IIf(Not IsDBNull(_IconDetails.clmThumb_0), BackString(_IconDetails.clmThumb_0), Nothing)
-                    Me.Thumbnail_2 = IIf(Not IsDBNull(_IconDetails.clmThumb_1), BackString(_IconDetails.clmThumb_1), Nothing)
-                    Me.Thumbnail_3 = IIf(Not IsDBNull(_IconDetails.clmThumb_2), BackString(_IconDetails.clmThumb_2), Nothing)
+                    Me.Thumbnail_1 = IIf(_IconDetails.clmThumb_0 <> "", BackString(_IconDetails.clmThumb_0), Nothing)
+                    Me.Thumbnail_2 = IIf(_IconDetails.clmThumb_1 <> "", BackString(_IconDetails.clmThumb_1), Nothing)
+                    Me.Thumbnail_3 = IIf(_IconDetails.clmThumb_2 <> "", BackString(_IconDetails.clmThumb_2), Nothing)
                     Me.Variables = GetVariables(_IconDetails.clmNormalVariables)
                     Me.VariablesBack = GetVariables(_IconDetails.clmDoubleVariables)
                     Me.Title = _IconDetails.clmTitle
@@ -222,7 +222,7 @@ Public Class GetSvgDetails
             Layer_3 = ""
             Layer_4 = Nothing
             NormalSvg = ""
-            ' Here the thumbnail slots become empty lists, whereas a successful load with a DBNull
+            ' Here the thumbnail slots become empty lists, whereas a successful load with an empty
             ' column leaves them as Nothing.
             Thumbnail_1 = New List(Of PointF)() With {.Capacity = 0}
             Thumbnail_2 = New List(Of PointF)() With {.Capacity = 0}
@@ -311,7 +311,9 @@ Public Class GetSvgDetails
         oFT.FourCorners = _Transform.ToArray()
         pt = oFT.FourCorners(0)
         ' bmp now refers to the warped bitmap, which is the one disposed below.
-        bmp = oFT.Bitmap
+        Dim warped As Image = oFT.Bitmap
+        bmp.Dispose()
+        bmp = warped
 
         oGraphic.DrawImage(bmp, pt)
 
@@ -334,7 +336,9 @@ Public Class GetSvgDetails
         oFT.Bitmap = CType(bmp, Bitmap)
         oFT.FourCorners = _Transform.ToArray()
         pt = oFT.FourCorners(0)
-        bmp = oFT.Bitmap
+        Dim warped As Image = oFT.Bitmap
+        bmp.Dispose()
+        bmp = warped
 
         oGraphic.DrawImage(bmp, pt)
 
@@ -468,6 +472,9 @@ Public Class GetSvgDetails
                 g.DrawImage(oImage, 0, 0)
             End If
         End If
+        If Layer_2 IsNot Nothing Then
+            g.DrawImage(Layer_2, New Rectangle(0, 0, 512, 512), New Rectangle(0, 0, 512, 512), GraphicsUnit.Pixel)
+        End If
         g.DrawImage(Conversions.ConvertSvgPng(Conversions.ApplyColor(Layer_3, _Color, Variables), 512), 0, 0)
         If Layer_4 IsNot Nothing Then
             g.DrawImage(Layer_4, New Rectangle(0, 0, 512, 512), New Rectangle(0, 0, 512, 512), GraphicsUnit.Pixel)
@@ -503,6 +510,9 @@ Public Class GetSvgDetails
             If oImage IsNot Nothing Then
                 g.DrawImage(oImage, 0, 0)
             End If
+        End If
+        If Layer_2 IsNot Nothing Then
+            g.DrawImage(Layer_2, New Rectangle(0, 0, 512, 512), New Rectangle(0, 0, 512, 512), GraphicsUnit.Pixel)
         End If
         g.DrawImage(Conversions.ConvertSvgPng(Conversions.ApplyColor(Layer_3, _Color, Variables), 512), 0, 0)
         If Layer_4 IsNot Nothing Then
@@ -540,6 +550,9 @@ Public Class GetSvgDetails
             If oImage IsNot Nothing Then
                 g.DrawImage(oImage, 0, 0)
             End If
+        End If
+        If Layer_2 IsNot Nothing Then
+            g.DrawImage(Layer_2, New Rectangle(0, 0, 512, 512), New Rectangle(0, 0, 512, 512), GraphicsUnit.Pixel)
         End If
         g.DrawImage(Conversions.ConvertSvgPng(Conversions.ApplyColor(Layer_3, _Color, Variables), 512), 0, 0)
         If Layer_4 IsNot Nothing Then
@@ -583,6 +596,9 @@ Public Class GetSvgDetails
             If oImage IsNot Nothing Then
                 g.DrawImage(oImage, 0, 0)
             End If
+        End If
+        If Layer_2 IsNot Nothing Then
+            g.DrawImage(Layer_2, New Rectangle(0, 0, 512, 512), New Rectangle(0, 0, 512, 512), GraphicsUnit.Pixel)
         End If
         g.DrawImage(Conversions.ConvertSvgPng(Conversions.ApplyColor(Layer_3, _Color, Variables), 512), 0, 0)
         If Layer_4 IsNot Nothing Then

@@ -22,6 +22,8 @@ Public Class frmAddProject
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+        ' Nothing to install until a project file with a project row is chosen.
+        If dt.Rows.Count = 0 Then Exit Sub
         If dt.Rows(0).Item("clmPassword").ToString <> "" Then
             If txtSerial.Text.Trim = "" Then
                 msgPassword.Show()
@@ -82,7 +84,7 @@ Public Class frmAddProject
                 Dim SqliteDA1 = New SQLite.SQLiteDataAdapter("Select * from tblProject", con)
                 dt.Clear()
                 SqliteDA1.Fill(dt)
-                If dt.Rows(0).Item("clmPassword").ToString <> "" Then
+                If dt.Rows.Count > 0 AndAlso dt.Rows(0).Item("clmPassword").ToString <> "" Then
                     LayoutControlItem2.ContentVisible = True
                 Else
                     LayoutControlItem2.ContentVisible = False

@@ -76,6 +76,7 @@ Public Class frmLoadProject
                 ' rendered SVG image set above.
                 If Not IsDBNull(OLayer.BackgroundImage) And OLayer.BackgroundImage IsNot Nothing Then
                     .AnnotaterType = Annotater.ObjectModes.ModeBitmap
+                    If .BackgroundImage IsNot Nothing Then .BackgroundImage.Dispose()
                     .BackgroundImage = Utilities.ByteToImage(OLayer.BackgroundImage)
                 Else
                     .AnnotaterType = Annotater.ObjectModes.ModeReactDrawRotate
@@ -126,7 +127,9 @@ Public Class frmLoadProject
     Function GetPath(pathData As String) As Region
         If pathData.Trim = "" Then Return Nothing
         ' The mask is drawn at 512 pixels, so the region uses that bitmap's pixel coordinates.
-        Return CreateBitmapRegion(Conversions.ConvertSvgPng(pathData, 512), Color.Transparent)
+        Using mask As Bitmap = Conversions.ConvertSvgPng(pathData, 512)
+            Return CreateBitmapRegion(mask, Color.Transparent)
+        End Using
     End Function
     ''' <summary>
     ''' Builds a region from the pixels that are neither the given colour nor all-zero ARGB. Each

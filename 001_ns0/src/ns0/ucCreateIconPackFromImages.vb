@@ -35,33 +35,33 @@ Partial Class ucCreateIconPackFromImages
     End Sub
 
     Private Sub btnCreatePack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreatePack.Click
-        If dgv01.RowCount > 0 Then
+        ' Only the checked rows go into the pack.
+        Dim _Checked As DataRow() = tblFolders.Select("clmState = True")
+        If _Checked.Length > 0 Then
             If txtPackName.Text.Trim <> "" Then
                 If Transactions.IsPackExists(txtPackName.Text.Trim) = False Then
                     With New SingleItem_Pack
                         .clmIsSvg = False
-                        ' The logo and shell come from the first table row, whatever its check box
-                        ' or view position.
-                        .clmLogo = tblFolders.Rows(0).Item("clmImage")
+                        ' The logo and shell come from the first checked row.
+                        .clmLogo = _Checked(0).Item("clmImage")
                         .clmPackName = txtPackName.Text.Trim
                         .clmSerial = ""
-                        .clmShell = tblFolders.Rows(0).Item("clmShell")
+                        .clmShell = _Checked(0).Item("clmShell")
                         .ID = -1
                         .clmTemplate = False
                         .Save()
                     End With
                     ' The new ID is read back by name, which relies on the uniqueness check above.
                     Dim intID As Integer = Transactions.GetPackID(txtPackName.Text.Trim)
-                    ' Every row is saved whatever its check box state.
-                    For I As Integer = 0 To tblFolders.Rows.Count - 1 Step 1
+                    For I As Integer = 0 To _Checked.Length - 1 Step 1
                         With New SingleItem_IconDetails
                             .clmColor = ""
                             .clmColors = ""
-                            .clmIcon = tblFolders.Rows(I).Item("clmIcon")
-                            .clmImage = tblFolders.Rows(I).Item("clmImage")
+                            .clmIcon = _Checked(I).Item("clmIcon")
+                            .clmImage = _Checked(I).Item("clmImage")
                             .clmPackID = intID
-                            .clmShell = tblFolders.Rows(I).Item("clmShell")
-                            .clmTitle = tblFolders.Rows(I).Item("clmName")
+                            .clmShell = _Checked(I).Item("clmShell")
+                            .clmTitle = _Checked(I).Item("clmName")
                             .clmBackMask = ""
                             .clmBackTransform = ""
                             .clmColor = ""
@@ -114,7 +114,8 @@ Partial Class ucCreateIconPackFromImages
     Private Sub txtFilePath_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFilePath.EditValueChanged
         Try
             ' Tag holds the String array from the dialog. Before any file is picked it is Nothing,
-            ' and the empty Catch swallows the resulting error, so nothing loads.
+            ' and the Catch passes the resulting error over, so nothing loads; a file that cannot
+            ' be read or converted is reported there.
             If txtFilePath.Tag(0) IsNot Nothing AndAlso FileIO.FileSystem.FileExists(txtFilePath.Tag(0)) Then
                 Dim _Paths As String() = txtFilePath.Tag
                 Dim _Ext As String = FileIO.FileSystem.GetFileInfo(_Paths(0)).Extension.ToLower
@@ -124,9 +125,8 @@ Partial Class ucCreateIconPackFromImages
                     tblFolders.Rows.Clear()
                     For I As Integer = 0 To _Paths.Length - 1 Step 1
                         If _Paths(I).Trim <> "" Then
-                            ' Every occurrence of the extension text is removed, so "a.png.png"
-                            ' becomes "a".
-                            Dim _Name As String = FileIO.FileSystem.GetName(_Paths(I)).Replace(FileIO.FileSystem.GetFileInfo(_Paths(I)).Extension, "").Trim
+                            ' Only the last extension is removed, so "a.png.png" becomes "a.png".
+                            Dim _Name As String = IO.Path.GetFileNameWithoutExtension(_Paths(I)).Trim
                             Dim _Bytes As Byte() = FileIO.FileSystem.ReadAllBytes(_Paths(I))
 
                             'Image From File
@@ -140,6 +140,10 @@ Partial Class ucCreateIconPackFromImages
                             ' thumbnail, name, icon bytes built from the 256px copy, unchecked
                             ' state, then the 16px image for clmShell.
                             tblFolders.Rows.Add(Utilities.ToByte(_Img48), _Name, Conversions.ConvertIconByte(mi(0)), 0, Utilities.ToByte(_Img16))
+                            _Img.Dispose()
+                            _Img256.Dispose()
+                            _Img48.Dispose()
+                            _Img16.Dispose()
                         End If
                     Next
                 ElseIf _Ext = ".ico" Or _Ext = ".icl" Then
@@ -159,6 +163,7 @@ Partial Class ucCreateIconPackFromImages
                 End If
             End If
         Catch
+            If txtFilePath.Tag IsNot Nothing Then DevExpress.XtraEditors.XtraMessageBox.Show("A selected file could not be read; the list holds what was loaded before it.")
         End Try
     End Sub
 
@@ -170,9 +175,8 @@ Partial Class ucCreateIconPackFromImages
         Dim SC As Integer
         For SC = 0 To icons.Count - 1
             For Each singleIcon As IconImage In icons.Item(SC)
-                ' Only 48x48 images in 24 or 32 bit formats add a row. Each row stores the whole
-                ' icon group at this index, so a group with two matching images adds two rows with
-                ' the same bytes.
+                ' Only 48x48 images in 24 or 32 bit formats add a row. The row stores the whole icon
+                ' group at this index, so the group's other matching images are passed over.
                 If singleIcon.Size = New Size(48, 48) Then
                     If singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format24bppRgb Or singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppRgb Or singleIcon.PixelFormat = System.Drawing.Imaging.PixelFormat.Format32bppArgb Then
                         ' The number in the title is the row count before the add, so titles start
@@ -182,6 +186,7 @@ Partial Class ucCreateIconPackFromImages
                         ' Lets the grid repaint during long loads. Other UI events can run before
                         ' the loop ends.
                         Application.DoEvents()
+                        Exit For
                     End If
                 End If
             Next

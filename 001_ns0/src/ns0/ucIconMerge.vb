@@ -222,7 +222,8 @@ Public Class ucIconMerge
                 ' picked color.
                 Call PaintFolder(cpcColor.SelectedColor)
 
-                dgv01_ItemClick(Nothing, Nothing)
+                ' The library icon goes on the overlay only on the library tab; the browse tab keeps its image.
+                If tpMergeSource.SelectedTabPageIndex = 0 Then dgv01_ItemClick(Nothing, Nothing)
             End If
         Catch
         End Try

@@ -82,34 +82,30 @@ Public Module AppSettings
     End Sub
 
     Public Sub ClearShellTable()
-        Dim S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3")
-        S_Con.Open()
-        ' Removes every row, not only one section's icons.
-        Dim CMD As New SQLiteCommand("Delete From tblShell", S_Con)
-        CMD.ExecuteNonQuery()
-        CMD.Dispose()
-        S_Con.Close()
+        Using S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3")
+            S_Con.Open()
+            ' Removes every row, not only one section's icons.
+            Using CMD As New SQLiteCommand("Delete From tblShell", S_Con)
+                CMD.ExecuteNonQuery()
+            End Using
+        End Using
     End Sub
 
     Public Sub AddIconToShell(ByVal _Sec As Integer, ByVal _img As Image)
         _img = Utilities.ResizeImage(_img, New Size(16, 16), True)
-        Dim S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3")
         ' This query is only used to get the table's column layout into S_DT; Rows.Add then fills
         ' the columns in order: ID (left to the database), section, image as PNG bytes.
-        Dim S_DA As New SQLiteDataAdapter("Select * From tblShell Where ID=-1", S_Con)
-        Dim S_DT As New DataTable
-        S_DA.Fill(S_DT)
-        S_DT.Rows.Add(Nothing, _Sec, _img.ToByte)
-        Dim S_CMD As New SQLiteCommandBuilder(S_DA)
-        S_DA.InsertCommand = S_CMD.GetInsertCommand
-        S_DA.DeleteCommand = S_CMD.GetDeleteCommand
-        S_DA.UpdateCommand = S_CMD.GetUpdateCommand
-        S_DA.Update(S_DT)
-        ' The builder goes first: its Dispose still reaches the adapter.
-        S_CMD.Dispose()
-        S_DA.Dispose()
-        S_DT.Dispose()
-        S_Con.Dispose()
+        Using S_Con As New SQLiteConnection("Data Source=" & SettingsShellIcon & ";Version=3"), S_DA As New SQLiteDataAdapter("Select * From tblShell Where ID=-1", S_Con), S_DT As New DataTable
+            S_DA.Fill(S_DT)
+            S_DT.Rows.Add(Nothing, _Sec, _img.ToByte)
+            ' The builder goes first: its Dispose still reaches the adapter.
+            Using S_CMD As New SQLiteCommandBuilder(S_DA)
+                S_DA.InsertCommand = S_CMD.GetInsertCommand
+                S_DA.DeleteCommand = S_CMD.GetDeleteCommand
+                S_DA.UpdateCommand = S_CMD.GetUpdateCommand
+                S_DA.Update(S_DT)
+            End Using
+        End Using
     End Sub
 
     Public MainForm As frmMain

@@ -62,6 +62,7 @@ Public Class frmCrop
     Private Sub pbImage_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbImage.MouseUp
         'khi nhả phím chuột
         'lưu trữ toạ độ xuống _Point_2
+        Me._MouseDown = False
         If (Math.Abs(Me._Point_1.X - Me._Point_2.X) < 50 Or Math.Abs(Me._Point_1.Y - Me._Point_2.Y) < 50) Then
             Me._Point_1 = New Point
             Me._Point_2 = New Point
@@ -69,7 +70,6 @@ Public Class frmCrop
             Exit Sub
         End If
 
-        Me._MouseDown = False
         Me._Point_2 = e.Location
         'ta vẽ form chữ nhât
         Dim G As Graphics
@@ -93,6 +93,7 @@ Public Class frmCrop
             _P_2.Y = Me._Point_1.Y
         End If
         G.DrawRectangle(Pens.Red, New Rectangle(_P_1.X, _P_1.Y, _P_2.X - _P_1.X, _P_2.Y - _P_1.Y))
+        G.Dispose()
     End Sub
     Private Sub pbImage_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbImage.MouseMove
         If Me._MouseDown Then
@@ -121,6 +122,7 @@ Public Class frmCrop
                 _P_2.Y = Me._Point_1.Y
             End If
             G.DrawRectangle(Pens.Red, New Rectangle(_P_1.X, _P_1.Y, _P_2.X - _P_1.X, _P_2.Y - _P_1.Y))
+            G.Dispose()
         End If
     End Sub
     Private Sub btnCrop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCrop.Click
@@ -129,8 +131,9 @@ Public Class frmCrop
             TransformRect()
             ' A zero or negative width or height throws here and falls through to msgCropArea.
             Dim bmp As New Bitmap(_P_2.X - _P_1.X, _P_2.Y - _P_1.Y)
-            Dim g As Graphics = Graphics.FromImage(bmp)
-            g.DrawImage(pbImage.Image, New Rectangle(0, 0, bmp.Width, bmp.Height), New Rectangle(_P_1.X, _P_1.Y, _P_2.X - _P_1.X, _P_2.Y - _P_1.Y), GraphicsUnit.Pixel)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.DrawImage(pbImage.Image, New Rectangle(0, 0, bmp.Width, bmp.Height), New Rectangle(_P_1.X, _P_1.Y, _P_2.X - _P_1.X, _P_2.Y - _P_1.Y), GraphicsUnit.Pixel)
+            End Using
 
             If bmp.Width > pbImage.Width Or bmp.Height > pbImage.Height Then
                 pbImage.SizeMode = PictureBoxSizeMode.Zoom
@@ -139,10 +142,14 @@ Public Class frmCrop
             End If
 
             pbImage.Image = bmp
+            If Me._Crop_Image IsNot Nothing Then Me._Crop_Image.Dispose()
             Me._Crop_Image = bmp
         Catch ex As Exception
             msgCropArea.Show()
         End Try
+        ' The selection is now in image pixels, so a further crop needs a new selection.
+        _P_1 = New Point
+        _P_2 = New Point
     End Sub
     ''' <summary>
     ''' Maps the selection from picture-box coordinates to pixel coordinates of the shown image. The
@@ -207,6 +214,7 @@ Public Class frmCrop
 
         pbImage.Image = _Base_Image
         ' Clearing the crop makes OK warn again until the user crops anew.
+        If Me._Crop_Image IsNot Nothing Then Me._Crop_Image.Dispose()
         Me._Crop_Image = Nothing
     End Sub
 
