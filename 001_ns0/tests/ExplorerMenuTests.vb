@@ -1,7 +1,6 @@
 Imports System.Windows.Forms
 Imports TelvaLin.Folder_Icon
 Imports TelmeTo
-Imports ns0
 Imports FolderIconMaker
 
 ''' <summary>

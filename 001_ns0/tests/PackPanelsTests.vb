@@ -157,7 +157,7 @@ Public Class PackPanelsTests
     ''' The images panel, as frmMain's btnCreatePackImage creates it (the class is Friend).
     ''' </summary>
     Private Shared Function NewImagesPanel() As Control
-        Return CType(Activator.CreateInstance(GetType(TelmeTo.ucManage).Assembly.GetType("ns0.ucCreateIconPackFromImages")), Control)
+        Return CType(Activator.CreateInstance(GetType(TelmeTo.ucManage).Assembly.GetType("TelmeTo.ucCreateIconPackFromImages")), Control)
     End Function
 
     Private Shared Sub LoadFiles(panel As Control, files As String())
@@ -386,7 +386,7 @@ Public Class PackPanelsTests
             ClickItem(packs, "clmPackName", packName)
             Dim seen = ClickAnswering(panel, "btnExportPack", ChooseFile(file), Reply("Export", DialogResult.OK))
             Assert.Single(seen)
-            Dim exported As New ns0.IconPack(file)
+            Dim exported As New TelmeTo.IconPack(file)
             Assert.True(exported.IsValid)
             Assert.False(exported.HasPass)
             Assert.Equal(packName, exported.Pack("clmPackName"))
@@ -433,13 +433,13 @@ Public Class PackPanelsTests
         Dim oldUrl As String = SetSetting("LicenseServerUrl", LicenseServerUrl.Value)
         Using Host(panel)
             Dim seen = ClickAnswering(panel, "btnInstall", ChooseFile(file),
-                                      OnForm(Of ns0.frmPackInstaller)(Sub(frm)
+                                      OnForm(Of TelmeTo.frmPackInstaller)(Sub(frm)
                                                                           serialBox = Find(Of TextBox)(frm, "txtSerial").Visible
                                                                           Find(Of TextBox)(frm, "txtSerial").Text = "ABCD-1234-EFGH"
                                                                           Click(frm, "btnOK")
                                                                       End Sub),
                                       ReplyMessageBox(),
-                                      OnForm(Of ns0.frmPackInstaller)(Sub(frm) Click(frm, "btnSave")))
+                                      OnForm(Of TelmeTo.frmPackInstaller)(Sub(frm) Click(frm, "btnSave")))
 
             Assert.True(serialBox)
             Assert.Contains("MessageBox", seen)
@@ -590,7 +590,7 @@ Public Class PackPanelsTests
         Dim panel As New TelmeTo.ucProjectCenter
         Using Host(panel)
             ClickAnswering(panel, "btnImport",
-                           OnForm(Of ns0.frmAddProject)(Sub(frm)
+                           OnForm(Of TelmeTo.frmAddProject)(Sub(frm)
                                                             ' OK before a file is chosen does nothing.
                                                             Click(frm, "btnOK")
                                                             Find(Of DevExpress.XtraEditors.ButtonEdit)(frm, "txtPath").Controls.OfType(Of Button).First.PerformClick()
@@ -629,7 +629,7 @@ Public Class PackPanelsTests
         Dim oldUrl As String = SetSetting("ProjectLicenseServerUrl", LicenseServerUrl.Value)
         Using Host(panel)
             Dim seen = ClickAnswering(panel, "btnImport",
-                                      OnForm(Of ns0.frmAddProject)(Sub(frm)
+                                      OnForm(Of TelmeTo.frmAddProject)(Sub(frm)
                                                                        Find(Of DevExpress.XtraEditors.ButtonEdit)(frm, "txtPath").Controls.OfType(Of Button).First.PerformClick()
                                                                        serialBox = Find(Of TextBox)(frm, "txtSerial").Visible
                                                                        Click(frm, "btnOK")

@@ -38,7 +38,7 @@ Public Class IconFactoryTests
 
     <Fact>
     Public Sub IconFactory_TwoLayers_ApplyGivesTheIcoOfTheDesign()
-        Dim uc As New ns0.ucIconFactory
+        Dim uc As New TelmeTo.ucIconFactory
         Using Host(uc)
             uc.Canvas1.BaseCanvas.gAnnotates = Nothing
 
@@ -70,7 +70,7 @@ Public Class IconFactoryTests
                                                            .clmAllowMerge = True, .clmImage = Square(Color.Red, 64).ToByte()}
         star.Save()
 
-        Dim uc As New ns0.ucIconMerge
+        Dim uc As New TelmeTo.ucIconMerge
         Using Host(uc)
 
             ' Pick the template, then the pack and its icon.
@@ -101,7 +101,7 @@ Public Class IconFactoryTests
             Assert.True(c.R > 200 AndAlso c.G < 190, "no overlay: " & c.ToString)
 
             ' On the browse tab, another colour keeps the browsed image on the overlay.
-            Dim tabs = CType(GetType(ns0.ucIconMerge).GetProperty("tpMergeSource", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(uc), DevExpress.XtraLayout.TabbedControlGroup)
+            Dim tabs = CType(GetType(TelmeTo.ucIconMerge).GetProperty("tpMergeSource", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(uc), DevExpress.XtraLayout.TabbedControlGroup)
             tabs.SelectedTabPageIndex = 1
             Dim browsed As Bitmap = Square(Color.Blue, 64)
             Find(Of DevExpress.XtraEditors.PictureEdit)(uc, "pbIconMerge").Image = browsed
@@ -142,7 +142,7 @@ Public Class IconFactoryTests
     Public Sub Project_SavedFromIconFactory_IsListedAndOpensAgain()
         Dim title As String = "Project " & Guid.NewGuid.ToString("N")
 
-        Dim uc As New ns0.ucIconFactory
+        Dim uc As New TelmeTo.ucIconFactory
         Using Host(uc)
             Dim canvas As TelvaLin.Paint.Canvas = uc.Canvas1.BaseCanvas
 
@@ -174,7 +174,7 @@ Public Class IconFactoryTests
             canvas.Image = Nothing
             canvas.Template = ""
 
-            ClickAnswering(uc, "btnLoadProject", OnForm(Of ns0.frmLoadProject)(Sub(dlg)
+            ClickAnswering(uc, "btnLoadProject", OnForm(Of TelmeTo.frmLoadProject)(Sub(dlg)
                                                                                    Focus(View(dlg, "dgv00"), "clmTitle", title)
                                                                                    Click(dlg, "btnOK")
                                                                                End Sub))
@@ -201,7 +201,7 @@ Public Class IconFactoryTests
     Public Sub CanChangeThePanel_AsksOnlyForUnfinishedIconFactoryWork()
         Using main As New TelmeTo.frmMain
             Dim panel As Control = Find(Of Control)(main, "pnlObjects")
-            Dim uc As New ns0.ucIconFactory
+            Dim uc As New TelmeTo.ucIconFactory
             panel.Controls.Clear()
             panel.Controls.Add(uc)
             Dim canvas As TelvaLin.Paint.Canvas = uc.Canvas1.BaseCanvas

@@ -2,7 +2,6 @@ Imports System.Drawing.IconLib
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports DevExpress.XtraGrid.Views.WinExplorer
-Imports ns0
 Imports TelmeTo
 Imports TelvaLin
 Imports TelvaLin.Folder_Icon
