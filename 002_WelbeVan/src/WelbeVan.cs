@@ -3,11 +3,9 @@ using System.Collections.Generic;
 using System.Diagnostics;
 using System.Drawing;
 using System.Linq;
-using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
 using System.Windows.Forms;
 using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 using Microsoft.VisualBasic.FileIO;
 using SharpShell.Attributes;
 using SharpShell.SharpContextMenu;
@@ -22,8 +20,8 @@ namespace WelbeVan
     [COMServerAssociation(AssociationType.AllFilesAndFolders)]
     public class WelbeVan : SharpContextMenu
     {
-        private ContextMenuStrip _menu;
-        private ToolStripMenuItem _MainMenu;
+        private ContextMenuStrip menu;
+        private ToolStripMenuItem MainMenu;
         private Point MousePos;
         private List<string> _List;
         private bool _IsCreated;
@@ -32,23 +30,7 @@ namespace WelbeVan
         {
             menu = new ContextMenuStrip();
             _List = new List<string>();
-            _List.Capacity = 0;
             _IsCreated = false;
-        }
-
-        private ContextMenuStrip menu
-        {
-            get => _menu;
-            // Only the setter takes the instance lock; reads are not synchronized.
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set => _menu = value;
-        }
-
-        private ToolStripMenuItem MainMenu
-        {
-            get => _MainMenu;
-            [MethodImpl(MethodImplOptions.Synchronized)]
-            set => _MainMenu = value;
         }
 
         /// <summary>
@@ -74,10 +56,7 @@ namespace WelbeVan
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                Exception exception = ex;
-                MessageBox.Show("Error: " + "4114" + "\r\n" + exception.Message);
-                ProjectData.ClearProjectError();
+                MessageBox.Show("Error: " + "4114" + "\r\n" + ex.Message);
             }
         }
 
@@ -86,10 +65,10 @@ namespace WelbeVan
             // Captured when the menu is built, not when the item is clicked. _OpenMenu writes this
             // stored value.
             MousePos = Control.MousePosition;
-            int Count1 = base.SelectedItemPaths.Count() - 1;
+            int lastIndex = base.SelectedItemPaths.Count() - 1;
             // The list is rebuilt from this selection; a path is not added a second time.
             _List.Clear();
-            for (int i = 0; i <= Count1; ++i)
+            for (int i = 0; i <= lastIndex; ++i)
             {
                 if (!_List.Contains(base.SelectedItemPaths.ElementAtOrDefault(i)))
                     _List.Add(base.SelectedItemPaths.ElementAtOrDefault(i));
@@ -140,12 +119,9 @@ namespace WelbeVan
                         MainMenu.Click += _OpenMenu;
                     }
                 }
-                catch (Exception ex11)
+                catch (Exception ex)
                 {
-                    ProjectData.SetProjectError(ex11);
-                    Exception exception = ex11;
-                    MessageBox.Show("136" + "\r\n" + exception.Message);
-                    ProjectData.ClearProjectError();
+                    MessageBox.Show("136" + "\r\n" + ex.Message);
                 }
 
                 menu.Items.Clear();
@@ -155,10 +131,7 @@ namespace WelbeVan
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                Exception exception = ex;
-                MessageBox.Show("45" + "\r\n" + exception.Message);
-                ProjectData.ClearProjectError();
+                MessageBox.Show("45" + "\r\n" + ex.Message);
                 // Returns null when building the menu fails.
                 return null;
             }
@@ -175,8 +148,6 @@ namespace WelbeVan
             // Asks Windows for elevation. This relies on the start going through the shell, which
             // is the default for Process on .NET Framework.
             startInfo.Verb = "runas";
-            // Clears only the local alias; process.StartInfo keeps the settings above.
-            startInfo = null;
             process.Start();
             process.Dispose();
         }
@@ -197,10 +168,7 @@ namespace WelbeVan
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                var exception = ex;
-                MessageBox.Show(exception.Message, "Unable to change the Icon");
-                ProjectData.ClearProjectError();
+                MessageBox.Show(ex.Message, "Unable to change the Icon");
             }
         }
     }
