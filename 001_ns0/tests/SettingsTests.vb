@@ -6,7 +6,7 @@ Imports DevExpress.XtraGrid.Views.WinExplorer
 Imports TelmeTo
 Imports TelvaLin
 Imports TelvaLin.Folder_Icon
-Imports _TelvaLinFolderIcon
+Imports TelvaLinFolderIcon
 
 ''' <summary>
 ''' The shell-menu settings (ucShellSettings, frmIconList), the colour palettes

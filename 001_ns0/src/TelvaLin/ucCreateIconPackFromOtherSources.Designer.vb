@@ -1,4 +1,4 @@
-Namespace telvalin
+Namespace TelvaLin
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ucCreateIconPackFromOtherSources
     Inherits DevExpress.XtraEditors.XtraUserControl

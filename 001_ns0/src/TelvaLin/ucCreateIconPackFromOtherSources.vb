@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Views
 Imports DevExpress.XtraGrid.Views.WinExplorer
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraEditors.Controls
-Namespace telvalin
+Namespace TelvaLin
 Public Class ucCreateIconPackFromOtherSources
     Private Sub btnSelectAll_Click(sender As Object, e As EventArgs) Handles btnSelectAll.Click
         For _Counter = 0 To dgv01.RowCount - 1
@@ -145,7 +145,7 @@ Public Class ucCreateIconPackFromOtherSources
                             Dim _ImageAsTiny As Image = Utilities.ResizeImage(_ImageAsImage, New Size(16, 16), True)
 
                             'Create Icon from image
-                            Dim _ImageAsMultiIcon As New IconLib.MultiIcon
+                            Dim _ImageAsMultiIcon As IconLib.MultiIcon
                             ' The icon is built from the 256 px copy, and only the first icon of
                             ' the result is stored.
                             _ImageAsMultiIcon = Conversions.ConvertImgIcon(Conversions.AlignImageForIcon(_ImageAsMedium))
@@ -180,9 +180,8 @@ Public Class ucCreateIconPackFromOtherSources
     End Sub
 
     Public Sub LoadWindowsIcons(_Path As String)
-        Dim _TempPath As String = _Path
         Dim _Icon As New IconLib.MultiIcon
-        _Icon.Load(_TempPath)
+        _Icon.Load(_Path)
         ' Takes the file name without its extension, e.g. "tools.ico" gives "tools".
         Dim _IconName As String = IO.Path.GetFileNameWithoutExtension(_Path).Trim
         For _Counter = 0 To _Icon.Count - 1

@@ -1,7 +1,7 @@
 Imports DevExpress.XtraGrid.Views.WinExplorer
 Imports DevExpress.XtraLayout.Utils
 
-Namespace _TelvaLinFolderIcon
+Namespace TelvaLinFolderIcon
 Public Class frmIconList
 
     Public Sub New()
@@ -59,13 +59,13 @@ Public Class frmIconList
             ' 0's clmColor.
             Try
                 If _Icons(0).Contains("|") Then
-                    Dim text = _Icons(0).Split("|"c)
-                    Me.TextEdit1.Text = text(1).Trim
-                    Me.cpeColor.SelectedColor = Conversions.ConvertRgbStringToColor(text(0).Trim)
+                    Dim parts = _Icons(0).Split("|"c)
+                    Me.TextEdit1.Text = parts(1).Trim
+                    Me.cpeColor.SelectedColor = Conversions.ConvertRgbStringToColor(parts(0).Trim)
                 Else
                     Me.cpeColor.SelectedColor = Conversions.ConvertRgbStringToColor(_Icons(0))
                 End If
-            Catch wx As Exception
+            Catch
                 Me.cpeColor.SelectedColor = Conversions.ConvertRgbStringToColor(CStr(_IconDataTable.Rows(0)("clmColor")))
             End Try
 
@@ -78,7 +78,7 @@ Public Class frmIconList
     End Sub
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
-        Dim list As New List(Of String) With {.Capacity = 0}
+        Dim list As New List(Of String)
         For i As Integer = 0 To _IconDataTable.Rows.Count - 1
             If _IconDataTable.Rows(i)("clmSel") = True Then
                 list.Add(CStr(_IconDataTable.Rows(i)("ID")))
@@ -101,15 +101,15 @@ Public Class frmIconList
     End Sub
 
     Public Sub Check()
-        Dim i As Integer = 0
-        For x As Integer = 0 To _IconDataTable.Rows.Count - 1
-            If _IconDataTable.Rows(x)("clmSel") = True Then
-                i += 1
+        Dim selected As Integer = 0
+        For i As Integer = 0 To _IconDataTable.Rows.Count - 1
+            If _IconDataTable.Rows(i)("clmSel") = True Then
+                selected += 1
             End If
         Next
         LabelControl1.Text = "Minimum Selected Icon = 1 and Maximum Selected Icons = 20"
         ' OK is enabled only for 1 to 20 ticked icons. The color entry is not counted.
-        If i > 20 Or i = 0 Then
+        If selected > 20 Or selected = 0 Then
             btnOK.Enabled = False
         Else
             btnOK.Enabled = True

@@ -1,4 +1,4 @@
-Namespace _TelvaLinFolderIcon
+Namespace TelvaLinFolderIcon
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmIconList
     Inherits DevExpress.XtraEditors.XtraForm

@@ -1,6 +1,5 @@
 Namespace TelmeTo
 Partial Public Class frmColorPalettes
-    Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
     ''' Color.Transparent (no colour given) until a colour is set or picked.
@@ -69,8 +68,8 @@ Partial Public Class frmColorPalettes
             Else
                 If msgDelete.Show = DialogResult.Yes Then
                     ' The item value is the palette's ID column, not its list position.
-                    Dim temp As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
-                    temp.Delete()
+                    Dim palette As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
+                    palette.Delete()
                     ReloadPalette()
                 End If
             End If
@@ -103,7 +102,7 @@ Partial Public Class frmColorPalettes
         PreparePalette(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
     End Sub
 
-    Public Function NewColor(_Val As Integer, _Rate As Single) As Byte
+    Public Function ScaleChannel(_Val As Integer, _Rate As Single) As Byte
         ' Scales a channel and caps it at 255. For example, 200 at rate 1.5 gives 255, and 100 at
         ' rate 0.5 gives 50.
         Return Math.Min(255, CInt(_Val * _Rate))
@@ -114,7 +113,6 @@ Partial Public Class frmColorPalettes
         ' skipped in every pass.
         Dim arr() As String = DataAccess.GetDataRowByID("tblColors", _ID)("clmColors").ToString.Split(vbCr)
         Dim _List As New List(Of Color)
-        _List.Capacity = 0
 
         ' Counts the non-blank entries, so it becomes the table's column count. Every later pass
         ' skips the same entries, so each row has exactly _Col colors.

@@ -8,7 +8,6 @@ Imports IconLib
 Namespace TelmeTo
 
 Partial Public Class frmColorPalettes
-    Inherits DevExpress.XtraEditors.XtraForm
 
 #Region "Add Color"
 
@@ -24,8 +23,8 @@ Partial Public Class frmColorPalettes
 
             ' The palette record is keyed by the Value of the selected cbPalettes item, so a
             ' palette must be selected.
-            Dim color As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
-            With color
+            Dim palette As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
+            With palette
                 .clmImage = CreateBanner.ToByte
                 .clmColors = ColorsToString()
                 .Save()
@@ -37,7 +36,7 @@ Partial Public Class frmColorPalettes
             ' preview of the selected palette.
             ImageCollection1.Images(cbPalettes.SelectedIndex) = CreateBanner()
 
-            PreparePalette(color.ID)
+            PreparePalette(palette.ID)
 
         Else
             msgListFull.Show()
@@ -70,7 +69,7 @@ Partial Public Class frmColorPalettes
     ''' One "R;G;B" line per color in list order, with alpha dropped; red gives "255;0;0".
     ''' </summary>
     Public Function ColorsToString() As String
-        Dim result As New List(Of String) With {.Capacity = 0}
+        Dim result As New List(Of String)
 
         For i As Integer = 0 To clbColors.Items.Count - 1
             Dim color As Drawing.Color = clbColors.Items(i)
@@ -93,8 +92,8 @@ Partial Public Class frmColorPalettes
                 If msgDelete.Show = Windows.Forms.DialogResult.Yes Then
                     clbColors.Items.RemoveAt(clbColors.SelectedIndex)
 
-                    Dim color As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
-                    With color
+                    Dim palette As New SingleItem_Colors(cbPalettes.Properties.Items(cbPalettes.SelectedIndex).Value)
+                    With palette
                         .clmImage = CreateBanner.ToByte
                         .clmColors = ColorsToString()
                         .Save()
