@@ -73,8 +73,6 @@ Friend Module DataAccess
 
     Public Adapter8 As New SQLiteDataAdapter
 
-    Public Adapter9 As New SQLiteDataAdapter
-
 #End Region
 
 #Region " Methods "

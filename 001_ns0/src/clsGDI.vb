@@ -126,7 +126,6 @@ Module GdiTools
     Private Function SortByLastModifiedfiles(ByVal folderPath As String) As System.Collections.Generic.List(Of String)
         Dim stringArrayCollection As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(folderPath)
         Dim list As System.Collections.Generic.List(Of String) = New System.Collections.Generic.List(Of String)
-        list.Capacity = 0
         For i As Integer = 0 To stringArrayCollection.Count - 1
 
             If Not FileIO.FileSystem.GetFileInfo(stringArrayCollection.Item(i)).Attributes.ToString.ToLower.Contains("hidden") Then
@@ -148,7 +147,6 @@ Public Module LastModiledFiles
     Public Function GetLastModifiedFiles(ByVal _Path As String) As System.Collections.Generic.List(Of String)
         Dim stringArrayCollection As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(_Path)
         Dim list As System.Collections.Generic.List(Of String) = New System.Collections.Generic.List(Of String)
-        list.Capacity = 0
         For i As Integer = 0 To stringArrayCollection.Count - 1
 
             If Not FileIO.FileSystem.GetFileInfo(stringArrayCollection.Item(i)).Attributes.ToString.Contains("Hidden") Then
@@ -174,7 +172,6 @@ Public Module LastModiledFiles
             Next
 
             Dim returnlist As New System.Collections.Generic.List(Of String)
-            returnlist.Capacity = 0
             returnlist.Add(list(1))
             returnlist.Add(list(0))
 

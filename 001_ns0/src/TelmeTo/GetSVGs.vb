@@ -3,7 +3,7 @@ Namespace TelmeTo
 ''' <summary>
 ''' A plain data holder. ID is -1 and the strings are empty until they are assigned.
 ''' </summary>
-Public Class GetSVGs1
+Public Class GetSVGs
     Property ID As Integer = -1
     Property MainSvg As String = ""
     Property BackSvg As String = ""

@@ -58,10 +58,10 @@ Public Class GetSvgDetails
         ' These defaults mark an unloaded icon: ID and PackID are -1, SVG strings are empty,
         ' raster layers are Nothing and lists are empty.
         BackTexture = ""
-        BackTransform = New List(Of PointF)() With {.Capacity = 0}
-        Colors = New List(Of Color)() With {.Capacity = 0}
+        BackTransform = New List(Of PointF)()
+        Colors = New List(Of Color)()
         CoverTexture = ""
-        CoverTransform = New List(Of PointF)() With {.Capacity = 0}
+        CoverTransform = New List(Of PointF)()
         DefaultBackColor = Color.FromArgb(246, 220, 111)
         DefaultColor = Color.FromArgb(246, 220, 111)
         DoubleSvg = ""
@@ -73,11 +73,11 @@ Public Class GetSvgDetails
         Layer_4 = Nothing
         NormalSvg = ""
         PackID = -1
-        Thumbnail_1 = New List(Of PointF)() With {.Capacity = 0}
-        Thumbnail_2 = New List(Of PointF)() With {.Capacity = 0}
-        Thumbnail_3 = New List(Of PointF)() With {.Capacity = 0}
-        Variables = New List(Of String)() With {.Capacity = 0}
-        VariablesBack = New List(Of String)() With {.Capacity = 0}
+        Thumbnail_1 = New List(Of PointF)()
+        Thumbnail_2 = New List(Of PointF)()
+        Thumbnail_3 = New List(Of PointF)()
+        Variables = New List(Of String)()
+        VariablesBack = New List(Of String)()
         IsPack = False
         Title = ""
     End Sub
@@ -208,10 +208,10 @@ Public Class GetSvgDetails
             End If
         Catch ex As Exception
             BackTexture = ""
-            BackTransform = New List(Of PointF)() With {.Capacity = 0}
-            Colors = New List(Of Color)() With {.Capacity = 0}
+            BackTransform = New List(Of PointF)()
+            Colors = New List(Of Color)()
             CoverTexture = ""
-            CoverTransform = New List(Of PointF)() With {.Capacity = 0}
+            CoverTransform = New List(Of PointF)()
             DefaultBackColor = Color.FromArgb(246, 220, 111)
             DefaultColor = Color.FromArgb(246, 220, 111)
             DoubleSvg = ""
@@ -224,11 +224,11 @@ Public Class GetSvgDetails
             NormalSvg = ""
             ' Here the thumbnail slots become empty lists, whereas a successful load with an empty
             ' column leaves them as Nothing.
-            Thumbnail_1 = New List(Of PointF)() With {.Capacity = 0}
-            Thumbnail_2 = New List(Of PointF)() With {.Capacity = 0}
-            Thumbnail_3 = New List(Of PointF)() With {.Capacity = 0}
-            Variables = New List(Of String)() With {.Capacity = 0}
-            VariablesBack = New List(Of String)() With {.Capacity = 0}
+            Thumbnail_1 = New List(Of PointF)()
+            Thumbnail_2 = New List(Of PointF)()
+            Thumbnail_3 = New List(Of PointF)()
+            Variables = New List(Of String)()
+            VariablesBack = New List(Of String)()
             Title = ""
         End Try
     End Sub
@@ -240,13 +240,13 @@ Public Class GetSvgDetails
     ''' <returns>List(of PointF)</returns>
     Private Function BackString(_String As String) As List(Of PointF)
         If _String.Trim() = "" Then
-            Return New List(Of PointF)() With {.Capacity = 0}
+            Return New List(Of PointF)()
         End If
 
         ' Points are separated by "|" and coordinates by ",". For example "10,20|30,40" gives
         ' (10,20) and (30,40). Blank segments are skipped, so a trailing "|" is harmless.
         Dim Splited = _String.Split("|"c)
-        Dim result As New List(Of PointF)() With {.Capacity = 0}
+        Dim result As New List(Of PointF)()
         Dim SplitedPoint As String()
         For Each P In Splited
             If P.Trim <> "" Then
@@ -263,7 +263,7 @@ Public Class GetSvgDetails
         ' Entries are separated by carriage returns and blank entries are skipped. The other
         ' entries are passed on exactly as split, without trimming.
         Dim Splited As String() = _String.Split(vbCr)
-        Dim Result = New List(Of Color)() With {.Capacity = 0}
+        Dim Result = New List(Of Color)()
         For Each item In Splited
             If item.Trim <> "" Then
                 Result.Add(Conversions.ConvertRgbStringToColor(item))
@@ -281,14 +281,14 @@ Public Class GetSvgDetails
     End Function
 
     Private Function GetVariables(_String As String) As List(Of String)
-        Dim res As New List(Of String)() With {.Capacity = 0}
+        Dim res As New List(Of String)()
         ' Same carriage-return format as GetColors, but here each kept entry is trimmed before it
         ' is added.
         Dim Splited = _String.Split(vbCr)
 
-        For Each str As String In Splited
-            If str.Trim <> "" Then
-                res.Add(str.Trim)
+        For Each item As String In Splited
+            If item.Trim <> "" Then
+                res.Add(item.Trim)
             End If
         Next
 
@@ -379,7 +379,7 @@ Public Class GetSvgDetails
     Private Function GetLastModifiedFiles(_Path As String) As List(Of String)
         ' Files are taken in the order GetFiles returns them; no sorting by date happens here.
         Dim Folders As ObjectModel.ReadOnlyCollection(Of String) = FileIO.FileSystem.GetFiles(_Path)
-        Dim FilteredFiles As List(Of String) = New List(Of String)() With {.Capacity = 0}
+        Dim FilteredFiles As List(Of String) = New List(Of String)()
         For Each FileItem In Folders
             If Not FileIO.FileSystem.GetFileInfo(FileItem).Attributes.ToString().Contains("Hidden") Then
                 FilteredFiles.Add(FileItem)

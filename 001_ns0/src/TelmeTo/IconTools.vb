@@ -31,8 +31,8 @@ Public Module IconTools
         ' SHGFI_LARGEICON is zero, so leaving out SHGFI_SMALLICON gives the large icon.
         ico16 = SHGetFileInfo(_Path, 0, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON)
         ' The bitmap is a copy, so the icon and the shell's icon handle are released.
-        Using icon1 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
-            Dim result As System.Drawing.Image = icon1.ToBitmap
+        Using icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
+            Dim result As System.Drawing.Image = icon.ToBitmap
             DestroyIcon(shinfo.hIcon)
             Return result
         End Using
@@ -44,14 +44,13 @@ Public Module IconTools
         shinfo.szTypeName = New String(vbNullChar, 80)
         ico16 = SHGetFileInfo(_Path, 0, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON Or SHGFI_SMALLICON)
         ' The bitmap is a copy, so the icon and the shell's icon handle are released.
-        Using icon1 As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
-            Dim result As System.Drawing.Image = icon1.ToBitmap
+        Using icon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
+            Dim result As System.Drawing.Image = icon.ToBitmap
             DestroyIcon(shinfo.hIcon)
             Return result
         End Using
     End Function
 
-    Dim myObject As Object = 0
     ''' <summary>
     ''' Every 16-pixel, 32-bit image of icon iconIndex is written to the same outputPath. If none
     ''' match, no file is opened.

@@ -93,7 +93,7 @@ Public Class ImageData
         ' Stride is the byte length of one locked row and can be larger than width * 4; for
         ' example, 10 pixels give at least 40 bytes per row.
         Dim byteCount As Integer = (bmpData.Stride * srcBmp.Height)
-        Dim srcData As Byte() = New Byte((byteCount - 1) + 1 - 1) {}
+        Dim srcData As Byte() = New Byte(byteCount - 1) {}
         Copy(scan0, srcData, 0, byteCount)
         ' These extra bytes at the end of each row hold no pixels and are skipped after every row.
         Dim padding As Integer = (bmpData.Stride - (width * 4))
@@ -140,7 +140,7 @@ Public Class ImageData
         Dim bmpData As BitmapData = result.LockBits(New Rectangle(0, 0, width, height), ImageLockMode.ReadWrite, PixelFormat.Format32bppArgb)
         Dim scan0 As IntPtr = bmpData.Scan0
         Dim byteCount As Integer = (bmpData.Stride * result.Height)
-        Dim destination As Byte() = New Byte((byteCount - 1) + 1 - 1) {}
+        Dim destination As Byte() = New Byte(byteCount - 1) {}
         Dim padding As Integer = (bmpData.Stride - (width * 4))
         Dim index As Integer = 0
         Dim lastRow As Integer = (height - 1)
@@ -148,12 +148,12 @@ Public Class ImageData
             Dim lastColumn As Integer = (width - 1)
             For x As Integer = 0 To lastColumn
                 ' Pixels that a missing or smaller channel does not cover get 0 for that colour.
-                destination(index) = If(ImageData.ReadByteArray(Me.blueChannel, x, y), Me.blueChannel(x, y), 0)
-                destination((index + 1)) = If(ImageData.ReadByteArray(Me.greenChannel, x, y), Me.greenChannel(x, y), 0)
-                destination((index + 2)) = If(ImageData.ReadByteArray(Me.redChannel, x, y), Me.redChannel(x, y), 0)
+                destination(index) = If(ImageData.IsInside(Me.blueChannel, x, y), Me.blueChannel(x, y), 0)
+                destination((index + 1)) = If(ImageData.IsInside(Me.greenChannel, x, y), Me.greenChannel(x, y), 0)
+                destination((index + 2)) = If(ImageData.IsInside(Me.redChannel, x, y), Me.redChannel(x, y), 0)
                 ' A missing alpha defaults to 255, so those pixels come out fully opaque instead
                 ' of transparent.
-                destination((index + 3)) = If(ImageData.ReadByteArray(Me.alphaChannel, x, y), Me.alphaChannel(x, y), 255)
+                destination((index + 3)) = If(ImageData.IsInside(Me.alphaChannel, x, y), Me.alphaChannel(x, y), 255)
                 index += 4
             Next
             index += padding
@@ -167,7 +167,7 @@ Public Class ImageData
     ''' Returns True only when (x, y) lies inside the array. Only the upper bounds are checked,
     ''' because callers never pass negative values.
     ''' </summary>
-    Private Shared Function ReadByteArray(ByVal byteArray As Byte(,), ByVal x As Integer, ByVal y As Integer) As Boolean
+    Private Shared Function IsInside(ByVal byteArray As Byte(,), ByVal x As Integer, ByVal y As Integer) As Boolean
         If (byteArray Is Nothing) Then
             Return False
         End If

@@ -10,10 +10,10 @@ Public Class frmCustomSource
         End Try
     End Sub
 
-    Private Sub ucCustomSource1_Close() Handles UcFrom1.Close
+    Private Sub UcFrom1_Close() Handles UcFrom1.Close
         Me.Close()
     End Sub
-    Private Sub ucCustomSource1_ChangeIcon(BytArray As Byte(), Title As String, Info As String, Tip As String) Handles UcFrom1.ChangeIcon
+    Private Sub UcFrom1_ChangeIcon(BytArray As Byte(), Title As String, Info As String, Tip As String) Handles UcFrom1.ChangeIcon
         For i = 0 To AppSettings.SelectedFolders.Count - 1
             Call ChangeFolderIcon(AppSettings.SelectedFolders(i), BytArray, False, Title, Info, Tip)
         Next

@@ -14,7 +14,7 @@ Public Class frmLoadProject
     Public Property ThemeColor As String = ""
 
     Public Property ProjectPath As String = ""
-    Public Property Layers As New List(Of Annotater)() With {.Capacity = 0}
+    Public Property Layers As New List(Of Annotater)()
     Public Property ImageByte As Byte() = Nothing
     Private Sub frmLoadProject_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Icon
@@ -44,34 +44,32 @@ Public Class frmLoadProject
             ' These are the same "clmBack" bytes kept in ImageByte, also written to a temp file so
             ' the caller can read them from ProjectPath.
             FileIO.FileSystem.WriteAllBytes(ProjectPath, dgv01.GetFocusedDataRow()("clmBack"), False)
-            ' This must run before Close, because _Go reads the ID of the focused row.
-            Layers = _Go()
+            ' This must run before Close, because LoadLayers reads the ID of the focused row.
+            Layers = LoadLayers()
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Else
             Me.msgSelectProject.Show()
         End If
     End Sub
-    Function _Go()
+    Function LoadLayers()
         Dim dTableLayers = DataAccess.GetData(DataAccess.dtProjectDetails, "ProjectID=" & Me.dgv01.GetFocusedDataRow()("ID"))
-        Dim oLayers As List(Of Annotater) = New List(Of Annotater)() With {.Capacity = 0}
-        For index As Integer = 0 To dTableLayers.Rows.Count - 1 Step 1
+        Dim oLayers As List(Of Annotater) = New List(Of Annotater)()
+        For index As Integer = 0 To dTableLayers.Rows.Count - 1
             Dim OLayer As New SingleItem_ProjectDetails(dTableLayers.Rows(index)(0))
-            Dim SingleOLayer As Annotater = New Annotater()
+            Dim layer As Annotater = New Annotater()
 
-            With SingleOLayer
+            With layer
                 .IsLoading = True
                 .KeepRatio = False
                 ' The list count comes before the timestamp, so layers built within the same
                 ' second still get distinct IDs.
                 .ID = oLayers.Count & Now.ToString("yyyy_MM_dd_HH_mm_ss")
                 .AnnotaterType = OLayer.AnnotaterType
-                .BackColor = GetColor(OLayer.BackColor.ToString)
+                .BackColor = GetColor(OLayer.BackColor)
                 .BackgroundImage = Conversions.ConvertSvgPng(OLayer.Svg, 512)
                 .SvgImage = OLayer.Svg
                 .SvgColor = New ColorsList()
-                If .SvgImage.Trim = "" Then
-                End If
                 ' A stored background image makes this a bitmap layer, replacing the type and the
                 ' rendered SVG image set above.
                 If Not IsDBNull(OLayer.BackgroundImage) And OLayer.BackgroundImage IsNot Nothing Then
@@ -120,7 +118,7 @@ Public Class frmLoadProject
 
 
             End With
-            oLayers.Add(SingleOLayer)
+            oLayers.Add(layer)
         Next
         Return oLayers
     End Function
@@ -162,30 +160,30 @@ Public Class frmLoadProject
                 End If
             Next
         Next
-        Dim Region As Region = New Region(gp)
+        Dim visibleRegion As Region = New Region(gp)
         gp.Dispose()
-        Return Region
+        Return visibleRegion
 
     End Function
     ''' <summary>
     ''' Expects "name|size|style", where style is the FontStyle number. "Tahoma|8.25|1" gives Tahoma
     ''' 8.25 bold. An empty string falls back to the form's font.
     ''' </summary>
-    Function GetFont(_f As String) As Font
-        If _f.ToString.Trim = "" Then
+    Function GetFont(fontText As String) As Font
+        If fontText.Trim = "" Then
             Return Me.Font
         End If
-        Dim _s = _f.Split("|")
-        Return New Font(_s(0).Trim(), CSng(_s(1).Trim()), CType(_s(2).Trim(), FontStyle))
+        Dim parts = fontText.Split("|")
+        Return New Font(parts(0).Trim(), CSng(parts(1).Trim()), CType(parts(2).Trim(), FontStyle))
     End Function
     ''' <summary>
     ''' An empty string gives Transparent.
     ''' </summary>
-    Function GetColor(_f As String) As Color
-        If _f.ToString = "" Then
+    Function GetColor(colorText As String) As Color
+        If colorText.ToString = "" Then
             Return Color.Transparent
         End If
-        Return Conversions.ConvertHexToColor(_f.ToString().Trim)
+        Return Conversions.ConvertHexToColor(colorText.Trim)
     End Function
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
@@ -193,8 +191,8 @@ Public Class frmLoadProject
 
             If msgDelete.Show = Windows.Forms.DialogResult.Yes Then
 
-                Dim OSP As New SingleItem_Project(CInt(dgv01.GetFocusedDataRow()("ID")))
-                OSP.Delete()
+                Dim project As New SingleItem_Project(CInt(dgv01.GetFocusedDataRow()("ID")))
+                project.Delete()
                 ' Rebinding drops the deleted row from the list.
                 Me.dgv00.DataSource = DataAccess.GetData(DataAccess.dtProject)
             End If

@@ -7,7 +7,6 @@ Namespace TelmeTo
 ''' into the hosted control's Paths.
 ''' </summary>
 Public Class frmMain
-    Private Flag As Boolean = False
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CheckForIllegalCrossThreadCalls = False
@@ -139,7 +138,7 @@ Public Class frmMain
                 ucLib.Dock = DockStyle.Fill
                 ' The hosted control gets a fresh one-item list with the current folder.
                 ' ucSelectedPath_SelectedPathChanged replaces it whenever the selection changes.
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ' ChangeIcon raised by the control writes the icon to the selected folder. Close
@@ -153,7 +152,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucLibrary
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.Paths.Add(ucSelectedPath.Path)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -171,7 +170,7 @@ Public Class frmMain
                 pnlObjects.Controls.Clear()
                 Dim ucLib As New ucAnyColor
                 ucLib.Dock = DockStyle.Fill
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -183,7 +182,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucAnyColor
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -201,7 +200,7 @@ Public Class frmMain
                 pnlObjects.Controls.Clear()
                 Dim ucLib As New ucIconMerge
                 ucLib.Dock = DockStyle.Fill
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -213,7 +212,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucIconMerge
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -231,7 +230,7 @@ Public Class frmMain
                 pnlObjects.Controls.Clear()
                 Dim ucLib As New ucFrom
                 ucLib.Dock = DockStyle.Fill
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -243,7 +242,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucFrom
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -261,7 +260,7 @@ Public Class frmMain
                 pnlObjects.Controls.Clear()
                 Dim ucLib As New ucWindowsIcons
                 ucLib.Dock = DockStyle.Fill
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -273,7 +272,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucWindowsIcons
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -294,7 +293,7 @@ Public Class frmMain
                 pnlObjects.Controls.Clear()
                 Dim ucLib As New ucIconFactory
                 ucLib.Dock = DockStyle.Fill
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -306,7 +305,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucIconFactory
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -324,7 +323,7 @@ Public Class frmMain
                 pnlObjects.Controls.Clear()
                 Dim ucLib As New ucTexture
                 ucLib.Dock = DockStyle.Fill
-                ucLib.Paths = New List(Of String)(0)
+                ucLib.Paths = New List(Of String)
                 ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
                 ucLib.Paths.Add(ucSelectedPath.Path)
                 AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -336,7 +335,7 @@ Public Class frmMain
             pnlObjects.Controls.Clear()
             Dim ucLib As New ucTexture
             ucLib.Dock = DockStyle.Fill
-            ucLib.Paths = New List(Of String)(0)
+            ucLib.Paths = New List(Of String)
             ucLib.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
             ucLib.Paths.Add(ucSelectedPath.Path)
             AddHandler ucLib.ChangeIcon, AddressOf ChangeIcon
@@ -351,7 +350,7 @@ Public Class frmMain
     ''' Factory holds unfinished work. Answering Yes ("continue the design") returns False and keeps
     ''' the panel. Answering No returns True.
     ''' </summary>
-    Public Function CanChangeThePanel()
+    Public Function CanChangeThePanel() As Boolean
         If pnlObjects.Controls.Count = 0 Then Return True
         If TypeOf pnlObjects.Controls(0) Is ucIconFactory = False Then Return True
         ' A null annotation list means nothing has been drawn, so switching needs no prompt.
@@ -578,7 +577,7 @@ Public Class frmMain
             ' Controls without one throw, and the inner Catch lets the type-specific refreshes
             ' below still run.
             Try
-                CObj(pnlObjects.Controls(0)).Paths = New List(Of String)(0)
+                CObj(pnlObjects.Controls(0)).Paths = New List(Of String)
                 CObj(pnlObjects.Controls(0)).Paths.Add(ucSelectedPath.Path)
             Catch
             End Try

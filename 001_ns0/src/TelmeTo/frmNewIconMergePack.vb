@@ -40,7 +40,7 @@ Public Class frmNewIconMergePack
                 If (lstFiles.Items(i).ToString().ToLower.EndsWith(".svg")) Then
                     Try
                         ' The SVG text itself is stored, while the image comes from a 48x48 render.
-                        Using Image As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48)), Small As Image = Utilities.ResizeImage(Image, New Size(48, 48), True)
+                        Using rendered As Image = Conversions.ConvertSvgPng(FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), New Size(48, 48)), Small As Image = Utilities.ResizeImage(rendered, New Size(48, 48), True)
                             Transactions.tblIconMerge_Insert(-1, txtPackName.Text.Trim, Utilities.ToByte(Small), GetName(lstFiles.Items(i)), FileIO.FileSystem.ReadAllText(lstFiles.Items(i)), "", "", True)
                         End Using
                         ' Worked example: the second of four files gives (2 / 4) * 100 = 50.
@@ -51,8 +51,8 @@ Public Class frmNewIconMergePack
                     End Try
                 Else
                     Try
-                        Using _Image As Image = Utilities.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i))), Small As Image = Utilities.ResizeImage(_Image, New Size(48, 48), True)
-                            Transactions.tblIconMerge_Insert(-1, txtPackName.Text.Trim, Utilities.ToByte(Small), GetName(lstFiles.Items(i)), Convert.ToBase64String(Utilities.ToByte(_Image)), "", "", True)
+                        Using picture As Image = Utilities.ByteToImage(FileIO.FileSystem.ReadAllBytes(lstFiles.Items(i))), Small As Image = Utilities.ResizeImage(picture, New Size(48, 48), True)
+                            Transactions.tblIconMerge_Insert(-1, txtPackName.Text.Trim, Utilities.ToByte(Small), GetName(lstFiles.Items(i)), Convert.ToBase64String(Utilities.ToByte(picture)), "", "", True)
                         End Using
                         prgProgess.Position = (((i + 1) / lstFiles.ItemCount) * 100)
                         Application.DoEvents()
@@ -70,9 +70,9 @@ Public Class frmNewIconMergePack
     ''' Strips the extension, so "C:\x\star.png" gives "star".
     ''' </summary>
     Public Function GetName(ByVal _Path As String) As String
-        Dim Temp As String = FileIO.FileSystem.GetName(_Path)
+        Dim fileName As String = FileIO.FileSystem.GetName(_Path)
         Dim Ext As String = FileIO.FileSystem.GetFileInfo(_Path).Extension
-        Return Temp.Replace(Ext, "").Trim()
+        Return fileName.Replace(Ext, "").Trim()
     End Function
 
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click

@@ -7,7 +7,7 @@ Public Class frmSwitchTo
     ''' <summary>
     ''' The folders the chosen tool applies to; the tool's window gets this same list.
     ''' </summary>
-    Public Property Paths As List(Of String) = New List(Of String)(0)
+    Public Property Paths As List(Of String) = New List(Of String)
 
     Private Sub frmSwitchTo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Icon

@@ -6,19 +6,19 @@ Partial Class ucCreateIconPackFromImages
 #Region " Private Methods "
 
     Private Sub btnSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectAll.Click
-        For I As Integer = 0 To dgv01.RowCount - 1 Step 1
+        For I As Integer = 0 To dgv01.RowCount - 1
             dgv01.SetRowCellValue(I, "clmState", True)
         Next
     End Sub
 
     Private Sub btnInvertSelection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInvertSelection.Click
-        For I As Integer = 0 To dgv01.RowCount - 1 Step 1
+        For I As Integer = 0 To dgv01.RowCount - 1
             dgv01.SetRowCellValue(I, "clmState", Not dgv01.GetRowCellValue(I, "clmState"))
         Next
     End Sub
 
     Private Sub btnClearSelection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearSelection.Click
-        For I As Integer = 0 To dgv01.RowCount - 1 Step 1
+        For I As Integer = 0 To dgv01.RowCount - 1
             dgv01.SetRowCellValue(I, "clmState", False)
         Next
     End Sub
@@ -53,7 +53,7 @@ Partial Class ucCreateIconPackFromImages
                     End With
                     ' The new ID is read back by name, which relies on the uniqueness check above.
                     Dim intID As Integer = Transactions.GetPackID(txtPackName.Text.Trim)
-                    For I As Integer = 0 To _Checked.Length - 1 Step 1
+                    For I As Integer = 0 To _Checked.Length - 1
                         With New SingleItem_IconDetails
                             .clmColor = ""
                             .clmColors = ""
@@ -64,8 +64,6 @@ Partial Class ucCreateIconPackFromImages
                             .clmTitle = _Checked(I).Item("clmName")
                             .clmBackMask = ""
                             .clmBackTransform = ""
-                            .clmColor = ""
-                            .clmColors = ""
                             .clmCoverTransform = ""
                             .clmDefaultBackColor = ""
                             .clmDouble = ""
@@ -123,7 +121,7 @@ Partial Class ucCreateIconPackFromImages
                 ' every selected file.
                 If _Ext = ".png" Or _Ext = ".bmp" Or _Ext = ".gif" Or _Ext = ".jpg" Or _Ext = ".tif" Then
                     tblFolders.Rows.Clear()
-                    For I As Integer = 0 To _Paths.Length - 1 Step 1
+                    For I As Integer = 0 To _Paths.Length - 1
                         If _Paths(I).Trim <> "" Then
                             ' Only the last extension is removed, so "a.png.png" becomes "a.png".
                             Dim _Name As String = IO.Path.GetFileNameWithoutExtension(_Paths(I)).Trim
@@ -134,8 +132,7 @@ Partial Class ucCreateIconPackFromImages
                             Dim _Img256 As Image = Utilities.ResizeImage(_Img, New System.Drawing.Size(256, 256), True)
                             Dim _Img48 As Image = Utilities.ResizeImage(_Img, New System.Drawing.Size(48, 48), True)
                             Dim _Img16 As Image = Utilities.ResizeImage(_Img, New System.Drawing.Size(16, 16), True)
-                            Dim mi As MultiIcon = New MultiIcon()
-                            mi = Conversions.ConvertImgIcon(Conversions.AlignImageForIcon(_Img256))
+                            Dim mi As MultiIcon = Conversions.ConvertImgIcon(Conversions.AlignImageForIcon(_Img256))
                             ' The argument order must match the designer's column order: 48px
                             ' thumbnail, name, icon bytes built from the 256px copy, unchecked
                             ' state, then the 16px image for clmShell.
@@ -148,14 +145,14 @@ Partial Class ucCreateIconPackFromImages
                     Next
                 ElseIf _Ext = ".ico" Or _Ext = ".icl" Then
                     tblFolders.Rows.Clear()
-                    For I As Integer = 0 To _Paths.Length - 1 Step 1
+                    For I As Integer = 0 To _Paths.Length - 1
                         If _Paths(I).Trim <> "" Then
                             LoadWindowsIcons(_Paths(I))
                         End If
                     Next
                 ElseIf _Ext = ".exe" Or _Ext = ".ocx" Or _Ext = ".dll" Then
                     tblFolders.Rows.Clear()
-                    For I As Integer = 0 To _Paths.Length - 1 Step 1
+                    For I As Integer = 0 To _Paths.Length - 1
                         If _Paths(I).Trim <> "" Then
                             LoadWindowsIcons(_Paths(I))
                         End If
@@ -168,10 +165,9 @@ Partial Class ucCreateIconPackFromImages
     End Sub
 
     Public Sub LoadWindowsIcons(ByVal _Path As String)
-        Dim _WindowsIcons As String = _Path
         Dim icons As MultiIcon
         icons = New MultiIcon()
-        Call icons.Load(_WindowsIcons)
+        Call icons.Load(_Path)
         Dim SC As Integer
         For SC = 0 To icons.Count - 1
             For Each singleIcon As IconImage In icons.Item(SC)

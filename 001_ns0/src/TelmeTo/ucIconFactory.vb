@@ -15,7 +15,7 @@ Public Class ucIconFactory
     ''' </summary>
     Public Event ChangeIcon(_Icon As Byte(), _Pack As String, _Code_1 As String, _Code_2 As String)
 
-    Public Property Paths As List(Of String) = New List(Of String) With {.Capacity = 0}
+    Public Property Paths As List(Of String) = New List(Of String)
 
     ''' <summary>
     ''' Shows or hides the "Switch to..." button.
@@ -91,7 +91,7 @@ Public Class ucIconFactory
             .BaseColor = Conversions.ConvertColorToHex(c)
             .CustomBackColor = .BaseColor
 
-            If .gAnnotates Is Nothing Then .gAnnotates = New List(Of Annotater) With {.Capacity = 0}
+            If .gAnnotates Is Nothing Then .gAnnotates = New List(Of Annotater)
             Dim index As Integer = .gAnnotates.FindIndex(Function(a) a.IsCover)
             If cover Is Nothing Then
                 If index >= 0 Then .gAnnotates.RemoveAt(index)
@@ -149,7 +149,7 @@ Public Class ucIconFactory
     ''' </summary>
     Private Sub btnAddText_Click(sender As Object, e As EventArgs) Handles btnAddText.Click
         With Canvas1.BaseCanvas
-            If .gAnnotates Is Nothing Then .gAnnotates = New List(Of Annotater) With {.Capacity = 0}
+            If .gAnnotates Is Nothing Then .gAnnotates = New List(Of Annotater)
             Dim _ID As String = .gAnnotates.Count & Now.ToString("yyyy_MM_dd_HH_mm_ss")
             Dim a As New Annotater With {.ID = _ID, .Title = "Text", .Text = "Text",
                                          .AnnotaterType = Annotater.ObjectModes.ModeReactDrawRotate,

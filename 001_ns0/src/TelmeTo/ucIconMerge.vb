@@ -17,7 +17,7 @@ Public Class ucIconMerge
     ''' </summary>
     Public Event ChangeIcon(_Icon As Byte(), _Pack As String, _Code_1 As String, _Code_2 As String)
 
-    Public Property Paths As List(Of String) = New List(Of String) With {.Capacity = 0}
+    Public Property Paths As List(Of String) = New List(Of String)
 
     ''' <summary>
     ''' Shows or hides the layout item that holds the "Switch to..." button, so a host can drop that
@@ -65,10 +65,10 @@ Public Class ucIconMerge
     Sub LoadPacks()
         ' Only packs flagged clmAllowMerge=1 are listed. The combo is sorted, so index 0 is the
         ' alphabetically first pack.
-        Dim tmp As DataTable = DataAccess.GetData(DataAccess.dtIconMerge, "ID>0 And clmAllowMerge=1", "Distinct(clmPack)")
+        Dim packs As DataTable = DataAccess.GetData(DataAccess.dtIconMerge, "ID>0 And clmAllowMerge=1", "Distinct(clmPack)")
         cbIconPacks.Properties.Items.Clear()
-        For items As Integer = 0 To tmp.Rows.Count - 1
-            cbIconPacks.Properties.Items.Add(tmp.Rows(items)("clmPack"))
+        For i As Integer = 0 To packs.Rows.Count - 1
+            cbIconPacks.Properties.Items.Add(packs.Rows(i)("clmPack"))
         Next
     End Sub
 
@@ -120,14 +120,14 @@ Public Class ucIconMerge
                         Canvas1.gAnnotates(0).Object_Y = 0
                         Canvas1.gAnnotates(0).IsCover = True
                     Else
-                        For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                            If Canvas1.gAnnotates(As_).Locked = True Then
-                                Canvas1.gAnnotates(As_).BackgroundImage = Conversions.ConvertSvgPng(strLayer_1, 512)
-                                Canvas1.gAnnotates(As_).ObjectWidth = 512
-                                Canvas1.gAnnotates(As_).ObjectHeight = 512
-                                Canvas1.gAnnotates(As_).Object_X = 0
-                                Canvas1.gAnnotates(As_).Object_Y = 0
-                                Canvas1.gAnnotates(As_).IsCover = True
+                        For i = 0 To Canvas1.gAnnotates.Count - 1
+                            If Canvas1.gAnnotates(i).Locked = True Then
+                                Canvas1.gAnnotates(i).BackgroundImage = Conversions.ConvertSvgPng(strLayer_1, 512)
+                                Canvas1.gAnnotates(i).ObjectWidth = 512
+                                Canvas1.gAnnotates(i).ObjectHeight = 512
+                                Canvas1.gAnnotates(i).Object_X = 0
+                                Canvas1.gAnnotates(i).Object_Y = 0
+                                Canvas1.gAnnotates(i).IsCover = True
                             End If
                         Next
                     End If
@@ -150,10 +150,10 @@ Public Class ucIconMerge
     Public Sub PaintFolder(_Color As Color)
         Try
             If dgv00.GetFocusedDataRow()("clmIsSvg") = True Then
-                Dim Str As String = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1).NormalSvg
-                Dim s As String = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
-                Dim strVariables As String = Conversions.ApplyColor(Str, _Color, s)
-                Canvas1.Image = Conversions.ConvertSvgPng(strVariables, 512)
+                Dim templateSvg As String = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1).NormalSvg
+                Dim variables As String = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
+                Dim coloredSvg As String = Conversions.ApplyColor(templateSvg, _Color, variables)
+                Canvas1.Image = Conversions.ConvertSvgPng(coloredSvg, 512)
             End If
         Catch
 
@@ -175,7 +175,7 @@ Public Class ucIconMerge
 
                     strVariables = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID")).Rows(0)("clmNormalVariables").ToString
 
-                    If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater) With {.Capacity = 0}
+                    If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater)
 
                     Call PaintFolder()
 
@@ -187,19 +187,19 @@ Public Class ucIconMerge
                             If Canvas1.gAnnotates.Count = 1 Then
                                 Canvas1.AddAnotation(Transactions.GetIconMerge(dgv01.GetFocusedDataRow()("ID")))
 
-                                For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                                    If Canvas1.gAnnotates(As_).Locked = False Then
-                                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                                For i = 0 To Canvas1.gAnnotates.Count - 1
+                                    If Canvas1.gAnnotates(i).Locked = False Then
+                                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                                         ' The overlay is sent back so the cover layer is drawn
                                         ' over the icon.
                                         Canvas1.SendToBackAnnotation()
                                     End If
                                 Next
                             Else
-                                For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                                    If Canvas1.gAnnotates(As_).Locked = False Then
-                                        Canvas1.gAnnotates(As_).BackgroundImage = Transactions.GetIconMerge(dgv01.GetFocusedDataRow()("ID"))
-                                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                                For i = 0 To Canvas1.gAnnotates.Count - 1
+                                    If Canvas1.gAnnotates(i).Locked = False Then
+                                        Canvas1.gAnnotates(i).BackgroundImage = Transactions.GetIconMerge(dgv01.GetFocusedDataRow()("ID"))
+                                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                                         Canvas1.SendToBackAnnotation()
                                     End If
                                 Next
@@ -231,15 +231,15 @@ Public Class ucIconMerge
 
     Sub LoadDetails()
         Dim dt As DataTable = DataAccess.GetData(DataAccess.dtIconDetails, "clmImage Is Null")
-        Dim lst As List(Of String) = New List(Of String) With {.Capacity = 0}
+        Dim lst As List(Of String) = New List(Of String)
         ' Seeding -1 keeps the IN list from being empty. With no qualifying template the filter
         ' becomes "ID IN (-1)", which matches nothing instead of failing to parse.
         lst.Add(-1)
-        For rows As Integer = 0 To dt.Rows.Count - 1
+        For i As Integer = 0 To dt.Rows.Count - 1
             ' Templates missing Layer_1 or Layer_3 are skipped because the cover cannot be built
             ' without both.
-            If dt.Rows(rows)("clmLayer_3").ToString = "" OrElse dt.Rows(rows)("clmLayer_1").ToString = "" Then Continue For
-            lst.Add(dt.Rows(rows)("clmPackID"))
+            If dt.Rows(i)("clmLayer_3").ToString = "" OrElse dt.Rows(i)("clmLayer_1").ToString = "" Then Continue For
+            lst.Add(dt.Rows(i)("clmPackID"))
         Next
         gc00.DataSource = DataAccess.GetData(DataAccess.dtPacks, "clmIsSvg=1 AND ID IN (" & Join(lst.ToArray, ", ") & ")")
     End Sub
@@ -285,7 +285,7 @@ Public Class ucIconMerge
                     Canvas1.CurrgAnnotater.ExtractColors(_SVG)
                 Else
                     Canvas1.CurrgAnnotater.SvgImage = ""
-                    Canvas1.CurrgAnnotater.SvgColor = New ColorsList With {.Capacity = 0}
+                    Canvas1.CurrgAnnotater.SvgColor = New ColorsList
                     Canvas1.CurrgAnnotater.BackgroundImage = _Img
                 End If
 
@@ -297,33 +297,33 @@ Public Class ucIconMerge
                 Canvas1.SendToBackAnnotation()
 
                 ' Applies the aspect-ratio flag to the overlay that was just added.
-                CheckEdit3_CheckedChanged(Nothing, Nothing)
+                chkAspectRatio_CheckedChanged(Nothing, Nothing)
             Else
                 Dim _Img As Image = Transactions.GetIconMerge(dgv01.GetFocusedDataRow()("ID"))
                 If _Img Is Nothing Then
                     msgUnRegistered.Show()
                     Exit Sub
                 End If
-                For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                    If Canvas1.gAnnotates(As_).Locked = False Then
-                        Canvas1.gAnnotates(As_).BackgroundImage = _Img
+                For i = 0 To Canvas1.gAnnotates.Count - 1
+                    If Canvas1.gAnnotates(i).Locked = False Then
+                        Canvas1.gAnnotates(i).BackgroundImage = _Img
 
                         Dim _SVG As String = Transactions.GetSVG(dgv01.GetFocusedDataRow()("ID"))
                         If _SVG <> "" Then
-                            Canvas1.gAnnotates(As_).SvgImage = _SVG
-                            Canvas1.gAnnotates(As_).ExtractColors(_SVG)
+                            Canvas1.gAnnotates(i).SvgImage = _SVG
+                            Canvas1.gAnnotates(i).ExtractColors(_SVG)
                         Else
-                            Canvas1.gAnnotates(As_).SvgImage = ""
-                            Canvas1.gAnnotates(As_).SvgColor = New ColorsList With {.Capacity = 0}
-                            Canvas1.gAnnotates(As_).BackgroundImage = _Img
+                            Canvas1.gAnnotates(i).SvgImage = ""
+                            Canvas1.gAnnotates(i).SvgColor = New ColorsList
+                            Canvas1.gAnnotates(i).BackgroundImage = _Img
                         End If
 
-                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                         Canvas1.SendToBackAnnotation()
 
-                        CheckEdit3_CheckedChanged(Nothing, Nothing)
+                        chkAspectRatio_CheckedChanged(Nothing, Nothing)
 
-                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                     End If
                 Next
             End If
@@ -443,20 +443,20 @@ Public Class ucIconMerge
         If tpMergeSource.SelectedTabPageIndex = 0 Then
             ' Switching tabs swaps what the single unlocked overlay shows: the focused library
             ' icon on tab 0, the browsed image otherwise.
-            If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater) With {.Capacity = 0}
+            If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater)
             dgv01_ItemClick(Nothing, Nothing)
-            CheckEdit2_CheckedChanged_1(Nothing, Nothing)
+            chkKeepRatio_CheckedChanged(Nothing, Nothing)
         Else
             If pbIconMerge.Image IsNot Nothing Then
-                If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater) With {.Capacity = 0}
+                If Canvas1.gAnnotates Is Nothing Then Canvas1.gAnnotates = New List(Of Annotater)
                 If Canvas1.gAnnotates.Count = 1 Then
                     Canvas1.AddAnotation(pbIconMerge.Image)
                     Canvas1.SendToBackAnnotation()
                 Else
-                    For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                        If Canvas1.gAnnotates(As_).Locked = False Then
-                            Canvas1.gAnnotates(As_).BackgroundImage = pbIconMerge.Image
-                            Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                    For i = 0 To Canvas1.gAnnotates.Count - 1
+                        If Canvas1.gAnnotates(i).Locked = False Then
+                            Canvas1.gAnnotates(i).BackgroundImage = pbIconMerge.Image
+                            Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                             Canvas1.SendToBackAnnotation()
                         End If
                     Next
@@ -507,33 +507,33 @@ Public Class ucIconMerge
                 ' On this tab the overlay's ratio flag comes from chkKeepRatio, not
                 ' chkAspectRatio. Both checkboxes write the same KeepRatio property, and the last
                 ' handler called wins.
-                CheckEdit2_CheckedChanged_1(Nothing, Nothing)
+                chkKeepRatio_CheckedChanged(Nothing, Nothing)
 
-                For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                    If Canvas1.gAnnotates(As_).Locked = False Then
-                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                For i = 0 To Canvas1.gAnnotates.Count - 1
+                    If Canvas1.gAnnotates(i).Locked = False Then
+                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                         Exit For
                     End If
                 Next
             Else
-                For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                    If Canvas1.gAnnotates(As_).Locked = False Then
-                        Canvas1.gAnnotates(As_).BackgroundImage = pbIconMerge.Image
-                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                For i = 0 To Canvas1.gAnnotates.Count - 1
+                    If Canvas1.gAnnotates(i).Locked = False Then
+                        Canvas1.gAnnotates(i).BackgroundImage = pbIconMerge.Image
+                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                         Canvas1.SendToBackAnnotation()
                     End If
                 Next
 
                 ' Selects the first unlocked annotation as current, so the sliders and Edit Shape
                 ' act on the overlay.
-                For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                    If Canvas1.gAnnotates(As_).Locked = False Then
-                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(As_)
+                For i = 0 To Canvas1.gAnnotates.Count - 1
+                    If Canvas1.gAnnotates(i).Locked = False Then
+                        Canvas1.CurrgAnnotater = Canvas1.gAnnotates(i)
                         Exit For
                     End If
                 Next
 
-                CheckEdit2_CheckedChanged_1(Nothing, Nothing)
+                chkKeepRatio_CheckedChanged(Nothing, Nothing)
             End If
         End If
 
@@ -541,19 +541,19 @@ Public Class ucIconMerge
         Canvas1.Refresh()
     End Sub
 
-    Private Sub CheckEdit3_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkAspectRatio.CheckedChanged
+    Private Sub chkAspectRatio_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkAspectRatio.CheckedChanged
         Try
-            For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                If Canvas1.gAnnotates(As_).Locked = False Then Canvas1.gAnnotates(As_).KeepRatio = chkAspectRatio.Checked
+            For i = 0 To Canvas1.gAnnotates.Count - 1
+                If Canvas1.gAnnotates(i).Locked = False Then Canvas1.gAnnotates(i).KeepRatio = chkAspectRatio.Checked
             Next
         Catch
         End Try
     End Sub
 
-    Private Sub CheckEdit2_CheckedChanged_1(sender As System.Object, e As System.EventArgs) Handles chkKeepRatio.CheckedChanged
+    Private Sub chkKeepRatio_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkKeepRatio.CheckedChanged
         Try
-            For As_ = 0 To Canvas1.gAnnotates.Count - 1
-                If Canvas1.gAnnotates(As_).Locked = False Then Canvas1.gAnnotates(As_).KeepRatio = chkKeepRatio.Checked
+            For i = 0 To Canvas1.gAnnotates.Count - 1
+                If Canvas1.gAnnotates(i).Locked = False Then Canvas1.gAnnotates(i).KeepRatio = chkKeepRatio.Checked
             Next
         Catch
         End Try

@@ -19,7 +19,7 @@ Public Class ucLibrary
     ''' <summary>
     ''' Get or Set the Paths of Folders
     ''' </summary>
-    Public Property Paths As List(Of String) = New List(Of String) With {.Capacity = 0}
+    Public Property Paths As List(Of String) = New List(Of String)
 
     ''' <summary>
     ''' Get or Set visibility of Switch to....
@@ -146,10 +146,10 @@ Public Class ucLibrary
     End Sub
 
     Private Sub btnSwitchTo_Click(sender As Object, e As EventArgs) Handles btnSwitchTo.Click
-        Dim _new As New frmSwitchTo
+        Dim frmSwitch As New frmSwitchTo
         ' The paths are handed over before this panel asks to be closed.
-        _new.Paths = Paths
-        _new.Show()
+        frmSwitch.Paths = Paths
+        frmSwitch.Show()
         RaiseEvent Close()
     End Sub
 End Class

@@ -76,15 +76,15 @@ Public Class ucManage
                     Dim packInfo As DataTable = DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & dgv00.GetFocusedDataRow()("ID"))
 
                     For i = 0 To packInfo.Rows.Count - 1
-                        Dim tblDetail As New GetSvgDetails(dgv00.GetFocusedDataRow()("ID"), packInfo.Rows(i)("ID"))
+                        Dim svgDetails As New GetSvgDetails(dgv00.GetFocusedDataRow()("ID"), packInfo.Rows(i)("ID"))
                         ' Assigned on every pass, so the picker ends on the last icon's default
                         ' colour.
-                        UcColorSettings1.SelectedColor = tblDetail.DefaultColor
+                        UcColorSettings1.SelectedColor = svgDetails.DefaultColor
                         ' Values fill the columns in order: clmSVG, clmImage, clmText, ID. clmIcon
                         ' stays null.
                         tblIcon.Rows.Add("",
                                          packInfo.Rows(i)("clmImage"),
-                                         tblDetail.Title,
+                                         svgDetails.Title,
                                          packInfo.Rows(i)("ID")
                                          )
                     Next
@@ -93,7 +93,6 @@ Public Class ucManage
                     ' One row per colour, titled "Icon Code 0", "Icon Code 1", and so on. Its ID
                     ' is the colour index, not a database ID.
                     For i = 0 To _details.Colors.Count - 1
-                        Dim color = _details.Colors(i)
                         tblIcon.Rows.Add("",
                                          Nothing,
                                          "Icon Code " & i,
@@ -208,8 +207,8 @@ Public Class ucManage
             If msgDeletePack.Show = DialogResult.Yes Then
                 Dim id As Integer = dgv00.GetFocusedDataRow()("ID")
                 ' The pack row is deleted first, then all icon details carrying its ID.
-                Dim newPack As New SingleItem_Pack(id)
-                newPack.Delete()
+                Dim pack As New SingleItem_Pack(id)
+                pack.Delete()
 
                 Transactions.tblIconDetails_DeleteBatch(id)
                 LoadDetails()
@@ -277,12 +276,12 @@ Public Class ucManage
                         Dim bmpPreview As Image = Utilities.ResizeImage(srcImage, New Size(128, 128), True)
                         Dim smallImg As Image = Utilities.ResizeImage(srcImage, New Size(16, 16), True)
 
-                        Dim Icon As System.Drawing.IconLib.MultiIcon = Conversions.ConvertImgIcon(srcImage)
+                        Dim multiIcon As System.Drawing.IconLib.MultiIcon = Conversions.ConvertImgIcon(srcImage)
                         Dim newIcon As New SingleItem_IconDetails()
                         With newIcon
                             .clmColor = ""
                             .clmColors = ""
-                            .clmIcon = Conversions.ConvertIconByte(Icon(0))
+                            .clmIcon = Conversions.ConvertIconByte(multiIcon(0))
                             .clmImage = Utilities.ToByte(bmpPreview)
                             .clmPackID = dgv00.GetFocusedDataRow()("ID")
                             .clmShell = Utilities.ToByte(smallImg)
@@ -322,12 +321,12 @@ Public Class ucManage
                         Dim bmpPreview As Image = Utilities.ResizeImage(srcImage, New Size(128, 128), True)
                         Dim smallImg As Image = Utilities.ResizeImage(srcImage, New Size(16, 16), True)
 
-                        Dim Icon As System.Drawing.IconLib.MultiIcon = Conversions.ConvertImgIcon(srcImage)
+                        Dim multiIcon As System.Drawing.IconLib.MultiIcon = Conversions.ConvertImgIcon(srcImage)
                         Dim newIcon As New SingleItem_IconDetails()
                         With newIcon
                             .clmColor = ""
                             .clmColors = ""
-                            .clmIcon = Conversions.ConvertIconByte(Icon(0))
+                            .clmIcon = Conversions.ConvertIconByte(multiIcon(0))
                             .clmImage = Utilities.ToByte(bmpPreview)
                             .clmPackID = dgv00.GetFocusedDataRow()("ID")
                             .clmShell = Utilities.ToByte(smallImg)
@@ -364,12 +363,12 @@ Public Class ucManage
                         Dim bmpPreview As Image = Utilities.ResizeImage(srcImage, New Size(128, 128), True)
                         Dim smallImg As Image = Utilities.ResizeImage(srcImage, New Size(16, 16), True)
 
-                        Dim Icon As System.Drawing.IconLib.MultiIcon = Conversions.ConvertImgIcon(srcImage)
+                        Dim multiIcon As System.Drawing.IconLib.MultiIcon = Conversions.ConvertImgIcon(srcImage)
                         Dim newIcon As New SingleItem_IconDetails()
                         With newIcon
                             .clmColor = ""
                             .clmColors = ""
-                            .clmIcon = Conversions.ConvertIconByte(Icon(0))
+                            .clmIcon = Conversions.ConvertIconByte(multiIcon(0))
                             .clmImage = Utilities.ToByte(bmpPreview)
                             .clmPackID = dgv00.GetFocusedDataRow()("ID")
                             .clmShell = Utilities.ToByte(smallImg)
@@ -469,20 +468,20 @@ Public Class ucManage
         If IO.File.Exists(_Path) Then IO.File.Delete(_Path)
         Using cnn As New SQLite.SQLiteConnection("Data Source=" & _Path & ";Version=3")
             cnn.Open()
-            For Each rows As DataTable In {DataAccess.GetData(DataAccess.dtPacks, "ID=" & packID), DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & packID)}
+            For Each table As DataTable In {DataAccess.GetData(DataAccess.dtPacks, "ID=" & packID), DataAccess.GetData(DataAccess.dtIconDetails, "clmPackID=" & packID)}
                 Using ddl As New SQLite.SQLiteCommand("Select sql From sqlite_master Where type='table' And name=@name", DataAccess.Connection)
-                    ddl.Parameters.AddWithValue("@name", rows.TableName)
+                    ddl.Parameters.AddWithValue("@name", table.TableName)
                     Using create As New SQLite.SQLiteCommand(CStr(ddl.ExecuteScalar()), cnn)
                         create.ExecuteNonQuery()
                     End Using
                 End Using
                 ' The rows are marked as new, so the adapter inserts them into the file.
-                Using adapter As New SQLite.SQLiteDataAdapter("Select * From " & rows.TableName, cnn), builder As New SQLite.SQLiteCommandBuilder(adapter)
+                Using adapter As New SQLite.SQLiteDataAdapter("Select * From " & table.TableName, cnn), builder As New SQLite.SQLiteCommandBuilder(adapter)
                     adapter.InsertCommand = builder.GetInsertCommand
-                    For Each row As DataRow In rows.Rows
+                    For Each row As DataRow In table.Rows
                         row.SetAdded()
                     Next
-                    adapter.Update(rows)
+                    adapter.Update(table)
                 End Using
             Next
         End Using
@@ -499,17 +498,17 @@ Public Class ucManage
                 ' Recolours every row currently in dgv01. Only clmColor and clmImage are
                 ' rewritten; clmIcon is left as it was.
                 For x = 0 To dgv01.RowCount - 1
-                    Dim newIcon As New SingleItem_IconDetails(dgv01.GetDataRow(x)("ID"))
+                    Dim iconDetail As New SingleItem_IconDetails(dgv01.GetDataRow(x)("ID"))
                     ' Uses dgv01's ID as an icon-details ID, which holds for packs loaded through
                     ' the IsPack branch.
-                    Dim tblDetail As New GetSvgDetails(dgv00.GetFocusedDataRow()("ID"), dgv01.GetDataRow(x)("ID"))
+                    Dim svgDetails As New GetSvgDetails(dgv00.GetFocusedDataRow()("ID"), dgv01.GetDataRow(x)("ID"))
 
                     ' Stored as "R;G;B". The designer default colour gives "246;220;111".
-                    newIcon.clmColor = String.Format("{0};{1};{2}", UcColorSettings1.SelectedColor.R, UcColorSettings1.SelectedColor.G, UcColorSettings1.SelectedColor.B)
-                    Using img As Image = Conversions.ConvertSvgPng(tblDetail.Paint_NormalView_Svg(UcColorSettings1.SelectedColor), 128)
-                        newIcon.clmImage = Utilities.ToByte(img)
+                    iconDetail.clmColor = String.Format("{0};{1};{2}", UcColorSettings1.SelectedColor.R, UcColorSettings1.SelectedColor.G, UcColorSettings1.SelectedColor.B)
+                    Using img As Image = Conversions.ConvertSvgPng(svgDetails.Paint_NormalView_Svg(UcColorSettings1.SelectedColor), 128)
+                        iconDetail.clmImage = Utilities.ToByte(img)
                     End Using
-                    newIcon.Save()
+                    iconDetail.Save()
                 Next
                 ' An exception stops the loop, but icons saved before it keep the new colour.
                 dgv00_ItemClick(Nothing, Nothing)

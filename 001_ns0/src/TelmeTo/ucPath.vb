@@ -59,7 +59,7 @@ Public Class ucPath
     End Sub
 
     ''' <summary>
-    ''' The remove job: the main window removes the icon of the folder shown here.
+    ''' The main window removes the icon of the folder shown here.
     ''' </summary>
     Private Sub btnRemoveIcon_Click(sender As Object, e As EventArgs) Handles btnRemoveIcon.Click
         AppSettings.MainForm.RemoveIcon()

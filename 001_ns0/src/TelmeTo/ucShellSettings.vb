@@ -17,7 +17,7 @@ Public Class ucShellSettings
     ''' <summary>
     ''' The ticked packs (tblPacks IDs as text), in menu order.
     ''' </summary>
-    Private ReadOnly _Packs As New List(Of String)(capacity:=0)
+    Private ReadOnly _Packs As New List(Of String)
     ''' <summary>
     ''' The icon list of each ticked pack, as frmIconList returns it: icon IDs, led by a
     ''' "R;G;B|title" entry when the pack takes a colour.

@@ -21,7 +21,7 @@ Public Class ucWindowsIcons
     ''' Get or Set the Paths of Folders
     ''' </summary>
     ''' <returns></returns>
-    Public Property Paths As New List(Of String) With {.Capacity = 0}
+    Public Property Paths As New List(Of String)
     ''' <summary>
     ''' Get or Set visibility of Switch to....
     ''' </summary>
@@ -38,26 +38,25 @@ Public Class ucWindowsIcons
     ''' Load Windows Icons
     ''' </summary>
     Sub LoadWindowsIcons()
-        Dim File As String = ""
-        Dim File1 As String = ""
+        Dim mainLibrary As String = ""
+        Dim secondLibrary As String = ""
 
         ' Any OS name containing "7" selects Win7.dll; every other OS selects Win10.dll, while
         ' Win7S.dll is the second library in both cases.
         If My.Computer.Info.OSFullName.Contains("7") = True Then
-            File = My.Application.Info.DirectoryPath & "\Win7.dll"
-            File1 = My.Application.Info.DirectoryPath & "\Win7S.dll"
+            mainLibrary = My.Application.Info.DirectoryPath & "\Win7.dll"
+            secondLibrary = My.Application.Info.DirectoryPath & "\Win7S.dll"
         Else
-            File = My.Application.Info.DirectoryPath & "\Win10.dll"
-            File1 = My.Application.Info.DirectoryPath & "\Win7S.dll"
+            mainLibrary = My.Application.Info.DirectoryPath & "\Win10.dll"
+            secondLibrary = My.Application.Info.DirectoryPath & "\Win7S.dll"
         End If
 
         ' Clearing first keeps a repeated load from duplicating rows.
         tblFolders.Rows.Clear()
 
-        Dim sFile As String = File
         Dim icons As New MultiIcon()
 
-        icons.Load(sFile)
+        icons.Load(mainLibrary)
 
         For i As Integer = 0 To icons.Count - 1
 
@@ -83,10 +82,9 @@ Public Class ucWindowsIcons
         Next
 
         ' DLL 1
-        sFile = File1
         icons = New MultiIcon()
 
-        icons.Load(sFile)
+        icons.Load(secondLibrary)
 
         For i As Integer = 0 To icons.Count - 1
 
@@ -138,10 +136,10 @@ Public Class ucWindowsIcons
     End Sub
 
     Private Sub btnSwitchTo_Click(sender As Object, e As EventArgs) Handles btnSwitchTo.Click
-        Dim _new As New frmSwitchTo
+        Dim frmSwitch As New frmSwitchTo
         ' The paths are handed over before this panel asks to be closed.
-        _new.Paths = Paths
-        _new.Show()
+        frmSwitch.Paths = Paths
+        frmSwitch.Show()
         RaiseEvent Close()
     End Sub
 End Class
