@@ -9,11 +9,11 @@ Public Class frmRandomChange
         ' Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Public Property Paths As List(Of String) = New List(Of String)(0)
+    Public Property Paths As List(Of String) = New List(Of String)
     Private Sub frmRandomChange_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Icon
         Dim dt = GetData(dtPacks, "clmIsSvg=1")
-        Dim allowPacks As New List(Of String)(0)
+        Dim allowPacks As New List(Of String)
         ' The placeholder keeps the IN list from being empty when no SVG pack qualifies.
         allowPacks.Add("-1")
         For i = 0 To dt.Rows.Count - 1
@@ -44,8 +44,8 @@ Public Class frmRandomChange
                     Dim B As Integer = CInt(Rnd() * 255)
 
                     newCol = Color.FromArgb(R, G, B)
-                    Dim gs As GetSvgDetails = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1)
-                    outImg = Conversions.ConvertImgIcon(gs.Paint_AutomaticThumbnail(AppSettings.SelectedFolders(j), newCol))
+                    Dim template As GetSvgDetails = New GetSvgDetails(CInt(dgv00.GetFocusedDataRow()("ID")), -1)
+                    outImg = Conversions.ConvertImgIcon(template.Paint_AutomaticThumbnail(AppSettings.SelectedFolders(j), newCol))
                     Conversions.ChangeFolderIcon(AppSettings.SelectedFolders(j), outImg, False, dgv00.GetFocusedDataRow()("clmPackName"), Conversions.ConvertColorToHex(newCol), "")
                 End If
                 ' Advances even for missing folders so the bar ends at 100, e.g. j = 1 of 4

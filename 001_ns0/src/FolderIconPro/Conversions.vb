@@ -87,9 +87,7 @@ Public Module Conversions
         ' Draws at exactly _size regardless of the artwork's ratio. Exceptions propagate, unlike
         ' in the Integer overload.
         Dim svgDocument As Svg.SvgDocument = Svg.SvgDocument.FromSvg(Of Svg.SvgDocument)(_Svg)
-        Dim bitAux As Bitmap = svgDocument.Draw(_size.Width, _size.Height)
-
-        Return bitAux
+        Return svgDocument.Draw(_size.Width, _size.Height)
 
     End Function
 
@@ -117,13 +115,9 @@ Public Module Conversions
                     bitAuxH = _size
                     bitAuxW = (bitAuxW * _size) / fragSizeAux.Height
                 End If
-                Dim imgOut As Image
-                imgOut = svgDocument.Draw(bitAuxW, bitAuxH)
-                Return imgOut
+                Return svgDocument.Draw(bitAuxW, bitAuxH)
             End If
-            Dim imgOut2 As Image
-            imgOut2 = svgDocument.Draw(_size, _size)
-            Return imgOut2
+            Return svgDocument.Draw(_size, _size)
 
         Catch ex As Exception
             ' Any parse or render failure returns Nothing, so callers must check before using the
@@ -331,7 +325,7 @@ Public Module Conversions
             'draw our picture on the square
             svgGA.DrawImage(imgIcon, New RectangleF(width_result, 0, imgIcon.Width, imgIcon.Height), New RectangleF(0, 0, imgIcon.Width, imgIcon.Height), GraphicsUnit.Pixel)
             svgGA.Dispose()
-            'overwriting our original _SvgFile Image with our aux Image.
+            'overwriting our original imgIcon Image with our aux Image.
             imgIcon = aux
         ElseIf (imgIcon.Width > imgIcon.Height) Then
             Dim aux As New Bitmap(imgIcon.Width, imgIcon.Width) 'To convert to a square
@@ -342,7 +336,7 @@ Public Module Conversions
             'draw our picture on the square
             svgGA.DrawImage(imgIcon, New RectangleF(0, height_result, imgIcon.Width, imgIcon.Height), New RectangleF(0, 0, imgIcon.Width, imgIcon.Height), GraphicsUnit.Pixel)
             svgGA.Dispose()
-            'overwriting our original _SvgFile Image with our aux Image.
+            'overwriting our original imgIcon Image with our aux Image.
             imgIcon = aux
         End If
 
@@ -803,7 +797,7 @@ Public Module Conversions
         NativeMethods.SHChangeNotify(NativeMethods.ShellChangeNotifyEventId.SHCNE_ASSOCCHANGED, NativeMethods.ShellChangeNotifyFlags.SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
 
         'Refresh icon cache on windows
-        NativeMethods.SHChangeNotify(NativeMethods.ShellChangeNotifyEventId.SHCNE_ASSOCCHANGED, NativeMethods.ShellChangeNotifyFlags.SHCNF_IDLIST, 0, 0)
+        NativeMethods.SHChangeNotify(NativeMethods.ShellChangeNotifyEventId.SHCNE_ASSOCCHANGED, NativeMethods.ShellChangeNotifyFlags.SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
 
         'Refresh windows explorer
         RefreshExplorer()
@@ -816,7 +810,7 @@ Public Module Conversions
     Public Sub RefreshExplorer()
 
         'Refresh icon cache on windows
-        NativeMethods.SHChangeNotify(NativeMethods.ShellChangeNotifyEventId.SHCNE_ASSOCCHANGED, NativeMethods.ShellChangeNotifyFlags.SHCNF_IDLIST, 0, 0)
+        NativeMethods.SHChangeNotify(NativeMethods.ShellChangeNotifyEventId.SHCNE_ASSOCCHANGED, NativeMethods.ShellChangeNotifyFlags.SHCNF_IDLIST, IntPtr.Zero, IntPtr.Zero)
 
         ' Guid for shell application object
         Dim shellGuid As New Guid("13709620-C279-11CE-A49E-444553540000")

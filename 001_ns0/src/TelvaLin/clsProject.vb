@@ -194,7 +194,6 @@ Namespace TelvaLin
 Public Class SingleItem_Project
     Public Sub New()
         Annotates = New List(Of SingleItem_ProjectDetails)
-        Annotates.Capacity = 0
 
         ' Starting at -1 means a new project is inserted, not updated, on its first Save.
         ID = -1
@@ -211,7 +210,6 @@ Public Class SingleItem_Project
     ''' </summary>
     Public Sub New(ByVal _mID As Integer)
         Annotates = New List(Of SingleItem_ProjectDetails)
-        Annotates.Capacity = 0
 
         Dim dtr As DataRow = DataAccess.GetDataRowByID(DataAccess.dtProject.TableName, _mID)
         If dtr IsNot Nothing Then

@@ -10,7 +10,7 @@ Public Class frmAddShape
 
             Dim dt As DataTable = DataAccess.GetData(DataAccess.dtIconMerge, "ID>0", "Distinct(clmPack)")
             lstGroups.Items.Clear()
-            For i As Integer = 0 To dt.Rows.Count - 1 Step 1
+            For i As Integer = 0 To dt.Rows.Count - 1
                 lstGroups.Items.Add(dt.Rows(i)("clmPack"))
             Next
 
@@ -67,7 +67,7 @@ Public Class frmAddShape
                 ' Names start with the time, e.g. 14:05:09 and title Star give
                 ' Temp\140509Star.png; picking the same title twice within one second overwrites
                 ' the file.
-                Dim Of2 As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & Now.ToString("HHmmss") & dgv02.GetFocusedDataRow()("clmTitle") & ".png"
+                Dim pngPath As String = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & Now.ToString("HHmmss") & dgv02.GetFocusedDataRow()("clmTitle") & ".png"
 
                 Transactions.IsMergeSvg = False
                 Dim img As Image = Transactions.GetIconMerge(dgv02.GetFocusedDataRow()("ID"))
@@ -78,14 +78,14 @@ Public Class frmAddShape
                     Exit Sub
                 End If
 
-                Dim ar = Utilities.ToByte(img)
+                Dim bytes = Utilities.ToByte(img)
                 img.Dispose()
 
-                FileIO.FileSystem.WriteAllBytes(Of2, ar, False)
+                FileIO.FileSystem.WriteAllBytes(pngPath, bytes, False)
 
                 ' Both results are set before DialogResult so the caller can read them once
                 ' ShowDialog returns OK.
-                Me.ImagePath = Of2
+                Me.ImagePath = pngPath
 
                 Me.SvgContent = Transactions.GetSVG(dgv02.GetFocusedDataRow()("ID"))
 

@@ -1,7 +1,7 @@
 Namespace TelvaLin
 Public Class frmUpdates
 
-    Public Property UpdateList As New List(Of Update) With {.Capacity = 0}
+    Public Property UpdateList As New List(Of Update)
 
     Private Sub frmUpdates_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Set the data source of the list box

@@ -15,13 +15,13 @@ Public Class frmAnyColor
         Me.Close()
     End Sub
 
-    Private Sub UcAnyColor1_ChangeIcon(icon As Byte(), iconFolder As String, iconName As String, tmpCol As String) Handles UcAnyColor1.ChangeIcon
+    Private Sub UcAnyColor1_ChangeIcon(_Icon As Byte(), _Pack As String, _Code_1 As String, _Code_2 As String) Handles UcAnyColor1.ChangeIcon
         For n = 0 To AppSettings.SelectedFolders.Count - 1
-            ChangeFolderIcon(AppSettings.SelectedFolders.Item(n), icon, False, iconFolder, iconName, tmpCol)
+            ChangeFolderIcon(AppSettings.SelectedFolders.Item(n), _Icon, False, _Pack, _Code_1, _Code_2)
         Next
         ' Runs after every selected folder, with True, on the settings path; OK is set only when
         ' all calls return.
-        ChangeFolderIcon(AppSettings.SettingsPath, icon, True, iconFolder, iconName, tmpCol)
+        ChangeFolderIcon(AppSettings.SettingsPath, _Icon, True, _Pack, _Code_1, _Code_2)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

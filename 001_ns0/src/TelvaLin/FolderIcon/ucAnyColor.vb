@@ -19,7 +19,7 @@ Public Class ucAnyColor
     ''' <summary>
     ''' Get or Set the Paths of Folders
     ''' </summary>
-    Public Property Paths As List(Of String) = New List(Of String) With {.Capacity = 0}
+    Public Property Paths As List(Of String) = New List(Of String)
 
     ''' <summary>
     ''' Get or Set visibility of Switch to....

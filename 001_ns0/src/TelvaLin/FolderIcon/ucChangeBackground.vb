@@ -18,7 +18,7 @@ Public Class ucChangeBackground
     ''' on, as the path bar changes). frmChangeBackground leaves it empty and gives the folders in
     ''' AppSettings.SelectedFolders.
     ''' </summary>
-    Public Property Paths As New List(Of String) With {.Capacity = 0}
+    Public Property Paths As New List(Of String)
 
     Private Sub ucChangeBackground_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If TypeOf ParentForm Is frmMain Then Paths = New List(Of String) From {CType(ParentForm, frmMain).ucSelectedPath.Path}

@@ -34,8 +34,8 @@ Public Module AppSettings
         End Using
     End Function
 
-    Public SelectedFolders As New List(Of String)(capacity:=0)
-    Public FontList As New List(Of String)(capacity:=0)
+    Public SelectedFolders As New List(Of String)
+    Public FontList As New List(Of String)
     ''' <summary>
     ''' The trailing backslash lets the file names below be appended directly.
     ''' </summary>
