@@ -6,7 +6,7 @@ Imports TelvaLin.Folder_Icon
 
 ''' <summary>
 ''' The start (tray form, then the main window), picking a folder in the main window's tree, the
-''' Windows Icons tool and the remove job of the path bar.
+''' Windows Icons tool and the path bar's Remove Icon button.
 ''' </summary>
 Public Class StartTests
 

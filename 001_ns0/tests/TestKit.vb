@@ -33,7 +33,7 @@ Friend Module TestKit
         For Each f As String In Directory.GetFiles(path)
             File.SetAttributes(f, FileAttributes.Normal)
         Next
-        Dim dir As New DirectoryInfo(path) With {.Attributes = FileAttributes.Directory}
+        File.SetAttributes(path, FileAttributes.Directory)
         Directory.Delete(path, True)
     End Sub
 

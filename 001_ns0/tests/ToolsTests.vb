@@ -33,7 +33,7 @@ Public Class ToolsTests
     ''' is hidden.
     ''' </summary>
     Private Shared Sub SetUpAsMainWindowDoes(tool As Object, folder As String)
-        tool.Paths = New List(Of String)(0)
+        tool.Paths = New List(Of String)
         tool.ShowSwitch = DevExpress.XtraLayout.Utils.LayoutVisibility.Never
         tool.Paths.Add(folder)
     End Sub

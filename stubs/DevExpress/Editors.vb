@@ -589,8 +589,7 @@ Namespace DevExpress.XtraEditors
                 ' Mono leaves out the text of a button as low as the editor: a caption or glyph
                 ' without an image is drawn here, centred.
                 If label <> "" Then AddHandler b.Paint, Sub(s, e) TextRenderer.DrawText(e.Graphics, label, b.Font, b.ClientRectangle, If(b.Enabled, b.ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
-                Dim target As EditorButton = eb
-                AddHandler b.Click, Sub() _Click(target)
+                AddHandler b.Click, Sub() _Click(eb)
                 _Shown.Add(b)
                 _Editor.Controls.Add(b)
             Next
@@ -944,8 +943,7 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(value As PictureSizeMode)
                 _SizeMode = value
-                Dim box = CType(Owner, PictureBox)
-                box.SizeMode = If(value = PictureSizeMode.Zoom, PictureBoxSizeMode.Zoom, PictureBoxSizeMode.Normal)
+                CType(Owner, PictureBox).SizeMode = If(value = PictureSizeMode.Zoom, PictureBoxSizeMode.Zoom, PictureBoxSizeMode.Normal)
             End Set
         End Property
     End Class

@@ -115,8 +115,8 @@ Namespace ExpTreeLib
                     If Not folders.Contains(TryCast(child.Tag, CShItem)) Then node.Nodes.Remove(child)
                 Next
                 For i As Integer = 0 To folders.Count - 1
-                    Dim sub_ As CShItem = folders(i)
-                    If sub_.Node Is Nothing OrElse sub_.Node.Parent IsNot node Then node.Nodes.Insert(i, NewNode(sub_, IO.Path.GetFileName(sub_.Path)))
+                    Dim folder As CShItem = folders(i)
+                    If folder.Node Is Nothing OrElse folder.Node.Parent IsNot node Then node.Nodes.Insert(i, NewNode(folder, IO.Path.GetFileName(folder.Path)))
                 Next
             Finally
                 tvFolders.EndUpdate()
